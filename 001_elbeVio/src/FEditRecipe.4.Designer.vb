@@ -1,0 +1,56 @@
+Partial Class FEditRecipe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FTInfoBar As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Ingredient_Quantity As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents FTagsList As System.Windows.Forms.ListBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents FTag As System.Windows.Forms.ComboBox
+    Friend WithEvents FTRatingA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents FRatA1 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatA2 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatA3 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatA4 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatA5 As System.Windows.Forms.PictureBox
+    Friend WithEvents DataGridViewImageColumn3 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents TimerA As System.Windows.Forms.Timer
+    Friend WithEvents FTRatingB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents FRatB5 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatB4 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatB3 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatB2 As System.Windows.Forms.PictureBox
+    Friend WithEvents FRatB1 As System.Windows.Forms.PictureBox
+    Friend WithEvents TimerB As System.Windows.Forms.Timer
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents FTFats As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents FTCarbohydrate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents FTProtein As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents STitle As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents _Title_Calculate As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents _Mnozstvi As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents _Jednotka As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents _Surovina As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents _Poznamka As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents _picture As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents SPicture As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents _nutrition As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn4 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents FGridProcedures As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn5 As System.Windows.Forms.DataGridViewImageColumn
+End Class

@@ -1,0 +1,5 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents FTUpdate As System.Windows.Forms.Timer
+End Class

@@ -1,0 +1,4 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FMassCorrection
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,65 @@
+Partial Class FSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Text_NewRecipe As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents FTCountry As System.Windows.Forms.ComboBox
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents ComboBox_UserFieldPack As System.Windows.Forms.ComboBox
+    Friend WithEvents TreeView_UserFields As System.Windows.Forms.TreeView
+    Friend WithEvents CheckBox_UseUserFieldPack As System.Windows.Forms.CheckBox
+    Friend WithEvents ImageList_UserFields As System.Windows.Forms.ImageList
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Text_NameUserFieldDef As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Button_AddFavourite As System.Windows.Forms.Button
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Text_RemindCallendar As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Check_RecPackImportNaimp As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_RecPackImportOpravy As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_RecPackImportMyOpravy As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_ValidateDuplicity As System.Windows.Forms.CheckBox
+    Friend WithEvents FTLanguage As System.Windows.Forms.ComboBox
+    Friend WithEvents Text_Unit As System.Windows.Forms.ComboBox
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Check_RecPackImportHodnoceni As System.Windows.Forms.CheckBox
+    Friend WithEvents Button_Down As System.Windows.Forms.Button
+    Friend WithEvents Button_UP As System.Windows.Forms.Button
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Text_ConnectionInternet As System.Windows.Forms.ComboBox
+    Friend WithEvents Combo_Language As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox9 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox6 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_ID As System.Windows.Forms.TextBox
+    Friend WithEvents Check_AutoUpdate As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
+    Friend WithEvents FTextWWWFavorite As System.Windows.Forms.TextBox
+    Friend WithEvents FListWWWFavorite As System.Windows.Forms.ListBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents LinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+
+End Class
