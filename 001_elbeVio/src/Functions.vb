@@ -102,7 +102,7 @@ Partial Module Functions
         Num5 = Int((999 * Rnd()) + 1)
         ' Date parts are not zero-padded and each Num is 1..999, so the length of the ID varies.
         ' The "0" between the numbers separates them.
-        Return Left(App.Ekucharka_ID, 12) & Day(Now) & Month(Now) & Year(Now) & Hour(Now) & Minute(Now) & Second(Now) & Num1 & "0" & Num2 & "0" & Num3 & "0" & Num4 & "0" & Num5
+        Return Left(App.Ekucharka_ID, 12) & DateAndTime.Day(Now) & Month(Now) & Year(Now) & Hour(Now) & Minute(Now) & Second(Now) & Num1 & "0" & Num2 & "0" & Num3 & "0" & Num4 & "0" & Num5
     End Function
     Public Function GenerString(ByVal mCount As Integer) As String
         Dim ASCIICode As Integer

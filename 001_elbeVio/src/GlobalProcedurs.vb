@@ -121,7 +121,7 @@ Partial Module GlobalProcedurs
                 Return mFieldValue
 
             Case "rtag"
-                Dim ValueTexts As String = ""
+                Dim ValueTexts As String() = Nothing
                 ValueTexts = xGlobal.GetTags(mFieldValue, mIsMenu, "A.rText", False)
                 Return xFunction.UnSplit(ValueTexts, ", ")
 
@@ -286,7 +286,7 @@ Partial Module GlobalProcedurs
             Dim mRandom3 As Integer = Int((999 * Rnd()) + 1)
 
             ' The fallback ID joins the date, the time and three random parts separated by "0".
-            Cislo = Day(Now) & Month(Now) & Year(Now) & Hour(Now) & Minute(Now) & Second(Now) & mRandom1 & "0" & mRandom2 & "0" & mRandom3
+            Cislo = DateAndTime.Day(Now) & Month(Now) & Year(Now) & Hour(Now) & Minute(Now) & Second(Now) & mRandom1 & "0" & mRandom2 & "0" & mRandom3
         End Try
 
         Return Cislo

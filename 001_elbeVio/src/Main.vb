@@ -477,8 +477,6 @@ Module Main
     Public PreviewHtml(9) As String
 
     Public UpdateMode As Boolean = False
-    Public DBErrorCode As Integer = 0
-    Public DBErrorText As String = ""
 
     Public MyBodyCount As Integer = 0
     Public MyConvertRecipe As Boolean = False

@@ -45,14 +45,14 @@ Module xFunction
 #End Region
 
     Function GetProceduresFromXML(ByVal mProcedureText As String) As Procedure()
-        GetProceduresFromXML = Nothing
+        Dim mProcedures() As Procedure = Nothing
 
         Dim mCount As Integer = 0
         Dim mVolby(1) As String
         'Array(0) Text()
         'Array(1) Obrázek
 
-        ReDim Preserve GetProceduresFromXML(0)
+        ReDim Preserve mProcedures(0)
 
         Try
             If mProcedureText <> "" Then
@@ -70,30 +70,31 @@ Module xFunction
 
                             ' Steps with blank text are dropped even when they name a picture.
                             If Trim(mVolby(0)) <> "" Then
-                                ReDim Preserve GetProceduresFromXML(mCount)
+                                ReDim Preserve mProcedures(mCount)
 
-                                GetProceduresFromXML(mCount).Text = mVolby(0)
-                                GetProceduresFromXML(mCount).Picture = mVolby(1)
+                                mProcedures(mCount).Text = mVolby(0)
+                                mProcedures(mCount).Picture = mVolby(1)
                                 mCount += 1
                             End If
                         Next
                     Else
-                        GetProceduresFromXML(0).Text = UnCleanString(mProcedureText)
-                        GetProceduresFromXML(0).Picture = ""
+                        mProcedures(0).Text = UnCleanString(mProcedureText)
+                        mProcedures(0).Picture = ""
                     End If
                 Else
-                    GetProceduresFromXML(0).Text = UnCleanString(mProcedureText)
-                    GetProceduresFromXML(0).Picture = ""
+                    mProcedures(0).Text = UnCleanString(mProcedureText)
+                    mProcedures(0).Picture = ""
                 End If
             Else
-                GetProceduresFromXML(0).Text = ""
-                GetProceduresFromXML(0).Picture = ""
+                mProcedures(0).Text = ""
+                mProcedures(0).Picture = ""
             End If
 
         Catch ex As Exception
-            GetProceduresFromXML(0).Text = UnCleanString(mProcedureText)
-            GetProceduresFromXML(0).Picture = ""
+            mProcedures(0).Text = UnCleanString(mProcedureText)
+            mProcedures(0).Picture = ""
         End Try
+        Return mProcedures
     End Function
 
     Function GetHtmlFromXML(ByVal mProcedures() As Procedure, Optional ByVal mConvertToNetKucharka As Boolean = False, Optional ByVal mMaxSize As Integer = 100) As String

@@ -126,7 +126,7 @@ Module xGlobal
             ' day are padded to two digits, so month 3 gives "03". FirstRun is True only on this
             ' path.
             If mResult = "" Or App.Ekucharka_ID = "" Then
-                App.Ekucharka_ID = GetMAC() & GenerCislo() & Year(Now()) & DoplnZnak(Month(Now()), "0", 2) & DoplnZnak(Day(Now()), "0", 2)
+                App.Ekucharka_ID = GetMAC() & GenerCislo() & Year(Now()) & DoplnZnak(Month(Now()), "0", 2) & DoplnZnak(DateAndTime.Day(Now()), "0", 2)
                 GlobalProcedurs.UlozNastaveni("eKucharkaID", mNKCode(App.Ekucharka_ID))
                 App.FirstRun = True
             End If
@@ -178,7 +178,7 @@ Module xGlobal
 
                     If IsDate(vAktivaceOd) = True Then
                         'Default aktivace je 30 dní demo
-                        vDatumDo = DateAdd(DateInterval.Day, 30, vAktivaceOd)
+                        vDatumDo = DateAdd(DateInterval.Day, 30, CDate(vAktivaceOd))
 
                         vDatumDo = DateDiff(DateInterval.Day, Now, CDate(vAktivaceOd))
 

@@ -1,7 +1,7 @@
 Imports FirebirdSql.Data.FirebirdClient
 Imports System.ComponentModel
 
-Module Firebird
+Public Module Firebird
     Public myConnection As New FbConnection
     Public myConnection2 As New FbConnection
     ''' <summary>
@@ -20,6 +20,8 @@ Module Firebird
     Public Password As String = "masterkey"
     Public UserID As String = "SYSDBA"
     Public CharsetDB As String = "WIN1250"
+    Public DBErrorCode As Integer = 0
+    Public DBErrorText As String = ""
 
 
 #Region " API for accessing the selected database"

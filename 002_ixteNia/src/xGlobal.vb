@@ -23,8 +23,6 @@ Module xGlobal
     Public IndexReklam As Integer = 1               'ukazuje se hned bunner 1
 
     'promene pro DB
-    Public DBErrorCode As Integer = 0
-    Public DBErrorText As String = ""
 
 
     Public Structure FieldHeader
@@ -293,7 +291,7 @@ Module xGlobal
         Return mResultText
     End Function
     Public Function eDateToInteger(Hodnota As Date) As Integer
-        Return CStr(DateDiff(DateInterval.Day, "1.1.1900", Hodnota) + 2)         'protoze v DB mam 1.1.1900 jako cislo 2
+        Return CStr(DateDiff(DateInterval.Day, CDate("1.1.1900"), Hodnota) + 2)         'protoze v DB mam 1.1.1900 jako cislo 2
 
     End Function
     Public Function SelectSQL_Access(mSQLText As String, Optional mDatabaze As String = "") As String
