@@ -314,7 +314,7 @@ Partial Public Class FEditRecipe
         ' Add any initialization after the InitializeComponent() call.
     End Sub
 
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Click
 
     End Sub
 
@@ -346,11 +346,11 @@ Partial Public Class FEditRecipe
         IsChangeItems = True
     End Sub
 
-    Private Sub ToolButtonIngredients_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolButtonIngredients_Click(sender As System.Object, e As System.EventArgs) Handles ToolButtonIngredients.Click
         FGridIngredients.Rows.Add()
     End Sub
 
-    Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton5.Click
         Dim IRow As Integer
         IRow = FSelectRowGrid(FGridIngredients)
 
@@ -360,11 +360,15 @@ Partial Public Class FEditRecipe
         If IRow = FGridIngredients.Rows.Count - 1 Then
             FGridIngredients(0, IRow).Value = ""
             FGridIngredients(1, IRow).Value = False
-            FGridIngredients(2, IRow).Value = ""
             FGridIngredients(3, IRow).Value = ""
-            ' Column 5 goes back to the first image of FImagesGrid. Column 4 is left as it was.
-            FGridIngredients(5, IRow).Value = FImagesGrid.Images(0)
+            FGridIngredients(4, IRow).Value = ""
+            FGridIngredients(5, IRow).Value = ""
             FGridIngredients(6, IRow).Value = ""
+            FGridIngredients(8, IRow).Value = ""
+            ' The icon columns 2, 7 and 9 are recomputed from the blanked values, and the editor
+            ' below the grid shows the blank row.
+            F_ShowIcons(IRow)
+            F_RefreshData(False)
 
         Else
             If IRow > -1 Then FGridIngredients.Rows.RemoveAt(IRow)

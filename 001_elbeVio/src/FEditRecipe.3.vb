@@ -6,7 +6,7 @@ Partial Public Class FEditRecipe
     ''' "row,column", or "-1" when no cell is selected. In that case the selected row is used and
     ''' the column stays 0.
     ''' </summary>
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Dim mPos As String = FSelectCellGrid(FGridIngredients)
         Dim mRow As Integer
         Dim mColumn As Integer
@@ -19,33 +19,34 @@ Partial Public Class FEditRecipe
             mRow = FSelectRowGrid(FGridIngredients)
         End If
         If mRow > -1 Then
-            ' The blank row takes index mRow and pushes the selected row down, so the selection
-            ' lands on the new row.
+            ' The blank row takes index mRow and pushes the selected row down. The current cell
+            ' moves to the new row, so the editor below the grid edits it.
             Me.FGridIngredients.Rows.Insert(mRow, New Object() {})
-            FGridIngredients.Item(mColumn, mRow).Selected = True
+            FGridIngredients.CurrentCell = FGridIngredients.Item(mColumn, mRow)
         End If
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         FGridProcedures.Rows.Add()
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Dim mRow As Integer = FSelectRowGrid(FGridProcedures)
         If mRow > -1 Then
             Me.FGridProcedures.Rows.Insert(mRow, New Object() {})
         End If
     End Sub
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
         Dim mRow As Integer = FSelectRowGrid(FGridProcedures)
         If mRow > -1 Then
             ' The last row is blanked rather than removed, so the grid never loses its final row.
-            ' Image 0 is the same icon ProceduresImages gives a step with no picture.
+            ' Image 0 is the same icon ProceduresImages gives a step with no picture. Clearing
+            ' FTextProcedures also blanks the step text shown in the editor.
             If mRow = FGridProcedures.Rows.Count - 1 Then
                 FGridProcedures.Item(0, mRow).Value = ""
-                FGridProcedures.Item(1, mRow).Value = False
-                FGridProcedures.Item(4, mRow).Value = ""
-                FGridProcedures.Item(3, mRow).Value = FImagesGrid.Images(0)
+                FGridProcedures.Item(2, mRow).Value = ""
+                FGridProcedures.Item(1, mRow).Value = FImagesGrid.Images(0)
+                FTextProcedures.Text = ""
             Else
                 If mRow > -1 Then Me.FGridProcedures.Rows.RemoveAt(mRow)
             End If
@@ -55,7 +56,7 @@ Partial Public Class FEditRecipe
         End If
     End Sub
 
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Dim mPos As String = FSelectCellGrid(FGridIngredients)
         Dim mRow As Integer
         Dim mColumn As Integer
@@ -78,17 +79,15 @@ Partial Public Class FEditRecipe
                     FGridIngredients.Item(mLoop, mRow - 1).Value = FGridIngredients.Item(mLoop, mRow).Value
                     FGridIngredients.Item(mLoop, mRow).Value = tValue
                 Next
-                FGridIngredients.Item(mColumn, mRow).Selected = False
-                FGridIngredients.Item(mColumn, mRow - 1).Selected = True
-                ' ReadOnly is a per-cell setting and is not carried by the value swap, so both
-                ' rows get their lock and icon recomputed from their new heading flags.
+                FGridIngredients.CurrentCell = FGridIngredients.Item(mColumn, mRow - 1)
+                ' Both rows get their icons recomputed from their new heading flags.
                 IngredientsImages(mRow)
                 IngredientsImages(mRow - 1)
             End If
         End If
     End Sub
 
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         Dim mPos As String = FSelectCellGrid(FGridIngredients)
         Dim mRow As Integer
         Dim mColumn As Integer
@@ -109,23 +108,22 @@ Partial Public Class FEditRecipe
                     FGridIngredients.Item(mLoop, mRow + 1).Value = FGridIngredients.Item(mLoop, mRow).Value
                     FGridIngredients.Item(mLoop, mRow).Value = tValue
                 Next
-                FGridIngredients.Item(mColumn, mRow).Selected = False
-                FGridIngredients.Item(mColumn, mRow + 1).Selected = True
+                FGridIngredients.CurrentCell = FGridIngredients.Item(mColumn, mRow + 1)
                 IngredientsImages(mRow)
                 IngredientsImages(mRow + 1)
             End If
         End If
     End Sub
 
-    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
         Dim tValue As Object
         Dim mRow As Integer = FSelectRowGrid(FGridProcedures)
         Dim mLoop As Integer
         If mRow > -1 AndAlso mRow < FGridProcedures.Rows.Count - 1 Then
             Me.FGridProcedures.EndEdit()
-            ' Procedure rows have five columns (0 to 4). The icon in column 3 travels with the
+            ' Procedure rows have three columns (0 to 2). The icon in column 1 travels with the
             ' swapped values, so no recompute is needed.
-            For mLoop = 0 To 4
+            For mLoop = 0 To 2
                 tValue = FGridProcedures.Item(mLoop, mRow + 1).Value
                 FGridProcedures.Item(mLoop, mRow + 1).Value = FGridProcedures.Item(mLoop, mRow).Value
                 FGridProcedures.Item(mLoop, mRow).Value = tValue
@@ -135,13 +133,13 @@ Partial Public Class FEditRecipe
         End If
     End Sub
 
-    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
         Dim mRow As Integer = FSelectRowGrid(FGridProcedures)
         Dim mLoop As Integer
         Dim tValue As Object
         If mRow > 0 Then
             Me.FGridProcedures.EndEdit()
-            For mLoop = 0 To 4
+            For mLoop = 0 To 2
                 tValue = FGridProcedures.Item(mLoop, mRow - 1).Value
                 FGridProcedures.Item(mLoop, mRow - 1).Value = FGridProcedures.Item(mLoop, mRow).Value
                 FGridProcedures.Item(mLoop, mRow).Value = tValue
@@ -179,45 +177,43 @@ Partial Public Class FEditRecipe
         End If
     End Sub
     ''' <summary>
-    ''' Column 1 is the heading flag. Heading rows lock columns 2 and 3 and blank them, so marking a
-    ''' row as a heading loses those values. The icon in column 5 is image 2 for a heading, image 1
-    ''' when column 6 holds a picture, and image 0 otherwise.
+    ''' Column 1 is the heading flag. Heading rows blank the quantity (3) and unit (4), so marking a
+    ''' row as a heading loses those values. The icon in column 2 is the title image for a heading,
+    ''' the balance image when a quantity is set, and the null image otherwise. The icon in column 7
+    ''' is the picture image when column 8 holds a picture.
     ''' </summary>
     Public Sub IngredientsImages(ByVal mIndex As Integer)
         If FGridIngredients.Item(1, mIndex).Value = False Then
-            FGridIngredients.Item(2, mIndex).ReadOnly = False
-            FGridIngredients.Item(3, mIndex).ReadOnly = False
             ' With Option Strict off, Nothing compares equal to "", so an empty cell counts as
-            ' having no picture.
-            If FGridIngredients.Item(6, mIndex).Value <> "" Then
-                FGridIngredients.Item(5, mIndex).Value = FImagesGrid.Images(1)
+            ' empty.
+            If FGridIngredients.Item(3, mIndex).Value <> "" Then
+                FGridIngredients.Item(2, mIndex).Value = My.Resources.balance
             Else
-                FGridIngredients.Item(5, mIndex).Value = FImagesGrid.Images(0)
+                FGridIngredients.Item(2, mIndex).Value = My.Resources.null
             End If
         Else
-            FGridIngredients.Item(2, mIndex).ReadOnly = True
-            FGridIngredients.Item(3, mIndex).ReadOnly = True
-            FGridIngredients.Item(2, mIndex).Value = ""
             FGridIngredients.Item(3, mIndex).Value = ""
-            FGridIngredients.Item(5, mIndex).Value = FImagesGrid.Images(2)
+            FGridIngredients.Item(4, mIndex).Value = ""
+            FGridIngredients.Item(2, mIndex).Value = My.Resources.title
+        End If
+        If FGridIngredients.Item(8, mIndex).Value <> "" Then
+            FGridIngredients.Item(7, mIndex).Value = My.Resources.picture
+        Else
+            FGridIngredients.Item(7, mIndex).Value = My.Resources.null
         End If
     End Sub
     ''' <summary>
-    ''' Same icon rule as for ingredients, with the picture in column 4 and the icon in column 3.
-    ''' Heading rows are not made read-only here.
+    ''' Procedure rows hold the text (0), the icon (1) and the picture file (2). The icon is image 1
+    ''' when a picture is set and image 0 otherwise.
     ''' </summary>
     Public Sub ProceduresImages(ByVal mIndex As Integer)
-        If FGridProcedures.Item(1, mIndex).Value = False Then
-            If FGridProcedures.Item(4, mIndex).Value <> "" Then
-                FGridProcedures.Item(3, mIndex).Value = FImagesGrid.Images(1)
-            Else
-                FGridProcedures.Item(3, mIndex).Value = FImagesGrid.Images(0)
-            End If
+        If FGridProcedures.Item(2, mIndex).Value <> "" Then
+            FGridProcedures.Item(1, mIndex).Value = FImagesGrid.Images(1)
         Else
-            FGridProcedures.Item(3, mIndex).Value = FImagesGrid.Images(2)
+            FGridProcedures.Item(1, mIndex).Value = FImagesGrid.Images(0)
         End If
     End Sub
-    Private Sub FGridProcedures_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub FGridProcedures_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridProcedures.CellContentClick
     End Sub
 
     Private Sub FBPicture_Click(sender As Object, e As EventArgs) Handles FBPicture.Click
@@ -241,30 +237,30 @@ Partial Public Class FEditRecipe
         End With
     End Sub
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         ObrazekGrid(FGridIngredients)
     End Sub
 
-    Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         ObrazekGrid(FGridProcedures)
     End Sub
     ''' <summary>
     ''' The picture column is chosen by the grid's Name, so only a grid named "FGridProcedures" uses
-    ''' column 4; any other grid, including a renamed procedures grid, uses column 6. Heading rows
-    ''' (column 1 True) are skipped.
+    ''' column 2; any other grid, including a renamed procedures grid, uses column 8. Ingredient
+    ''' heading rows (column 1 True) are skipped.
     ''' </summary>
     Public Sub ObrazekGrid(ByVal mGrid As DataGridView)
         Dim mRow As Integer
         Dim mFile As String
         Dim mIndex As Integer
         If mGrid.Name = "FGridProcedures" Then
-            mIndex = 4
+            mIndex = 2
         Else
-            mIndex = 6
+            mIndex = 8
         End If
         mRow = FSelectRowGrid(mGrid)
         If mRow > -1 Then
-            If mGrid.Item(1, mRow).Value = False Then
+            If mGrid.Name = "FGridProcedures" OrElse mGrid.Item(1, mRow).Value = False Then
                 With FEditPicture
                     ' FEditPicture is cleared first because the same form instance is reused
                     ' between calls.
@@ -317,10 +313,11 @@ Partial Public Class FEditRecipe
         End If
     End Sub
 
-    Private Sub FTIsOnline_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FTIsOnline_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTIsOnline.CheckedChanged
         ZmenaOnline()
+        IsChangeItems = True
     End Sub
-    Private Sub FTWWW1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FTWWW1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTWWW1.Leave
         If LCase(Strings.Left(FTWWW1.Text, 7)) = "http://" Then FTWWW1.Text = Strings.Right(FTWWW1.Text, Len(FTWWW1.Text) - 7)
         FTWww.Text = FTWWW1.Text
     End Sub

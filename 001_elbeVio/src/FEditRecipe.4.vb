@@ -457,13 +457,13 @@ Partial Public Class FEditRecipe
                 F_RefreshData(False)
             ElseIf e.KeyCode = Keys.Insert And e.Control Then
                 FGridIngredients.Rows.Add(1)
-                FGridIngredients.Item(3, FGridIngredients.RowCount - 1).Selected = True
+                FGridIngredients.CurrentCell = FGridIngredients.Item(3, FGridIngredients.RowCount - 1)
                 F_RefreshData(False)
             ElseIf e.KeyCode = Keys.Insert Then
                 If mIndexCellGrid(FGridIngredients) Then
                     ' A blank row is inserted above the current one.
                     FGridIngredients.Rows.Insert(mGridRowIndex)  'vložím prázdnou hodnotu
-                    If mGridRowIndex > 0 Then FGridIngredients.Item(3, mGridRowIndex).Selected = True
+                    If mGridRowIndex > 0 Then FGridIngredients.CurrentCell = FGridIngredients.Item(3, mGridRowIndex)
                     F_RefreshData(False)
                 End If
             ElseIf e.KeyCode = Keys.Up And e.Alt Then

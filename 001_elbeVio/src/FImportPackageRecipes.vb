@@ -1,6 +1,16 @@
 Partial Public Class FImportPackageRecipes
     Inherits System.Windows.Forms.Form
 
+    ' True after Back: the worker then neither uploads nor reloads the pack list again, and the
+    ' list keeps the user's selection.
+    Private NoRefresFromBack As Boolean
+    ' True while code fills or switches GridList, so checkbox changes do not recount the packs.
+    Private NoValidate As Boolean
+    ' Pack credit of an unpaid user (eLastView); one unit counts as 10 in prices.
+    Private BuyCredit As Integer
+    ' The tab index that started the background worker: 2 upload, 3 pack list, 8 download and import.
+    Private mWorkType As Integer
+
     Private Sub FImportPackageRecipes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Cleared so the first pass through tab 3 loads the pack list.
         NoRefresFromBack = False
@@ -72,11 +82,11 @@ Partial Public Class FImportPackageRecipes
         End If
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         Me.Close()
     End Sub
 
-    Private Sub Next_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Next_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Button.Click
         NoRefresFromBack = False
         ' Next does nothing on the last tab. From tabs 5 and 6 it jumps to the import tab 8,
         ' skipping tab 7.
@@ -90,7 +100,7 @@ Partial Public Class FImportPackageRecipes
         End If
     End Sub
 
-    Private Sub Back_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Back_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Back_Button.Click
         NoRefresFromBack = True
         ' NoRefresFromBack = True makes worker case 3 skip re-checking packs, and makes completion
         ' keep the current selection. Back from below tab 6 reloads via tab 3; from tab 6 or later
@@ -102,16 +112,16 @@ Partial Public Class FImportPackageRecipes
         End If
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         TabControl1_Select(2)
         FMain.FHtmlWww.Navigate("http://www.recipe-packs.example/packs")
         Me.Close()
     End Sub
 
-    Private Sub GridList_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridList_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridList.CellValidated
     End Sub
 
-    Private Sub GridList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridList.KeyUp
         If e.KeyCode = Keys.Space And e.Alt = False And e.Control = False And e.Shift = False Then
 
             Dim mSelCell As String = FSelectCellGrid(GridList)
@@ -197,7 +207,7 @@ Partial Public Class FImportPackageRecipes
         FActivate.ShowDialog()
     End Sub
 
-    Private Sub TimerEnablad_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TimerEnablad_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerEnablad.Tick
         ' The worker runs on a background thread, so this timer copies its published progress onto
         ' the controls. mEnableForm = True means the work has ended and polling stops.
         If mEnableForm = True Then
@@ -228,7 +238,7 @@ Partial Public Class FImportPackageRecipes
     ''' <summary>
     ''' DoWork runs on a background thread. mWorkType is the tab index that started it: 2, 3 or 8.
     ''' </summary>
-    Private Sub fWorkerForm_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub fWorkerForm_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles fWorkerForm.DoWork
         Select Case mWorkType
             Case 2 'upload
                 If NoRefresFromBack = False Then
@@ -302,7 +312,7 @@ Partial Public Class FImportPackageRecipes
     ''' This runs on the UI thread after DoWork ends. It advances the wizard from the tab that
     ''' started the work: 2 to 3, 3 to 4, 5 to 6, 8 to 9.
     ''' </summary>
-    Private Sub fWorkerForm_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub fWorkerForm_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles fWorkerForm.RunWorkerCompleted
         mEnableForm = True
 
 
@@ -363,7 +373,7 @@ Partial Public Class FImportPackageRecipes
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         SelectAll()
     End Sub
 
@@ -377,7 +387,7 @@ Partial Public Class FImportPackageRecipes
         GridNextButtonValidated()
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         UnSelectAll()
     End Sub
 
@@ -601,7 +611,7 @@ Partial Public Class FImportPackageRecipes
         End If
     End Sub
 
-    Private Sub GridList_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridList_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridList.CellValueChanged
         ' NoValidate is True while TabControl1_Select or the worker changes rows. That keeps
         ' programmatic changes from recounting. It is set back to False once the grid is ready for
         ' the user.
@@ -611,13 +621,51 @@ Partial Public Class FImportPackageRecipes
         End If
     End Sub
 
-    Private Sub GridList_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridList_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridList.CellContentClick
         ' A checkbox edit is only committed when the cell loses focus. Ending the edit on click
         ' makes CellValueChanged fire at once, so the counts follow each click.
         GridList.EndEdit()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         GridShowHide()
+    End Sub
+
+    ''' <summary>
+    ''' While ToolStripButton3 is checked, the rows of packs already downloaded (column _Downloaded
+    ''' False) are hidden and unticked, so they are neither counted nor downloaded; unchecked shows
+    ''' every row.
+    ''' </summary>
+    Private Sub GridShowHide()
+        For cislo As Integer = 0 To GridList.RowCount - 1 Step 1
+            GridList.Rows(cislo).Visible = Not (ToolStripButton3.Checked = True And GridList.Item(7, cislo).Value = False)
+            If GridList.Rows(cislo).Visible = False Then GridList.Item(1, cislo).Value = False
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Marks the packs already recorded in DownloadedPacks: column _Downloaded (7) is True for a
+    ''' pack not yet downloaded, as mCheckPackRecipes fills it, and a downloaded pack is unticked.
+    ''' When importing from the folder, the list is first filled with the packs waiting in
+    ''' NewRecipes, ticked, since eImportPackage imports all of them.
+    ''' </summary>
+    Private Sub SelectDownloadedPackages()
+        If FImportFromDirectory.Checked = True Then
+            GridList.Rows.Clear()
+            For Each mFile As String In IO.Directory.GetFiles(App.PathApplicationData & "\NewRecipes", "*.ecf")
+                GridList.Rows.Add(IO.Path.GetFileNameWithoutExtension(mFile), True, mFileSuck(mFile))
+            Next
+        End If
+
+        If OpenSQLConnection("") = True Then
+            Dim mCommand As New FirebirdSql.Data.FirebirdClient.FbCommand("SELECT COUNT(*) FROM DownloadedPacks WHERE rName = @rName", Firebird.myConnection)
+            mCommand.Parameters.Add("@rName", FirebirdSql.Data.FirebirdClient.FbDbType.VarChar)
+            For cislo As Integer = 0 To GridList.RowCount - 1 Step 1
+                mCommand.Parameters(0).Value = CStr(GridList.Item(2, cislo).Value)
+                GridList.Item(7, cislo).Value = (CInt(mCommand.ExecuteScalar()) = 0)
+                If GridList.Item(7, cislo).Value = False Then GridList.Item(1, cislo).Value = False
+            Next
+            mCommand.Dispose()
+        End If
     End Sub
 End Class

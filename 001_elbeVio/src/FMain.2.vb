@@ -84,9 +84,9 @@ Partial Public Class FMain
 #Region "FTabHelp"
 
     Private Sub FHtmlHelp_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles FHtmlHelp.Navigating
-        ' "elbeviosite:" is 14 characters long. Links using this scheme never load in the
+        ' "elbeviosite:" is 12 characters long. Links using this scheme never load in the
         ' browser; they are cancelled and handed to mNavigateHtml.
-        If Strings.Left(e.Url.AbsoluteUri, 14) = "elbeviosite:" Then
+        If Strings.Left(e.Url.AbsoluteUri, 12) = "elbeviosite:" Then
             e.Cancel = True
             mNavigateHtml(e.Url.AbsoluteUri, FHtmlHelp)
         End If

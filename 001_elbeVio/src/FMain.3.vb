@@ -32,9 +32,11 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub ToolStripButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton23.Click
-        Dim DocText As HtmlDocument = FHtmlRecipe.Document
-        If FHtmlRecipe.DocumentText <> "" Then
+    Private Sub ToolStripButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton23.Click, ToolStripButton34.Click
+        ' The menu toolbar's twin button takes the selection from the menu preview.
+        Dim mHtml As WebBrowser = If(sender Is ToolStripButton34, FHtmlMenu, FHtmlRecipe)
+        Dim DocText As HtmlDocument = mHtml.Document
+        If mHtml.DocumentText <> "" Then
             ' The clipboard is cleared before copying so that an empty selection yields empty text
             ' instead of whatever was copied last.
             Clipboard.Clear()
@@ -65,7 +67,7 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub ToolStripButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton15.Click
+    Private Sub ToolStripButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton15.Click, ToolStripButton35.Click
         mRunFile("melreVioTimer.exe")
     End Sub
 
@@ -322,13 +324,13 @@ Partial Public Class FMain
     Private Sub FTIsBio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTIsBio.CheckedChanged
         CashRecipeImportHtml.IsBIO = FTIsBio.Checked
     End Sub
-    Private Sub FTLanguage_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FTLanguage_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTLanguage.SelectedValueChanged
         CashRecipeImportHtml.Language = FTLanguage.Text
     End Sub
-    Private Sub FTRates_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FTRates_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTRatingA.ValueChanged
         CashRecipeImportHtml.Rating = FTRatingA.Value
     End Sub
-    Private Sub FTDifficulty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FTDifficulty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTRatingB.ValueChanged
         CashRecipeImportHtml.Difficulty = FTRatingB.Value
     End Sub
     Private Sub FTCountry_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTCountry.SelectedIndexChanged
@@ -339,7 +341,7 @@ Partial Public Class FMain
         ' The subcategory is stored as its list index, while the user items are stored as text.
         CashRecipeImportHtml.SubCategory = FTSubCategory.SelectedIndex
     End Sub
-    Private Sub FTLanguage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FTLanguage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTLanguage.SelectedIndexChanged
         CashRecipeImportHtml.Language = FTLanguage.Text
     End Sub
     Private Sub FTUserItem1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTUserItem1.SelectedIndexChanged

@@ -190,10 +190,10 @@ Partial Public Class FMain
 
 #End Region
 
-    Private Sub FHtmlStart_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles FHtmlStart.Navigating
-        ' "elbeviosite:" is exactly 14 characters long. Links with this scheme are cancelled in
+    Private Sub FHtmlStart_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles FHtmlStart.Navigating, FHtmlWww.Navigating, FHtmlRecipe.Navigating, FHtmlMenu.Navigating
+        ' "elbeviosite:" is exactly 12 characters long. Links with this scheme are cancelled in
         ' the browser and routed inside the app, with FHtmlWww as the target.
-        If Strings.Left(e.Url.AbsoluteUri, 14) = "elbeviosite:" Then
+        If Strings.Left(e.Url.AbsoluteUri, 12) = "elbeviosite:" Then
             e.Cancel = True
             mNavigateHtml(e.Url.AbsoluteUri, FHtmlWww)
 
@@ -223,7 +223,7 @@ Partial Public Class FMain
 
     Private Sub FHtmlInfo_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles FHtmlInfo.Navigating
         ' Same in-app scheme as the start page, but routed with no target browser.
-        If Strings.Left(e.Url.AbsoluteUri, 14) = "elbeviosite:" Then
+        If Strings.Left(e.Url.AbsoluteUri, 12) = "elbeviosite:" Then
             e.Cancel = True
             mNavigateHtml(e.Url.AbsoluteUri, Nothing)
         End If

@@ -27,6 +27,7 @@ Partial Public Class FSettings
     Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Private UserField(,) As String
 
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''
     ' zavreni formu

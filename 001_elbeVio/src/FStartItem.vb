@@ -100,7 +100,7 @@ Public Class FStartItem
         FPicture = eResizeViewPicture(FPicture, ComboBox1.Text, 128)
     End Sub
 
-    Private Sub FID_Click(sender As Object, e As EventArgs)
+    Private Sub FID_Click(sender As Object, e As EventArgs) Handles FID.Click
     End Sub
 
     Private Sub FID_TextChanged(sender As Object, e As EventArgs) Handles FID.TextChanged

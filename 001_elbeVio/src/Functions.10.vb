@@ -10,6 +10,36 @@ Partial Module Functions
 
 
 #Region "Export and Import"
+    ''' <summary>
+    ''' Returns RNAME, RENERGY, RPROTEIN, RCARBOHYDRATE, RFATS and RPIECEOF of the NUTRITION row
+    ''' named mName or, when there is none, of the row NUTRITIONLINK links to the ingredient caption
+    ''' mName; six empty strings when neither exists. Every caller passes 0 and "" for the last two
+    ''' arguments, which are not used.
+    ''' </summary>
+    Public Function GetIngredientInNutrition(ByVal mName As String, ByVal mNotUsed As Integer, ByVal mNotUsedText As String) As String()
+        Dim mRes() As String = New String() {"", "", "", "", "", ""}
+        Dim mSQL() As String = New String() {"SELECT RNAME, RENERGY, RPROTEIN, RCARBOHYDRATE, RFATS, RPIECEOF FROM NUTRITION WHERE RNAME = @mName", _
+                                             "SELECT N.RNAME, N.RENERGY, N.RPROTEIN, N.RCARBOHYDRATE, N.RFATS, N.RPIECEOF FROM NUTRITIONLINK L INNER JOIN NUTRITION N ON N.RNAME = L.NUTRITION_NAME WHERE L.INGREDIENTS_CAPTION = @mName"}
+        If OpenSQLConnection() Then
+            For i As Integer = 0 To 1
+                If mRes(0) = "" Then
+                    Using mCommand As New FbCommand(mSQL(i), myConnection)
+                        ' Names are written through SaveField, so the value is cleaned the same way.
+                        mCommand.Parameters.AddWithValue("@mName", CleanString(mName))
+                        Using mReader As FbDataReader = mCommand.ExecuteReader()
+                            If mReader.Read() Then
+                                For j As Integer = 0 To 5
+                                    mRes(j) = Trim(mReader(j).ToString)
+                                Next
+                            End If
+                        End Using
+                    End Using
+                End If
+            Next
+        End If
+        Return mRes
+    End Function
+
     Public Function eXMLNutritionGenerate(ByVal mrID As String) As String
         Dim NutritionList() As String
         Dim mRes As String

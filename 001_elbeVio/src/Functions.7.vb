@@ -513,7 +513,7 @@ Partial Module Functions
                     End If
                 End If
             Next IndexI
-            ExecuteSQL("DELETE FROM TAGSLINK WHERE rLinkID = " & SaveField(mRecipe_ID, 0) & " AND rTypeLink = 0", False)
+            ExecuteSQL("DELETE FROM TAGSLINK WHERE RLINK_ID = " & SaveField(mRecipe_ID, 0) & " AND rTypeLink = 0", False)
         Else
             mDeleteRecipe = False
         End If
@@ -524,7 +524,7 @@ Partial Module Functions
         mResultStr = ExecuteSQL("DELETE FROM DININGMENU WHERE rID='" & Replace(mMenu_ID, "'", "''") & "'", False)
         If mResultStr = "OK" Then
             ExecuteSQL("DELETE FROM DININGMENUROWS WHERE RPARENT_ID='" & Replace(mMenu_ID, "'", "''") & "'", False)
-            ExecuteSQL("DELETE FROM TAGSLINK WHERE rLinkID = " & SaveField(mMenu_ID, 0) & " AND rTypeLink = 1", False)
+            ExecuteSQL("DELETE FROM TAGSLINK WHERE RLINK_ID = " & SaveField(mMenu_ID, 0) & " AND rTypeLink = 1", False)
         Else
             mDeleteMenu = False
         End If

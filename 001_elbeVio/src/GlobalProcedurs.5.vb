@@ -256,6 +256,27 @@ Partial Module GlobalProcedurs
         End If
     End Sub
 
+    ''' <summary>
+    ''' Set by SaveJPGWithCompressionSetting when the picture could not be saved; the caller resets it.
+    ''' </summary>
+    Public errOcr As Boolean
+
+    ''' <summary>
+    ''' Saves mImage to mFile as a JPEG with quality mQuality (0-100). A failure is logged and sets
+    ''' errOcr.
+    ''' </summary>
+    Public Sub SaveJPGWithCompressionSetting(ByVal mImage As Image, ByVal mFile As String, ByVal mQuality As Long)
+        Try
+            Dim mCodec As Imaging.ImageCodecInfo = Array.Find(Imaging.ImageCodecInfo.GetImageEncoders(), Function(c) c.FormatID = Imaging.ImageFormat.Jpeg.Guid)
+            Dim mParams As New Imaging.EncoderParameters(1)
+            mParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, mQuality)
+            mImage.Save(mFile, mCodec, mParams)
+        Catch ex As Exception
+            errOcr = True
+            WriteErrorLog(ex.Message & vbNewLine & vbNewLine & ex.StackTrace)
+        End Try
+    End Sub
+
     Public Sub InfoRepainted(ByVal Aktual As Integer)
         ' Values of zero or less are ignored. A call with 1 only records StartTime and draws
         ' nothing, so a task must report step 1 first or the estimate is measured from an older

@@ -838,4 +838,326 @@ Partial Public Class FMassCorrection
         Call EnabledDisabledNext()
     End Sub
 
+    ''' <summary>
+    ''' Builds the search filter from the fields ticked on the first page and the values entered on
+    ''' the second, for LoadRecipesToGridQuick (QuickOmezeni1) or LoadRecipeMenuToGridQuick
+    ''' (QuickOmezeniMenu2). The recipe filter brings its own ingredient join and WHERE, because the
+    ''' recipe loader appends a text that holds "WHERE" as it is. Values are escaped with
+    ''' CleanString/SaveField. Empty texts, and recipe-only fields in menu mode, are left out.
+    ''' </summary>
+    Private Function SelectEvent() As String
+        Dim mWhere As String = ""
+        Dim mLinkTable As String = "CATEGORIESLINK"
+        Dim mTypeLink As String = "0"
+        If FIsMenu.Checked Then
+            mLinkTable = "CATEGORIESMENULINK"
+            mTypeLink = "1"
+        End If
+
+        If CheckBox16.Checked And Trim(FTName.Text) <> "" Then mWhere &= "(" & SplitSearch(CleanString(FTName.Text), "A.rName", False) & ") AND "
+        If CheckBox1.Checked And mSQLList(FTCategory.Text, 1) <> "" Then mWhere &= "A.rID IN (SELECT ITEM_ID FROM " & mLinkTable & " WHERE RCATEGORY_ID IN (" & mSQLList(FTCategory.Text, 1) & ")) AND "
+        If CheckBox2.Checked Then mWhere &= mRangeWhere("A.rDate", eDateToInteger(FTDate.Value), eDateToInteger(FTDateTo.Value)) & " AND "
+        If CheckBox5.Checked And Trim(FTComment.Text) <> "" Then mWhere &= "(" & SplitSearch(CleanString(FTComment.Text), "A.rNote", False) & ") AND "
+        If CheckBox9.Checked Then mWhere &= mRangeWhere("A.rTime", FTTime_hour.Value * 60 + FTTime_min.Value, FTTime_hour2.Value * 60 + FTTime_min2.Value) & " AND "
+        If CheckBox11.Checked Then mWhere &= mRangeWhere("A.rRating", FTRatingA.Value, FTRatingD.Value) & " AND "
+        If CheckBox26.Checked Then
+            If FTIsOwner.Checked Then
+                mWhere &= "A.rOwner_ID = " & SaveField(App.Ekucharka_ID, 0) & " AND "
+            Else
+                mWhere &= "COALESCE(A.rOwner_ID, '') <> " & SaveField(App.Ekucharka_ID, 0) & " AND "
+            End If
+        End If
+        If CheckBox10.Checked Then mWhere &= "COALESCE(A.rVerifing, 0) = " & SaveField(CStr(FTVerifing.Checked), 2) & " AND "
+        If CheckBox13.Checked Then mWhere &= mRangeWhere("A.rDifficulty", FTRatingB.Value, FTRatingC.Value) & " AND "
+        If CheckBox12.Checked Then mWhere &= "COALESCE(A.rFavourite, 0) = " & SaveField(CStr(FTFavourite.Checked), 2) & " AND "
+        If CheckBox17.Checked Then mWhere &= mRangeWhere("A.rEnergyValue", FTEnergyValue.Value, FTEnergyValue2.Value) & " AND "
+        If CheckBox29.Checked Then mWhere &= mRangeWhere("A.RPROTEIN", FTProtein.Value, FTProtein2.Value) & " AND "
+        If CheckBox30.Checked Then mWhere &= mRangeWhere("A.RCARBOHYDRATE", FTCarbohydrate.Value, FTCarbohydrate2.Value) & " AND "
+        If CheckBox31.Checked Then mWhere &= mRangeWhere("A.RFATS", FTFats.Value, FTFats2.Value) & " AND "
+        If CheckBox18.Checked And mSQLList(FTTag.Text, 0) <> "" Then mWhere &= "A.rID IN (SELECT L.RLINK_ID FROM TAGSLINK L INNER JOIN TAGS T ON T.RID = L.RTAG_ID WHERE L.RTYPELINK = " & mTypeLink & " AND T.RTEXT IN (" & mSQLList(FTTag.Text, 0) & ")) AND "
+        If CheckBox19.Checked Then mWhere &= "A.rSubCategory_ID = " & SaveField(CStr(Math.Max(FTSubCategory.SelectedIndex, 0)), 1) & " AND "
+        If CheckBox21.Checked Then mWhere &= "A.rUserItem1_ID = " & mConvertUserFieldToInt(FTUserItem1.Text, 1) & " AND "
+        If CheckBox23.Checked Then mWhere &= "A.rUserItem2_ID = " & mConvertUserFieldToInt(FTUserItem2.Text, 2) & " AND "
+        If CheckBox22.Checked Then mWhere &= "A.rUserItem3_ID = " & mConvertUserFieldToInt(FTUserItem3.Text, 3) & " AND "
+
+        If FIsMenu.Checked = False Then
+            If CheckBox24.Checked And Trim(FTIngredients.Text) <> "" Then mWhere &= "(" & SplitSearch(CleanString(FTIngredients.Text), "I.rCaption", False) & ") AND "
+            If CheckBox25.Checked And Trim(FTProcedure.Text) <> "" Then mWhere &= "(" & SplitSearch(CleanString(FTProcedure.Text), "A.rProcedure", False) & ") AND "
+            If CheckBox3.Checked And Trim(FTAuthor.Text) <> "" Then mWhere &= "(" & SplitSearch(CleanString(FTAuthor.Text), "A.rAuthor", False) & ") AND "
+            If CheckBox4.Checked And Trim(FTWWW1.Text) <> "" Then mWhere &= "(" & SplitSearch(CleanString(FTWWW1.Text), "A.rWww", False) & ") AND "
+            If CheckBox8.Checked Then mWhere &= mEqualWhere("A.rUnit", SaveField(FTUnit.Text, 0)) & " AND "
+            If CheckBox15.Checked Then mWhere &= "COALESCE(A.rIsBio, 0) = " & SaveField(CStr(FTIsBio.Checked), 2) & " AND "
+            If CheckBox27.Checked Then mWhere &= "A.rPicture IS " & IIf(FTIsPicture.Checked, "NOT NULL", "NULL") & " AND "
+            If CheckBox28.Checked Then mWhere &= "A.rVideo IS " & IIf(FTIsVideo.Checked, "NOT NULL", "NULL") & " AND "
+            If CheckBox14.Checked Then mWhere &= "A.rCountry_ID = " & eCountryToID(FTCountry.Text) & " AND "
+            If CheckBox20.Checked Then mWhere &= mEqualWhere("A.rLanguage", SaveField(FTLanguage.Text, 0)) & " AND "
+            ' Recipes marked as faulty stay out of the search, as in the other recipe lists.
+            mWhere = "LEFT JOIN Ingredients I ON A.rID=I.rRecipe_ID WHERE " & mWhere & "A.rIsErrorRecipe=0"
+        End If
+
+        Return RightDel(mWhere, " AND ")
+    End Function
+
+    ''' <summary>
+    ''' From-to condition; a "to" value below "from" means no upper bound.
+    ''' </summary>
+    Private Function mRangeWhere(ByVal mField As String, ByVal mFrom As Decimal, ByVal mTo As Decimal) As String
+        If mTo < mFrom Then Return mField & " >= " & SaveField(CStr(mFrom), 1)
+        Return mField & " BETWEEN " & SaveField(CStr(mFrom), 1) & " AND " & SaveField(CStr(mTo), 1)
+    End Function
+
+    ''' <summary>
+    ''' Equality with a SaveField value; an empty value (NULL) matches empty fields.
+    ''' </summary>
+    Private Function mEqualWhere(ByVal mField As String, ByVal mSQLValue As String) As String
+        If mSQLValue = "NULL" Then Return mField & " IS NULL"
+        Return mField & " = " & mSQLValue
+    End Function
+
+    ''' <summary>
+    ''' Turns a comma list (category IDs, tags) into a SaveField list for IN (...); "" when empty.
+    ''' </summary>
+    Private Function mSQLList(ByVal mText As String, ByVal mTyp As Integer) As String
+        Dim mList As String = ""
+        For Each mItem As String In Split(mText, ",")
+            If Trim(mItem) <> "" Then mList &= SaveField(Trim(mItem), mTyp) & ", "
+        Next
+        Return RightDel(mList, ", ")
+    End Function
+
+    ''' <summary>
+    ''' Writes the values of the ticked fields to every recipe or menu in SelectedIds with one
+    ''' parameterized UPDATE, sets categories and tags (kept and added to when FCOldValues is
+    ''' ticked, replaced otherwise), then closes and reloads the grid. Search-only fields, and
+    ''' recipe-only fields in menu mode, are not written.
+    ''' </summary>
+    Private Sub ActionMassCorrection()
+        Dim mCommand As New FirebirdSql.Data.FirebirdClient.FbCommand("", Firebird.myConnection)
+
+        If CheckBox2.Checked Then AddSetField(mCommand, "rDate", eDateToInteger(FTDate.Value))
+        If CheckBox5.Checked Then AddSetField(mCommand, "rNote", FTComment.Text)
+        If CheckBox9.Checked Then AddSetField(mCommand, "rTime", CInt(FTTime_hour.Value * 60 + FTTime_min.Value))
+        If CheckBox11.Checked Then AddSetField(mCommand, "rRating", CInt(FTRatingA.Value))
+        If CheckBox10.Checked Then AddSetField(mCommand, "rVerifing", eBolToInt(FTVerifing.Checked))
+        If CheckBox13.Checked Then AddSetField(mCommand, "rDifficulty", CInt(FTRatingB.Value))
+        If CheckBox12.Checked Then AddSetField(mCommand, "rFavourite", eBolToInt(FTFavourite.Checked))
+        If CheckBox17.Checked Then AddSetField(mCommand, "rEnergyValue", FTEnergyValue.Value)
+        If CheckBox29.Checked Then AddSetField(mCommand, "RPROTEIN", FTProtein.Value)
+        If CheckBox30.Checked Then AddSetField(mCommand, "RCARBOHYDRATE", FTCarbohydrate.Value)
+        If CheckBox31.Checked Then AddSetField(mCommand, "RFATS", FTFats.Value)
+        If CheckBox19.Checked Then AddSetField(mCommand, "rSubCategory_ID", Math.Max(FTSubCategory.SelectedIndex, 0))
+        If CheckBox21.Checked Then AddSetField(mCommand, "rUserItem1_ID", mConvertUserFieldToInt(FTUserItem1.Text, 1))
+        If CheckBox23.Checked Then AddSetField(mCommand, "rUserItem2_ID", mConvertUserFieldToInt(FTUserItem2.Text, 2))
+        If CheckBox22.Checked Then AddSetField(mCommand, "rUserItem3_ID", mConvertUserFieldToInt(FTUserItem3.Text, 3))
+        If FIsMenu.Checked = False Then
+            If CheckBox3.Checked Then AddSetField(mCommand, "rAuthor", FTAuthor.Text)
+            If CheckBox4.Checked Then AddSetField(mCommand, "rWww", FTWWW1.Text)
+            If CheckBox7.Checked Then AddSetField(mCommand, "rBodyCount", CInt(FTBodyCount.Value))
+            ' The box reads "recalculate ingredients", so the stored flag is its opposite.
+            If CheckBox6.Checked Then AddSetField(mCommand, "rNoConversion", eBolToInt(Not FTNotConversion.Checked))
+            If CheckBox8.Checked Then AddSetField(mCommand, "rUnit", FTUnit.Text)
+            If CheckBox15.Checked Then AddSetField(mCommand, "rIsBio", eBolToInt(FTIsBio.Checked))
+            If CheckBox14.Checked Then AddSetField(mCommand, "rCountry_ID", eCountryToID(FTCountry.Text))
+            If CheckBox20.Checked Then AddSetField(mCommand, "rLanguage", FTLanguage.Text)
+        End If
+
+        Dim mIsUpdate As Boolean = (mCommand.CommandText <> "")
+        If FIsMenu.Checked Then
+            mCommand.CommandText = "UPDATE DININGMENU SET " & mCommand.CommandText & " WHERE rID = @rID"
+        Else
+            mCommand.CommandText = "UPDATE Recipe SET " & mCommand.CommandText & " WHERE rID = @rID"
+        End If
+        mCommand.Parameters.Add("@rID", FirebirdSql.Data.FirebirdClient.FbDbType.VarChar)
+
+        Try
+            If OpenSQLConnection("") = True Then
+                For Each mID As String In Main.SelectedIds
+                    If mID <> "" Then
+                        If mIsUpdate Then
+                            mCommand.Parameters("@rID").Value = mID
+                            mCommand.ExecuteNonQuery()
+                        End If
+                        If CheckBox1.Checked Then
+                            ' Kept categories: the chosen ones are removed first, so adding them
+                            ' again makes no duplicate link.
+                            If FCOldValues.Checked And mSQLList(FTCategory.Text, 1) <> "" Then
+                                If FIsMenu.Checked Then
+                                    ExecuteSQL("DELETE FROM CATEGORIESMENULINK WHERE ITEM_ID = " & SaveField(mID, 0) & " AND RCATEGORY_ID IN (" & mSQLList(FTCategory.Text, 1) & ")", False)
+                                Else
+                                    ExecuteSQL("DELETE FROM CATEGORIESLINK WHERE ITEM_ID = " & SaveField(mID, 0) & " AND RCATEGORY_ID IN (" & mSQLList(FTCategory.Text, 1) & ")", False)
+                                End If
+                            End If
+                            CategoryActualize(mID, Split(FTCategory.Text, ","), FIsMenu.Checked, FCOldValues.Checked)
+                        End If
+                        If CheckBox18.Checked Then TagsActualize(mID, Split(FTTag.Text, ","), FIsMenu.Checked, FCOldValues.Checked)
+                    End If
+                Next
+            End If
+        Catch ex As Exception
+            WriteErrorLog("SQL:" & vbCrLf & mCommand.CommandText & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Functions.Lng("ERR00012"))
+        End Try
+        mCommand.Dispose()
+
+        Me.Close()
+        App.AppRedyUserAction = False
+        If FIsMenu.Checked Then
+            FMain.NodeSelectRecipeMenu(True, False)
+        Else
+            FMain.NodeSelectRecipe(True, False, Nothing)
+        End If
+        App.AppRedyUserAction = True
+    End Sub
+
+    ''' <summary>
+    ''' Adds "field = @field" to the SET list held in the command text, with its value as a
+    ''' parameter. Texts are stored as SaveField stores them: cleaned, and NULL when empty.
+    ''' </summary>
+    Private Sub AddSetField(ByVal mCommand As FirebirdSql.Data.FirebirdClient.FbCommand, ByVal mField As String, ByVal mValue As Object)
+        If TypeOf mValue Is String Then
+            If Trim(mValue) = "" Then mValue = DBNull.Value Else mValue = CleanString(mValue)
+        End If
+        If mCommand.CommandText <> "" Then mCommand.CommandText &= ", "
+        mCommand.CommandText &= mField & " = @" & mField
+        mCommand.Parameters.AddWithValue("@" & mField, mValue)
+    End Sub
+
+    ''' <summary>
+    ''' A click on the n-th picture of a rating row stores n in the row's hidden value box (a click
+    ''' on the picture of the current value clears it to 0), lights pictures 1 to n and ticks the
+    ''' row's field on the first page.
+    ''' </summary>
+    Private Sub SetRatingValue(ByVal sender As Object, ByVal mValue As NumericUpDown, ByVal mPictures() As PictureBox, ByVal mCheck As CheckBox)
+        Dim mRating As Integer = CInt(Mid(sender.Name, 6, 1))
+        If mValue.Value = mRating Then mRating = 0
+        mValue.Value = mRating
+        For i As Integer = 0 To UBound(mPictures)
+            If i < mRating Then mPictures(i).Image = My.Resources.rating_on Else mPictures(i).Image = My.Resources.rating_off
+        Next
+        mCheck.Checked = True
+    End Sub
+
+    Private Sub FRatA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FRatA1.Click, FRatA2.Click, FRatA3.Click, FRatA4.Click, FRatA5.Click
+        SetRatingValue(sender, FTRatingA, New PictureBox() {FRatA1, FRatA2, FRatA3, FRatA4, FRatA5}, CheckBox11)
+    End Sub
+
+    Private Sub FRatD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FRatD1.Click, FRatD2.Click, FRatD3.Click, FRatD4.Click, FRatD5.Click
+        SetRatingValue(sender, FTRatingD, New PictureBox() {FRatD1, FRatD2, FRatD3, FRatD4, FRatD5}, CheckBox11)
+    End Sub
+
+    Private Sub FRatB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FRatB1.Click, FRatB2.Click, FRatB3.Click, FRatB4.Click, FRatB5.Click
+        SetRatingValue(sender, FTRatingB, New PictureBox() {FRatB1, FRatB2, FRatB3, FRatB4, FRatB5}, CheckBox13)
+    End Sub
+
+    Private Sub FRatC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FRatC1.Click, FRatC2.Click, FRatC3.Click, FRatC4.Click, FRatC5.Click
+        SetRatingValue(sender, FTRatingC, New PictureBox() {FRatC1, FRatC2, FRatC3, FRatC4, FRatC5}, CheckBox13)
+    End Sub
+
+    ''' <summary>
+    ''' Category picker; the chosen IDs go to the hidden FTCategory and their names to TextBox1.
+    ''' </summary>
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        With FCategory
+            .FIsMenu.Checked = FIsMenu.Checked
+            .FTextValues.Text = FTCategory.Text
+            .FLoadTree.Checked = True
+            .FChildCheck.Checked = False
+            .ShowDialog()
+
+            ' An empty result leaves the choice unchanged. "DELALL" clears it.
+            If .FTextValues.Text = "DELALL" Then
+                FTCategory.Text = ""
+            ElseIf .FTextValues.Text <> "" Then
+                FTCategory.Text = .FTextValues.Text
+            End If
+            .FIsMenu.Checked = False
+        End With
+        ShowSelectCategories(FTCategory.Text, TextBox1, FIsMenu.Checked)
+        CheckBox1.Checked = True
+    End Sub
+
+    ''' <summary>
+    ''' Adds the labels checked in FAddTag to the comma list in FTTag.
+    ''' </summary>
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        FAddTag.ShowDialog()
+        For Each mTag As String In FAddTag.FTagList.CheckedItems
+            If Trim(FTTag.Text) <> "" Then FTTag.Text &= ", "
+            FTTag.Text &= mTag
+        Next
+    End Sub
+
+    ' A value entered on the second page ticks its field on the first page.
+    Private Sub FTName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTName.TextChanged
+        CheckBox16.Checked = True
+    End Sub
+
+    Private Sub FTIngredients_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTIngredients.TextChanged
+        CheckBox24.Checked = True
+    End Sub
+
+    Private Sub FTProcedure_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTProcedure.TextChanged
+        CheckBox25.Checked = True
+    End Sub
+
+    Private Sub FTAuthor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTAuthor.TextChanged
+        CheckBox3.Checked = True
+    End Sub
+
+    Private Sub FTComment_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTComment.TextChanged
+        CheckBox5.Checked = True
+    End Sub
+
+    Private Sub FTTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTTag.TextChanged
+        CheckBox18.Checked = True
+    End Sub
+
+    Private Sub FTCountry_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTCountry.SelectedIndexChanged
+        CheckBox14.Checked = True
+    End Sub
+
+    Private Sub FTLanguage_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTLanguage.SelectedIndexChanged
+        CheckBox20.Checked = True
+    End Sub
+
+    Private Sub FTUnit_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTUnit.SelectedIndexChanged
+        CheckBox8.Checked = True
+    End Sub
+
+    Private Sub FTIsBio_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTIsBio.CheckedChanged
+        CheckBox15.Checked = True
+    End Sub
+
+    Private Sub FTIsOwner_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTIsOwner.CheckedChanged
+        CheckBox26.Checked = True
+    End Sub
+
+    Private Sub FTIsPicture_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTIsPicture.CheckedChanged
+        CheckBox27.Checked = True
+    End Sub
+
+    Private Sub FTIsVideo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTIsVideo.CheckedChanged
+        CheckBox28.Checked = True
+    End Sub
+
+    Private Sub FTNotConversion_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTNotConversion.CheckedChanged
+        CheckBox6.Checked = True
+    End Sub
+
+    Private Sub FTVerifing_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTVerifing.CheckedChanged
+        CheckBox10.Checked = True
+    End Sub
+
+    Private Sub FTProtein_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTProtein.ValueChanged, FTProtein2.ValueChanged
+        CheckBox29.Checked = True
+    End Sub
+
+    Private Sub FTCarbohydrate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTCarbohydrate.ValueChanged, FTCarbohydrate2.ValueChanged
+        CheckBox30.Checked = True
+    End Sub
+
+    Private Sub FTFats_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FTFats.ValueChanged, FTFats2.ValueChanged
+        CheckBox31.Checked = True
+    End Sub
+
 End Class

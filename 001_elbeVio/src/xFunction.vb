@@ -42,6 +42,21 @@ Module xFunction
         Return cache.ToString
     End Function
 
+    ''' <summary>
+    ''' The text between the first mFrom and the first mTo after it, without the keywords and
+    ''' trimmed. An empty or absent mTo runs to the end, an absent mFrom gives "". Case matters, as
+    ''' in the caller's InStr tests; "... WHERE a=1 GROUP BY b" with "WHERE", "GROUP BY" gives "a=1".
+    ''' </summary>
+    Function StringSuction(ByVal mText As String, ByVal mFrom As String, ByVal mTo As String) As String
+        Dim mStart As Integer = InStr(mText, mFrom)
+        Dim mEnd As Integer = 0
+        If mStart = 0 Then Return ""
+        mStart = mStart + Len(mFrom)
+        If mTo <> "" Then mEnd = InStr(mStart, mText, mTo)
+        If mEnd = 0 Then mEnd = Len(mText) + 1
+        Return Trim(Mid(mText, mStart, mEnd - mStart))
+    End Function
+
 #End Region
 
     Function GetProceduresFromXML(ByVal mProcedureText As String) As Procedure()

@@ -505,8 +505,8 @@ Module xInternal
 
     Public Sub mNavigateHtml(mURL As String, Optional mWebBrowser As WebBrowser = Nothing)
         Try
-            If Left(mURL, 14) = "elbeviosite:" Then
-                Dim mAkce As String = LCase(Right(mURL, Len(mURL) - 14))
+            If Left(mURL, 12) = "elbeviosite:" Then
+                Dim mAkce As String = LCase(Right(mURL, Len(mURL) - 12))
                 Select Case mAkce
                     Case "opennewrecipe"
                         mNewRecipe()
@@ -593,16 +593,16 @@ Module xInternal
                     Case "openfoldertemplates"
                         Process.Start("explorer.exe", App.PathApplicationData & "\Templates")
                     Case Else
-                        If LCase(Mid(mURL, 15, 8)) = "openwww-" Then
+                        If LCase(Mid(mURL, 13, 8)) = "openwww-" Then
                             FMain.TabControl1.SelectedTab = FMain.TabControl1.TabPages.Item("FTabWww")
-                            FMain.FHtmlWww.Navigate(Right(mURL, Len(mURL) - 22))
-                        ElseIf LCase(Mid(mURL, 15, 16)) = "externalopenwww-" Then
+                            FMain.FHtmlWww.Navigate(Right(mURL, Len(mURL) - 20))
+                        ElseIf LCase(Mid(mURL, 13, 16)) = "externalopenwww-" Then
                             Dim mExternalUri As Uri = Nothing
-                            If Uri.TryCreate(Right(mURL, Len(mURL) - 30), UriKind.Absolute, mExternalUri) AndAlso (mExternalUri.Scheme = Uri.UriSchemeHttp OrElse mExternalUri.Scheme = Uri.UriSchemeHttps) Then
+                            If Uri.TryCreate(Right(mURL, Len(mURL) - 28), UriKind.Absolute, mExternalUri) AndAlso (mExternalUri.Scheme = Uri.UriSchemeHttp OrElse mExternalUri.Scheme = Uri.UriSchemeHttps) Then
                                 Process.Start(mExternalUri.AbsoluteUri)
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 11)) = "openrecipe=" Then
-                            Dim mszr() As String = Split(Right(mURL, Len(mURL) - 25), "&", , CompareMethod.Binary)
+                        ElseIf LCase(Mid(mURL, 13, 11)) = "openrecipe=" Then
+                            Dim mszr() As String = Split(Right(mURL, Len(mURL) - 23), "&", , CompareMethod.Binary)
                             If mszr(0) <> "" Then
                                 If SelectSQL("SELECT Count(*) FROM Recipe Where rID =" & SaveField(mszr(0), 0)) = "1" Then
                                     ShowFullRecipe(mszr(0))
@@ -612,8 +612,8 @@ Module xInternal
                                     End If
                                 End If
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 11)) = "editrecipe=" Then
-                            Dim mID As String = Right(mURL, Len(mURL) - 25)
+                        ElseIf LCase(Mid(mURL, 13, 11)) = "editrecipe=" Then
+                            Dim mID As String = Right(mURL, Len(mURL) - 23)
                             If mID <> "" Then
                                 NacteniReceptuQuick(mID)
                                 ConvertCashRecipe = False
@@ -622,22 +622,22 @@ Module xInternal
                                     .ShowDialog()
                                 End With
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 12)) = "printrecipe=" Then
-                            Dim mID As String = Right(mURL, Len(mURL) - 26)
+                        ElseIf LCase(Mid(mURL, 13, 12)) = "printrecipe=" Then
+                            Dim mID As String = Right(mURL, Len(mURL) - 24)
                             If mID <> "" Then
                                 ReDim SelectedIds(0)
                                 SelectedIds(0) = mID
                                 PrintRecipeMenu("", False)
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 18)) = "addtoshoppinglist=" Then
-                            Dim mID As String = Right(mURL, Len(mURL) - 32)
+                        ElseIf LCase(Mid(mURL, 13, 18)) = "addtoshoppinglist=" Then
+                            Dim mID As String = Right(mURL, Len(mURL) - 30)
                             If mID <> "" Then
                                 ReDim SelectedIds(0)
                                 SelectedIds(0) = mID
                                 mAddRecipesToShoppingList(SelectedIds, True)
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 20)) = "openrecipecondition=" Then
-                            Dim mID As String = Right(mURL, Len(mURL) - 34)
+                        ElseIf LCase(Mid(mURL, 13, 20)) = "openrecipecondition=" Then
+                            Dim mID As String = Right(mURL, Len(mURL) - 32)
                             If mID <> "" Then
                                 mID = ReplacedString(System.Web.HttpUtility.UrlDecode(mID), "´", "'")
                                 App.AppRedyUserAction = False
@@ -649,8 +649,8 @@ Module xInternal
                                 NoAutoChangePreview = False
                                 App.AppRedyUserAction = True
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 18)) = "openmenucondition=" Then
-                            Dim mID As String = Right(mURL, Len(mURL) - 32)
+                        ElseIf LCase(Mid(mURL, 13, 18)) = "openmenucondition=" Then
+                            Dim mID As String = Right(mURL, Len(mURL) - 30)
                             If mID <> "" Then
                                 mID = ReplacedString(System.Web.HttpUtility.UrlDecode(mID), "´", "'")
                                 App.AppRedyUserAction = False
@@ -660,8 +660,8 @@ Module xInternal
                                 NoAutoChangePreview = False
                                 App.AppRedyUserAction = True
                             End If
-                        ElseIf LCase(Mid(mURL, 15, 9)) = "openhelp=" Then
-                            Dim mID As String = Right(mURL, Len(mURL) - 23)
+                        ElseIf LCase(Mid(mURL, 13, 9)) = "openhelp=" Then
+                            Dim mID As String = Right(mURL, Len(mURL) - 21)
                             If mID <> "" Then
                                 FMain.TabControl1.SelectedTab = FMain.TabControl1.TabPages.Item("FTabHelp")
                                 FMain.FHtmlHelp.Navigate(Main.App.Path + "\Html\" + mID + ".htm")

@@ -67,4 +67,75 @@ Module xUpdateDatabase
         Catch
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Extended restore (FBackupLoad): copies the user tables of the backup database at mPath into
+    ''' the open database, which keeps its own structure and the tables not listed (categories,
+    ''' units, languages, Activation). A table with a key column (as in ixteNia's conversion) keeps
+    ''' the rows the backup lacks and has the others replaced; a table without one is emptied first.
+    ''' Tables the backup lacks are skipped. All of it is one transaction, so a failure leaves the
+    ''' database as it was and reaches the caller.
+    ''' </summary>
+    Public Sub BackupRemoveDB(ByVal mPath As String)
+        Dim mTables(,) As String = {{"DownloadedPacks", ""}, {"Settings", "NameN"}, {"SettingsExtended", "RNAME"}, {"UserFields", ""}, {"Www", "rID"}, _
+                                    {"Recipe", ""}, {"Ingredients", ""}, {"Callendar", ""}, {"QuantityRecipe", "Caption"}, {"ShoppingList", ""}, _
+                                    {"ShoppingListRows", ""}, {"Diningmenu", ""}, {"DiningMenuRows", ""}, {"Tags", ""}, {"TagsLink", ""}, _
+                                    {"Nutrition", "rName"}, {"NutritionLink", "INGREDIENTS_CAPTION"}, {"Tips", "rID"}, _
+                                    {"CategoriesLink", ""}, {"CategoriesMenuLink", ""}, {"UserQuery", ""}}
+        Dim mTable As DataTable, mColumns As String, mValues As String
+        Dim iTable As Integer, iField As Integer
+
+        ' The second connection must point at mPath, so one left open elsewhere is closed first.
+        If myConnection2.State = ConnectionState.Open Then myConnection2.Close()
+        Firebird.OpenSQLConnection("", False)
+        Firebird.OpenSQLConnection(mPath, True)
+        Dim mTransaction As FirebirdSql.Data.FirebirdClient.FbTransaction = myConnection.BeginTransaction()
+        Dim mCommand As New FirebirdSql.Data.FirebirdClient.FbCommand("", myConnection, mTransaction)
+        Try
+            FInfo.FProgress.Maximum = UBound(mTables, 1) + 1
+            For iTable = 0 To UBound(mTables, 1)
+                Call InfoRepainted(iTable + 1)
+                If SelectSQL2("SELECT count(*) FROM " & mTables(iTable, 0)) <> "ERROR" Then
+                    mTable = Firebird.SelectToDataTable("SELECT * FROM " & mTables(iTable, 0), mTables(iTable, 0))
+                    mColumns = ""
+                    mValues = ""
+                    For iField = 0 To mTable.Columns.Count - 1
+                        mColumns = mColumns & mTable.Columns(iField).ColumnName & ", "
+                        mValues = mValues & "@p" & iField & ", "
+                    Next
+                    If mTables(iTable, 1) = "" Then
+                        mCommand.CommandText = "DELETE FROM " & mTables(iTable, 0)
+                        mCommand.Parameters.Clear()
+                        mCommand.ExecuteNonQuery()
+                    End If
+                    For Each mRow As DataRow In mTable.Rows
+                        If mTables(iTable, 1) <> "" Then
+                            mCommand.CommandText = "DELETE FROM " & mTables(iTable, 0) & " WHERE " & mTables(iTable, 1) & " = @pKey"
+                            mCommand.Parameters.Clear()
+                            mCommand.Parameters.AddWithValue("@pKey", mRow(mTables(iTable, 1)))
+                            mCommand.ExecuteNonQuery()
+                        End If
+                        mCommand.CommandText = "INSERT INTO " & mTables(iTable, 0) & " (" & RemoveLastSeparator(mColumns, ", ") & ") VALUES (" & RemoveLastSeparator(mValues, ", ") & ")"
+                        mCommand.Parameters.Clear()
+                        For iField = 0 To mTable.Columns.Count - 1
+                            mCommand.Parameters.AddWithValue("@p" & iField, mRow(iField))
+                        Next
+                        mCommand.ExecuteNonQuery()
+                    Next
+                End If
+            Next
+            ' The Settings rows carry the backup's eDataVersion, but the structure stays the current
+            ' one; an older number would make ixteNia convert the database again at the next start.
+            mCommand.CommandText = "UPDATE Settings SET ValueN = @pKey WHERE NameN = 'eDataVersion'"
+            mCommand.Parameters.Clear()
+            mCommand.Parameters.AddWithValue("@pKey", CStr(App.DataVersion))
+            mCommand.ExecuteNonQuery()
+            mTransaction.Commit()
+        Catch
+            mTransaction.Rollback()
+            Throw
+        Finally
+            myConnection2.Close()
+        End Try
+    End Sub
 End Module

@@ -19,8 +19,8 @@ Partial Friend Class MyApplication
             WriteErrorLog(e.Exception.ToString)
             Dim sErrorlog As String
             ' A missing log file leaves an empty log section, and the report is still sent.
-            If IO.File.Exists(App.PathApplicationData & "\errorlog.log") = True Then
-                sErrorlog = My.Computer.FileSystem.ReadAllText(App.PathApplicationData & "\errorlog.log", EncodeWin)
+            If IO.File.Exists(App.PathApplicationData & "\" & App.Ekucharka_ID & "_errorlog.log") = True Then
+                sErrorlog = My.Computer.FileSystem.ReadAllText(App.PathApplicationData & "\" & App.Ekucharka_ID & "_errorlog.log", EncodeWin)
             Else
                 sErrorlog = ""
             End If
@@ -38,10 +38,10 @@ Partial Friend Class MyApplication
             sMessage = sMessage & "elbeVioLanguage: " & App.Language & vbCrLf
             sMessage = sMessage & vbCrLf & vbCrLf & "Chyba:" & vbCrLf & e.Exception.Message.ToString & vbCrLf & vbCrLf & sInnerException & vbCrLf & vbCrLf & e.Exception.StackTrace & vbCrLf & vbCrLf & "---------" & vbCrLf & sErrorlog
 
-            SendDefaultEmailClient("err@recipes-app.example", "Hlášení chyby v programu elbeVio", sMessage, App.PathApplicationData & "\errorlog.log")
+            SendDefaultEmailClient("err@recipes-app.example", "Hlášení chyby v programu elbeVio", sMessage, App.PathApplicationData & "\" & App.Ekucharka_ID & "_errorlog.log")
             ' Removing the log means a later report does not resend these entries.
-            If IO.File.Exists(App.PathApplicationData & "\errorlog.log") = True Then
-                IO.File.Delete(App.PathApplicationData & "\errorlog.log")
+            If IO.File.Exists(App.PathApplicationData & "\" & App.Ekucharka_ID & "_errorlog.log") = True Then
+                IO.File.Delete(App.PathApplicationData & "\" & App.Ekucharka_ID & "_errorlog.log")
             End If
             MsgBox("Program bude ukončen", MsgBoxStyle.Information, "Ukončení programu")
         End If

@@ -1,0 +1,33 @@
+#!/bin/bash
+# Starts elbeVio (default) or ixteNia under Mono, after ./build.sh.
+#   ./run.sh [elbeVio|ixteNia] [DATA_FOLDER]
+# DATA_FOLDER (default ~/elbeVio-data) becomes the registry value DataPath that both programs read;
+# the data-folder templates are copied into it when missing. Without a DISPLAY it runs under Xvfb.
+set -euo pipefail
+ROOT=$(cd "$(dirname "$0")" && pwd)
+PROG=${1:-elbeVio}
+DATA=$(mkdir -p "${2:-$HOME/elbeVio-data}" && cd "${2:-$HOME/elbeVio-data}" && pwd)
+BIN=$ROOT/001_elbeVio/src/bin/${CONF:-Release}/net48
+
+python3 - "$DATA" <<'PY'
+import os, sys, xml.etree.ElementTree as ET
+d = os.path.expanduser('~/.mono/registry/CurrentUser/software/elbevio')
+os.makedirs(d, exist_ok=True)
+f = os.path.join(d, 'values.xml')
+root = ET.parse(f).getroot() if os.path.exists(f) else ET.Element('values')
+v = next((e for e in root if e.get('name') == 'DataPath'), None)
+if v is None:
+    v = ET.SubElement(root, 'value', name='DataPath', type='string')
+v.text = sys.argv[1]
+ET.ElementTree(root).write(f)
+PY
+mkdir -p "$DATA/Templates"
+cp -rn "$BIN/Templates/." "$DATA/Templates/"
+
+export MONO_IOMAP=all
+cd "$BIN"   # Mono finds libfbembed.so only in the current folder
+if [ -n "${DISPLAY:-}" ]; then
+  exec mono "$PROG.exe"
+else
+  exec xvfb-run -a -s "-screen 0 1280x1024x24" mono "$PROG.exe"
+fi
