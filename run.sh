@@ -25,6 +25,9 @@ mkdir -p "$DATA/Templates"
 cp -rn "$BIN/Templates/." "$DATA/Templates/"
 
 export MONO_IOMAP=all
+# The programs start each other as App.Path & "\x.exe": Mono then takes the folder above as the
+# application base, so the assemblies are looked up here too.
+export MONO_PATH="$BIN"
 cd "$BIN"   # Mono finds libfbembed.so only in the current folder
 if [ -n "${DISPLAY:-}" ]; then
   exec mono "$PROG.exe"

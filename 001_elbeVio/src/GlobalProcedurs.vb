@@ -261,11 +261,11 @@ Partial Module GlobalProcedurs
 
     End Sub
     Public Function GetMAC() As String
-        Dim mgtClass As New System.Management.ManagementClass("Win32_Service")
         Dim mgtClass2 As ManagementClass
         Dim Cislo As String = ""
 
         Try
+            Dim mgtClass As New System.Management.ManagementClass("Win32_Service")
 
             Cislo = ""
             mgtClass2 = New System.Management.ManagementClass("Win32_NetworkAdapterConfiguration")

@@ -49,7 +49,7 @@ Public Module Firebird
                     myConnStr.Port = 3050
                 End If
                 myConnStr.Pooling = False
-                myConnStr.Database = DBPath
+                myConnStr.Database = DBPath.Replace("\"c, IO.Path.DirectorySeparatorChar)
                 myConnStr.Charset = CharsetDB
                 myConnStr.ConnectionLifeTime = 30
                 myConnStr.ServerType = ServerType
@@ -87,7 +87,7 @@ Public Module Firebird
                 myConnStr.Port = 3050
             End If
             myConnStr.Pooling = False
-            myConnStr.Database = Database
+            myConnStr.Database = Database.Replace("\"c, IO.Path.DirectorySeparatorChar)
             myConnStr.Charset = "WIN1250"
             myConnStr.ServerType = ServerType
             ' The charset here is always WIN1250, whatever CharsetDB holds.
