@@ -1,0 +1,27 @@
+Imports System.IO
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub DatabaseFromSchemaOpensAndReadsItsVersion()
+        Dim mFile As String = Path.Combine(TestEnv.NewDataFolder(), "data.dnk")
+        File.Copy(Path.Combine(TestEnv.BinDir, "data.int"), mFile)
+        ixteNia.Firebird.CloseSQLConnection()
+        Assert.True(ixteNia.Firebird.OpenSQLConnection(mFile, False))
+        Assert.Equal("431", ixteNia.Firebird.SelectSQL("SELECT ValueN FROM Settings WHERE NameN = 'eDataVersion'"))
+        ixteNia.Firebird.CloseSQLConnection()
+    End Sub
+
+    <Fact>
+    Public Sub StartOpensTheDatabaseAndReadsTheSettings()
+        Dim mData As String = TestEnv.StartProgram()
+        Assert.Equal(mData & "\Data\data.dnk", elbeVio.Main.App.DBPath)
+        Assert.Equal(0, elbeVio.Main.App.AppDBRunUpdate)
+        Assert.Equal(Data.ConnectionState.Open, ixteNia.Firebird.myConnection.State)
+        ' LoadParameters2 gives a new installation its ID, stores it and marks the first run.
+        Assert.NotEqual("", elbeVio.Main.App.Ekucharka_ID)
+        Assert.NotEqual("", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eKucharkaID'"))
+        Assert.True(elbeVio.Main.App.FirstRun)
+    End Sub
+
+End Class
