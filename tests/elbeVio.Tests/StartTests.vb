@@ -24,4 +24,20 @@ Public Class StartTests
         Assert.True(elbeVio.Main.App.FirstRun)
     End Sub
 
+    <Fact>
+    Public Sub EveryFormFindsItsResources()
+        TestEnv.StartProgram()
+        Dim mFailed As New List(Of String)
+        For Each mType As Type In GetType(elbeVio.FMain).Assembly.GetTypes()
+            If Not mType.IsSubclassOf(GetType(Form)) Then Continue For
+            Try
+                Using mForm As Form = CType(Activator.CreateInstance(mType), Form)
+                End Using
+            Catch ex As Exception
+                mFailed.Add(mType.Name & ": " & If(ex.InnerException, ex).Message)
+            End Try
+        Next
+        Assert.Empty(mFailed)
+    End Sub
+
 End Class
