@@ -5,22 +5,27 @@ set -euo pipefail
 cd "$(dirname "$0")"
 CONF=${CONF:-Release}
 dotnet build tests/elbeVio.Tests/elbeVio.Tests.vbproj -c "$CONF" -nologo -v q
-dotnet build stubs/PackServer/PackServer.vbproj -c "$CONF" -nologo -v q
 dotnet build stubs/melreVioTimer/melreVioTimer.vbproj -c "$CONF" -nologo -v q
 # The kitchen timer's stand-in goes where elbeVio starts it (App.Path).
 cp stubs/melreVioTimer/bin/"$CONF"/net48/melreVioTimer.exe 001_elbeVio/src/bin/"$CONF"/net48/
 if [ "${1:-}" = "test" ]; then
   RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-  OUT=tests/elbeVio.Tests/bin/$CONF/net48
+  OUT=$PWD/tests/elbeVio.Tests/bin/$CONF/net48
   export MONO_IOMAP=all
-  set +e
-  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" "$OUT/elbeVio.Tests.dll" -noshadow -parallel none -xml "$OUT/results.xml"
-  RC=$?
-  set -e
-  python3 - "$OUT/results.xml" <<'PY'
-import sys, xml.etree.ElementTree as ET
-a = ET.parse(sys.argv[1]).getroot().find('assembly')
-print('%s passed, %s failed, %s skipped' % (a.get('passed'), int(a.get('failed')) + int(a.get('errors', 0)), a.get('skipped')))
+  # Each test class runs in a process of its own: the program keeps its state in modules and in the
+  # forms' default instances, as one run of the program does.
+  RC=0
+  rm -f "$OUT"/results-*.xml
+  for CLASS in $(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/\1/p' tests/elbeVio.Tests/*.vb); do
+    (cd "$OUT" && timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" elbeVio.Tests.dll -noshadow -parallel none -class "elbeVio.Tests.$CLASS" -xml "results-$CLASS.xml") || RC=1
+  done
+  python3 - "$OUT" <<'PY'
+import glob, sys, xml.etree.ElementTree as ET
+p = f = s = 0
+for name in glob.glob(sys.argv[1] + '/results-*.xml'):
+    for a in ET.parse(name).getroot().iter('assembly'):
+        p += int(a.get('passed')); f += int(a.get('failed')) + int(a.get('errors', 0)); s += int(a.get('skipped'))
+print('%d passed, %d failed, %d skipped' % (p, f, s))
 PY
   exit $RC
 fi

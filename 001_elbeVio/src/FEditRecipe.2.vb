@@ -138,7 +138,7 @@ Partial Public Class FEditRecipe
             If Main.App.OnlineRunning = True Then Main.ShowVideo(WebBrowser_Video, FTVideo.Text)
 
             FTAuthorPictureInfo.Text = GetFieldValueRecipe("RPICTUREAUTHOR", False)
-            FPictureAuthor.Image = Image.FromFile(mValidPicture(Main.App.PicturesPath & "\Author\" & FTAuthorPictureInfo.Text))
+            FPictureAuthor.Image = Image.FromFile(Replace(mValidPicture(Main.App.PicturesPath & "\Author\" & FTAuthorPictureInfo.Text), "\", IO.Path.DirectorySeparatorChar))
             ' The author picture is sized to 200, while the imported recipe picture uses 300.
             FPictureAuthor = eResizeViewPicture(FPictureAuthor, FTAuthorPictureInfo.Text, 200)
 
@@ -166,7 +166,7 @@ Partial Public Class FEditRecipe
             FTName.Text = ""
             FTNote.Text = ""
             FLName.Text = ""
-            FTDate.Text = Now()
+            FTDate.Value = Now()
             FTBodyCount.Value = 0
             FTUnit.Text = Main.App.DefaultUnit
             FTLanguage.Text = Main.App.DefaultLanguage
@@ -195,7 +195,7 @@ Partial Public Class FEditRecipe
             FTag.Text = ""
 
             If Main.App.DefaultAuthorPicture <> "" Then
-                FPictureAuthor.Image = Image.FromFile(mValidPicture(Main.App.PicturesPath & "\Author\" & Main.App.DefaultAuthorPicture))
+                FPictureAuthor.Image = Image.FromFile(Replace(mValidPicture(Main.App.PicturesPath & "\Author\" & Main.App.DefaultAuthorPicture), "\", IO.Path.DirectorySeparatorChar))
             Else
                 FPictureAuthor.Image = Nothing
             End If

@@ -16,7 +16,7 @@ Public Class FGenerateRecipePack
 
         ' The folder is cleared once, before the loop, so every pack in the queue stays in it for
         ' the whole run.
-        ClearDirectory(App.PathApplicationData & "\Sendrecipes")
+        ClearDirectory(App.PathApplicationData & "\SendRecipes")
 
         For i = 0 To FList.Items.Count - 1
             ' Items are "date|note" as built in Button10_Click. The date part becomes the yyyyMMdd
@@ -92,7 +92,7 @@ Public Class FGenerateRecipePack
         ' The export takes recipes by RADMINSTATUS = 2, not by rPack, so the marking above alone
         ' decides what goes into the pack. Success is the string "True"; anything else is error
         ' text for the message below.
-        mSendingErrorDetail = eExportECF(App.PathApplicationData & "\Sendrecipes", mNamePack, mNamePack, mNote, True, "SELECT rID FROM Recipe WHERE RADMINSTATUS = 2;", False, False, mNoPasswordDiacritic, "SELECT rID FROM DININGMENU WHERE rSending = 0;")
+        mSendingErrorDetail = eExportECF_New(App.PathApplicationData & "\SendRecipes", mNamePack, mNamePack, mNote, True, "SELECT rID FROM Recipe WHERE RADMINSTATUS = 2;", False, False, mNoPasswordDiacritic, "SELECT rID FROM DININGMENU WHERE rSending = 0;")
 
         If mSendingErrorDetail = "True" Then
             'odeslání přes FTP
@@ -110,9 +110,9 @@ Public Class FGenerateRecipePack
                 Dim mInfo As System.IO.FileInfo
                 ' FileInfo.Length throws FileNotFoundException if the export did not leave this
                 ' file.
-                mInfo = New System.IO.FileInfo(App.PathApplicationData & "\Sendrecipes\" & mNamePack & ".ecf")
+                mInfo = New System.IO.FileInfo(App.PathApplicationData & "\SendRecipes\" & mNamePack & ".ecf")
 
-                If Not UploadFTP(App.PathApplicationData & "\Sendrecipes\" & mNamePack & ".ecf", "updates/") Then
+                If Not UploadFTP(App.PathApplicationData & "\SendRecipes\" & mNamePack & ".ecf", "updates/") Then
                     MsgBox("Chyba při uloadingu")
                 Else
                     mSendingRecipes = True
@@ -131,7 +131,7 @@ Public Class FGenerateRecipePack
                 End If
 
             Else
-                If Not UploadFTP(App.PathApplicationData & "\Sendrecipes\" & mNamePack & ".ecf", "recipepack/") Then
+                If Not UploadFTP(App.PathApplicationData & "\SendRecipes\" & mNamePack & ".ecf", "recipepack/") Then
                     MsgBox("Chyba při uloadingu")
                 Else
                     mSendingRecipes = True
@@ -145,7 +145,7 @@ Public Class FGenerateRecipePack
 
 
                 Dim mInfo As System.IO.FileInfo
-                mInfo = New System.IO.FileInfo(App.PathApplicationData & "\Sendrecipes\" & mNamePack & ".ecf")
+                mInfo = New System.IO.FileInfo(App.PathApplicationData & "\SendRecipes\" & mNamePack & ".ecf")
 
                 If Not SendHttp("http://www.recipe-portal.example/pack_register.php?" & "ekpsswd=YOUR_PASSWORD" & "&recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition, "OK") Then
                     MsgBox("Chyba odeslání na WWW" & vbNewLine & "http://www.recipe-portal.example/pack_register.php?" & "ekpsswd=YOUR_PASSWORD" & "&recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_public=" & mCInt(Text_IsPublic.Checked) & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_datepublic=" & mNamePack & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition)
@@ -186,7 +186,7 @@ Public Class FGenerateRecipePack
             mWhere = "SELECT rID FROM Recipe WHERE rPack = " & SaveField(mNamePack, 0)
         End If
 
-        mExportError = eExportECF(App.PathApplicationData & "\Sendrecipes", mNamePack, "", "", True, mWhere, False, True, True, "SELECT rID FROM DININGMENU WHERE rSending = 0;")
+        mExportError = eExportECF(App.PathApplicationData & "\SendRecipes", mNamePack, "", "", True, mWhere, False, True, True, "SELECT rID FROM DININGMENU WHERE rSending = 0;")
         If mExportError = "True" Then
 
             If mNamePack = "*" Then
@@ -197,7 +197,7 @@ Public Class FGenerateRecipePack
                 ExecuteSQL("UPDATE Recipe SET rAdminWebSending = 1 WHERE rPack = " & SaveField(mNamePack, 0), False)
             End If
 
-            UploadFTP(App.PathApplicationData & "\Sendrecipes\" & mNamePack & ".xml", "")
+            UploadFTP(App.PathApplicationData & "\SendRecipes\" & mNamePack & ".xml", "")
 
             ' The pack name must be yyyyMMdd. It is rebuilt as dd.MM.yyyy for CDate, so parsing
             ' depends on the current culture reading that order, and "*" makes CDate throw. The

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FImportPackageRecipes
     Inherits System.Windows.Forms.Form
 
@@ -358,7 +359,7 @@ Partial Public Class FImportPackageRecipes
             Label28.Text = "" & mpDuplicityPack
             Label34.Text = "" & mpImportedNutrition
             Label35.Text = "" & mpChangeNutrition
-            Label35.Text = "" & mpImportedTip
+            Label36.Text = "" & mpImportedTip
 
             ' The success icon shows only when both error counters are zero.
             If mpErrorPackRecipe = 0 And mpErrorRecipes = 0 Then

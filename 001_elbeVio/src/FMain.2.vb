@@ -54,8 +54,10 @@ Partial Public Class FMain
                 Else
                     FTInfo.Text = Lng("MAI00143") & " " & mRowIndex & " " & LCase(mConvertWord(FGrid.RowCount - 1, "MAI00146", "MAI00145", "MAI00144")) & " (" & LCase(Lng("MAI00112")) & ": " & mSelectCount & ")"
                 End If
-                ' Commits the cell being edited.
+                ' Commits the cell being edited; the flag keeps the commit from coming back here.
+                NoShowSelectInformation = True
                 FGrid.EndEdit()
+                NoShowSelectInformation = False
             End If
         Catch ex As Exception
             WriteErrorLog(ex.Message & vbNewLine & vbNewLine & ex.StackTrace)

@@ -105,8 +105,10 @@ Partial Public Class FMain
         ' (the ID) is empty is skipped.
         If mIndexCellGrid(FGrid) Then
             If FGrid.Item(0, mGridRowIndex).Value <> "" Then
-                ' The check mark mirrors RFavourite for the current row. Clicking writes the
-                ' opposite value and then flips the mark to match it.
+                ' The check mark mirrors RFavourite for the current row (read here too, as Mono
+                ' raises no CellContextMenuStripNeeded). Clicking writes the opposite value and
+                ' then flips the mark to match it.
+                Me.ToolStripMenuItem6.Checked = (SelectSQL("SELECT RFAVOURITE FROM RECIPE WHERE rID = " & SaveField(FGrid.Item(0, mGridRowIndex).Value, FieldText)) = "1")
                 If Me.ToolStripMenuItem6.Checked Then
                     ExecuteSQL("UPDATE RECIPE SET RFavourite = 0 WHERE rID = " & SaveField(FGrid.Item(0, mGridRowIndex).Value, FieldText))
                     Me.ToolStripMenuItem6.Checked = False

@@ -361,7 +361,10 @@ Partial Public Class FMain
         Next
         FTInfo.Text = ShowCountRecords(True)
         If mSelectCount > 0 Then FTInfo.Text &= " (" & LCase(Lng("MAI00112")) & ": " & mSelectCount & ")"
+        ' The flag keeps the commit of the edited cell from coming back here.
+        NoShowSelectInformation = True
         FGrid2.EndEdit()
+        NoShowSelectInformation = False
     End Sub
 
     Private Sub FGrid2_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles FGrid2.ColumnWidthChanged

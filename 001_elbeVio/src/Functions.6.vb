@@ -14,12 +14,12 @@ Partial Module Functions
 #Region "Friend Function"
 
     ''' <summary>
-    ''' Returns the part after the last backslash (Chr(92)), the file name of a Windows path. A path
-    ''' with no backslash comes back whole.
+    ''' Returns the part after the last backslash (Chr(92)) or slash, the file name of a path. A path
+    ''' with neither comes back whole.
     ''' </summary>
     Function mFileSuck(ByVal mPathFile As String) As String
         If mPathFile = "" Then Return mPathFile
-        Dim xReturn() As String = Split(mPathFile, Chr(92))
+        Dim xReturn() As String = Split(Replace(mPathFile, "/", "\"), Chr(92))
         Return xReturn(UBound(xReturn))
     End Function
 

@@ -480,25 +480,25 @@ Partial Module Functions
         Dim mArray() As String
         Dim mPicturesStr() As String = {"", ""}
         mPictureStr = SelectSQL("SELECT rPicture FROM Recipe WHERE rID='" & Replace(mRecipe_ID, "'", "''") & "'")
-        If mPictureStr <> "" Then mPicturesStr(0) = App.PicturesPath & "\Main\" & mPictureStr
+        If mPictureStr <> "" Then mPicturesStr(0) = mPictureStr
         mPictureAuthorstr = SelectSQL("SELECT rPictureAuthor FROM Recipe WHERE rID='" & Replace(mRecipe_ID, "'", "''") & "'")
         If mPictureAuthorstr <> "" Then
             ReDim Preserve mPicturesStr(1)
-            mPicturesStr(1) = App.PicturesPath & "\Author\" & mPictureAuthorstr
+            mPicturesStr(1) = mPictureAuthorstr
         End If
         mText = ExecuteSQL("DELETE FROM Recipe WHERE rID='" & Replace(mRecipe_ID, "'", "''") & "'", False)
         If mText = "OK" Then
             If mPicturesStr(0) <> "" Then
                 If SelectSQL("SELECT count(rID) FROM Recipe WHERE rPicture='" & Replace(mPicturesStr(0), "'", "''") & "'") = "0" Then
-                    If File.Exists(App.PicturesPath & "\Main" & mPicturesStr(0)) Then
-                        mRemoveFile(App.PicturesPath & "\Main" & mPicturesStr(0))
+                    If File.Exists(App.PicturesPath & "\Main\" & mPicturesStr(0)) Then
+                        mRemoveFile(App.PicturesPath & "\Main\" & mPicturesStr(0))
                     End If
                 End If
             End If
             If mPicturesStr(1) <> "" Then
-                If SelectSQL("SELECT count(rID) FROM Recipe WHERE rPicture='" & Replace(mPicturesStr(1), "'", "''") & "'") = "0" Then
-                    If File.Exists(App.PicturesPath & "\Author" & mPicturesStr(1)) Then
-                        mRemoveFile(App.PicturesPath & "\Author" & mPicturesStr(1))
+                If SelectSQL("SELECT count(rID) FROM Recipe WHERE rPictureAuthor='" & Replace(mPicturesStr(1), "'", "''") & "'") = "0" Then
+                    If File.Exists(App.PicturesPath & "\Author\" & mPicturesStr(1)) Then
+                        mRemoveFile(App.PicturesPath & "\Author\" & mPicturesStr(1))
                     End If
                 End If
             End If
@@ -507,8 +507,8 @@ Partial Module Functions
             For IndexI = 0 To UBound(mArray)
                 If mArray(IndexI) <> "" Then
                     If SelectSQL("SELECT count(rID) FROM Ingredients WHERE rPicture='" & Replace(mArray(IndexI), "'", "''") & "'") = "0" Then
-                        If File.Exists(App.PicturesPath & "\Ingredient" & mArray(IndexI)) Then
-                            mRemoveFile(App.PicturesPath & "\Ingredient" & mArray(IndexI))
+                        If File.Exists(App.PicturesPath & "\Ingredient\" & mArray(IndexI)) Then
+                            mRemoveFile(App.PicturesPath & "\Ingredient\" & mArray(IndexI))
                         End If
                     End If
                 End If
@@ -542,7 +542,7 @@ Partial Module Functions
     Function mDownload(ByVal mAddress As String, ByVal mFile As String, Optional ByVal mDir As String = "", Optional ByVal mShowUI As Boolean = True, Optional ByVal mSaveFile As String = "") As String
         mDownload = ""
         If mSaveFile = "" Then mSaveFile = mFile
-        If InStr(mDir, ":\") = 0 Then mDir = Main.App.Path & mDir
+        If InStr(mDir, ":\") = 0 And Left(mDir, 1) <> "/" Then mDir = Main.App.Path & mDir
         Try
             My.Computer.Network.DownloadFile(mAddress & "/" & mFile, mDir & "\" & mSaveFile, "", "", mShowUI, 10000, True)
             If File.Exists(mDir & "\" & mSaveFile) Then

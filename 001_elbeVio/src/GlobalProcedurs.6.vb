@@ -154,12 +154,12 @@ Partial Module GlobalProcedurs
 
                     For mRecords As Integer = 0 To CashRecipeIngredientsDataTable.Rows.Count - 1
                         If GetFieldValueIngredientRecipe("RISTITLE", mRecords, False) = 0 Then
-                            ' Both branches fill the same nine columns: recipe ID, ingredient ID,
+                            ' Both branches fill the same nine columns: ingredient ID, recipe ID,
                             ' checked flag, quantity, unit, caption, body count, recipe unit,
                             ' recipe name.
                             .Rows.Add()
-                            .Item(0, rPosR).Value = GetFieldValueIngredientRecipe("RRECIPE_ID", mRecords, False)
-                            .Item(1, rPosR).Value = GetFieldValueIngredientRecipe("RID", mRecords, False)  ' Id Ingredience
+                            .Item(1, rPosR).Value = GetFieldValueIngredientRecipe("RRECIPE_ID", mRecords, False)
+                            .Item(0, rPosR).Value = GetFieldValueIngredientRecipe("RID", mRecords, False)  ' Id Ingredience
                             .Item(2, rPosR).Value = True
                             ' Quantities "0,00" and "0" are shown as an empty cell.
                             If GetFieldValueIngredientRecipe("RQUANTITY", mRecords, False) <> "0,00" And GetFieldValueIngredientRecipe("RQUANTITY", mRecords, False) <> "0" Then
@@ -194,8 +194,8 @@ Partial Module GlobalProcedurs
                             If SelectIngredient(0, mRecords) <> "" Then
 
                                 .Rows.Add()
-                                .Item(0, rPosR).Value = mIDs(mRecipes)
-                                .Item(1, rPosR).Value = SelectIngredient(0, mRecords)  ' Id Ingredience
+                                .Item(1, rPosR).Value = mIDs(mRecipes)
+                                .Item(0, rPosR).Value = SelectIngredient(0, mRecords)  ' Id Ingredience
                                 .Item(2, rPosR).Value = True
 
                                 If SelectIngredient(1, mRecords) <> "0,00" And SelectIngredient(1, mRecords) <> "0" Then

@@ -99,7 +99,7 @@ Partial Module GlobalProcedurs
             mBackbroundValue1 += 1
             If mNamePackages(mPackage) <> "" Then
                 mBackbroundLabel2Text = Lng("IMR00152") & " " & RemoveLastSeparator(LCase(mNamePackages(mPackage)), ".ecf") & " [" & CType(mPackage + 1, String) & " z " & CType(UBound(mNamePackages) + 1, String) & "]"
-                mDownload("http://www.recipe-service.example/recipepack", mNamePackages(mPackage), App.PathApplicationData & "\NewRecipes")
+                mDownload("http://www.recipe-service.example/recipepack", mNamePackages(mPackage), App.PathApplicationData & "\NewRecipes", False)
             End If
         Next
 

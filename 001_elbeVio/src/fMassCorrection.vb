@@ -53,11 +53,9 @@ Partial Public Class FMassCorrection
             GlobalProcedurs.NacteniJazyku(FTLanguage, False, True)
 
             'Pridani harmonogramu pro DateFrom a DateTo
-            Me.FTDate.Value = CDate("1.1.1900")
-            ' Formatting and re-parsing drops the time of day, so the upper bound is today at
-            ' midnight. Both CDate calls parse with the current culture, which must accept the
-            ' day.month.year form.
-            Me.FTDateTo.Value = CDate(Format(Now(), "dd.MM.yyyy"))
+            Me.FTDate.Value = New Date(1900, 1, 1)
+            ' The upper bound is today at midnight.
+            Me.FTDateTo.Value = Today
             'Info In usersfields 
             ToolTip.SetToolTip(FCOldValues, Functions.Lng("MAC00019"))
         End If

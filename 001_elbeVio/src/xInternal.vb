@@ -85,7 +85,6 @@ Module xInternal
                     'uprava razeni pro rrating a rdifficulty
                     If InStr(LCase(mOrder), "a.rtime") > 0 Or InStr(LCase(mOrder), "a.rname") > 0 Or InStr(LCase(mOrder), "a.rrating") > 0 Or InStr(LCase(mOrder), "a.rdifficulty") > 0 Or InStr(LCase(mOrder), "a.rauthor") > 0 Or InStr(LCase(mOrder), "a.rismediainclude") > 0 Then
                         mOrder = ""
-                        App.DefaultRazeni = ""
                     End If
                     If Trim(mOrder) <> "" Then mCommandText = mCommandText & " ORDER BY " & mOrder
                 End If
@@ -103,6 +102,7 @@ Module xInternal
                 dsBooks.Tables.Add(tblBooks)
 
                 ' Fill table
+                FMain.FGrid.CurrentCell = Nothing
                 FMain.FGrid.Columns.Clear()
                 adapter.Fill(tblBooks)
                 FMain.FGrid.DataSource = tblBooks
@@ -245,7 +245,6 @@ Module xInternal
                     'uprava razeni pro rrating a rdifficulty
                     If InStr(LCase(mOrder), "a.rtime") > 0 Or InStr(LCase(mOrder), "a.rname") > 0 Or InStr(LCase(mOrder), "a.rrating") > 0 Or InStr(LCase(mOrder), "a.rdifficulty") > 0 Then
                         mOrder = ""
-                        App.DefaultRazeni = ""
                     End If
 
                     If Trim(mOrder) <> "" Then mCommandText = mCommandText & " ORDER BY " & mOrder

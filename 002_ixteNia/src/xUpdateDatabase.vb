@@ -152,7 +152,7 @@ Module xUpdateDatabase
                 ReDim mTableConvert(1, 18)               'Pole 0 - tabulka, 1 - primární klíč
                 mTableConvert(0, 0) = "DownloadedPacks" : mTableConvert(1, 0) = ""
                 mTableConvert(0, 1) = "Settings" : mTableConvert(1, 1) = "NameN"
-                mTableConvert(0, 2) = "SettingsExtended" : mTableConvert(1, 2) = "NameN"
+                mTableConvert(0, 2) = "SettingsExtended" : mTableConvert(1, 2) = "RNAME"
                 mTableConvert(0, 3) = "UserFields" : mTableConvert(1, 3) = "" 'pole 0,1 povinné, pole 1,1 může být prázdné -> potřebuji unikátní kód pro SQL SELECT a DELETE...
                 mTableConvert(0, 4) = "Www" : mTableConvert(1, 4) = "rID"
                 mTableConvert(0, 5) = "Recipe" : mTableConvert(1, 5) = ""
@@ -347,8 +347,6 @@ Module xUpdateDatabase
     Public Function mUpdateVersionDatabaseAccess(ByVal mPathDatabase As String) As Integer
         mUpdateVersionDatabaseAccess = 0
 
-        ' ConnString2 is also used by UpdateDB for its OleDb connection, so it holds this path
-        ' afterwards.
         ConnString2 = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mPathDatabase & "; Jet OLEDB:Database Password=<DB_PASSWORD>;"
 
         Dim mData As String = SelectSQL_Access("SELECT ValueN FROM Nastaveni WHERE NameN='DatoveCislo'", ConnString2)
@@ -373,7 +371,6 @@ Module xUpdateDatabase
         Dim mQuery As String, myDataTable As DataTable
         Dim mOleDbDataAdapter1 As OleDb.OleDbDataAdapter, mDeleted As String = ""
         mOleDbDataAdapter1 = New OleDb.OleDbDataAdapter
-        Dim OleDBConnection1 As New OleDb.OleDbConnection(ConnString2)
 
         Try
             ' A failed delete is ignored, so the conversion still runs.

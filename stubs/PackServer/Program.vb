@@ -4,7 +4,8 @@
 ' (http_proxy=http://127.0.0.1:8765), so only the path of each request counts, not the host.
 '   PackServer.exe [port] [--packs DIR]   (port 8765 and the current folder by default)
 ' DIR holds the packs (<name>.ecf), one optional line per pack in <name>.txt
-' ("description|recipes|nutrition|tips") and server.ini ("price=CZK|EUR", "version=x.y.z|url").
+' ("description|recipes|nutrition|tips") and server.ini ("price=CZK|EUR", "version=x.y.z|url", and
+' "date=dd.MM.yyyy" for a server date other than today).
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -153,7 +154,7 @@ Module Program
             Case "/version.php"
                 Reply(mStream, "200 OK", "text/plain", ReadSetting("version"))
             Case "/ek_801531assf1time.php"
-                Reply(mStream, "200 OK", "text/plain", Format(Now, "dd.MM.yyyy"))
+                Reply(mStream, "200 OK", "text/plain", If(ReadSetting("date") <> "", ReadSetting("date"), Format(Now, "dd.MM.yyyy")))
             Case "/ek_803532wsqf13.php", "/ecb_apl_analytics.php", "/ecb_821572fwxf23ftp.php", "/ecb_821572fwxf23check.php",
                  "/ecb_apl_uploadxmlrecipe.php", "/pack_register.php", "/load_xml.php", "/getusr.php"
                 ' No activation codes, no upload account, nothing registered: an empty answer.

@@ -1,0 +1,343 @@
+Imports System.IO
+
+''' <summary>
+''' Shopping lists, calendar, print export, settings, database maintenance, backup and restore,
+''' statistics and BMI: each through the handler or function the program itself calls.
+''' </summary>
+Public Class ToolsTests
+
+    ''' <summary>A recipe with two ingredients and one title row (which is no ingredient).</summary>
+    Private Sub AddRecipe(mID As String, mName As String)
+        Exec("INSERT INTO Recipe (rID, rName, rBodyCount, rUnit, rIsErrorRecipe) VALUES ('" & mID & "', '" & mName & "', 4, 'porce', 0)")
+        Exec("INSERT INTO Ingredients (rID, rRecipe_ID, rList, rCaption, rQuantity, rUnit, rIsTitle) VALUES ('" & mID & "-T', '" & mID & "', 1, 'Těsto', 0, '', 1)")
+        Exec("INSERT INTO Ingredients (rID, rRecipe_ID, rList, rCaption, rQuantity, rUnit, rIsTitle) VALUES ('" & mID & "-1', '" & mID & "', 2, 'mouka', 250, 'g', 0)")
+        Exec("INSERT INTO Ingredients (rID, rRecipe_ID, rList, rCaption, rQuantity, rUnit, rIsTitle) VALUES ('" & mID & "-2', '" & mID & "', 3, 'mléko', 0.5, 'l', 0)")
+    End Sub
+
+    Private Sub Exec(mSql As String)
+        Assert.Equal("OK", elbeVio.AuxiliaryFunction.ExecuteSQL(mSql, False))
+    End Sub
+
+    ''' <summary>Answers the next InputBox (a plain Form under Mono) with mText.</summary>
+    Private Sub AnswerInputBox(mText As String)
+        TestEnv.DialogActions("Form") = Sub(f)
+                                            f.Controls.OfType(Of TextBox).First().Text = mText
+                                            f.DialogResult = DialogResult.OK
+                                        End Sub
+    End Sub
+
+    <Fact>
+    Public Sub RecipeIngredientsGoToANewShoppingList()
+        TestEnv.StartProgram()
+        AddRecipe("R1", "Palačinky")
+        TestEnv.DialogActions("FAddShoppingList") = Sub(f)
+                                                        Dim mForm = CType(f, elbeVio.FAddShoppingList)
+                                                        mForm.Text_name.Text = "Víkend"
+                                                        mForm.Button_insert.PerformClick()
+                                                    End Sub
+        elbeVio.GlobalProcedurs.mAddRecipesToShoppingList({"R1"})
+
+        Dim mList As String = TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Víkend'")
+        Assert.NotEqual("", mList)
+        Dim mRows(,) As String = ixteNia.Firebird.SelectSQLArrayExpanded("SELECT rOrder, rQuantity, rUnit, rCaption, rRecipe_ID, rIngredient_ID FROM ShoppingListRows WHERE rParent_ID = " & mList & " ORDER BY rOrder")
+        ' The title row is left out; the rows keep the recipe order and point at the recipe and
+        ' the ingredient.
+        Assert.Equal(1, UBound(mRows, 2))
+        Assert.Equal({"1", "mouka", "g", "R1", "R1-1"}, {mRows(0, 0), mRows(3, 0), mRows(2, 0), mRows(4, 0), mRows(5, 0)})
+        Assert.Equal(250, CDbl(mRows(1, 0)))
+        Assert.Equal({"2", "mléko", "R1", "R1-2"}, {mRows(0, 1), mRows(3, 1), mRows(4, 1), mRows(5, 1)})
+
+        ' The same recipe again: the duplicate warning answered No adds nothing.
+        TestEnv.Answers.Enqueue(DialogResult.No)
+        TestEnv.DialogActions("FAddShoppingList") = Sub(f)
+                                                        Dim mForm = CType(f, elbeVio.FAddShoppingList)
+                                                        mForm.Text_name.Text = "Víkend"
+                                                        mForm.BeginInvoke(Sub()
+                                                                              mForm.Button_insert.PerformClick()
+                                                                              mForm.Close()
+                                                                          End Sub)
+                                                    End Sub
+        elbeVio.GlobalProcedurs.mAddRecipesToShoppingList({"R1"})
+        Assert.Single(TestEnv.Messages)
+        Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM ShoppingListRows"))
+    End Sub
+
+    <Fact>
+    Public Sub ShoppingListsAreCreatedRenamedAndDeleted()
+        TestEnv.StartProgram()
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        mForm.Show()
+        Try
+            ' The first opening makes the default list.
+            Assert.Equal("1", TestEnv.Sql("SELECT count(*) FROM ShoppingList"))
+
+            AnswerInputBox("Týden")
+            mForm.menu_new.PerformClick()
+            Assert.Equal("Týden", mForm.Text_name.Text)
+            Assert.NotEqual("", TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Týden'"))
+
+            AnswerInputBox("Sobota")
+            mForm.menu_rename.PerformClick()
+            Assert.Equal("", TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Týden'"))
+            Dim mID As String = TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Sobota'")
+            Assert.NotEqual("", mID)
+
+            ' Renaming to a name in use is refused.
+            Dim mDefault As String = TestEnv.Sql("SELECT rName FROM ShoppingList WHERE rID = 0")
+            AnswerInputBox(mDefault)
+            mForm.menu_rename.PerformClick()
+            Assert.Single(TestEnv.Messages)
+            Assert.Equal(mID, TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Sobota'"))
+
+            Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (1, " & mID & ", 1, 'chléb')")
+            mForm.Text_name.Text = "Sobota"
+            mForm.menu_delete.PerformClick()
+            Assert.Equal("", TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Sobota'"))
+            Assert.Equal("0", TestEnv.Sql("SELECT count(*) FROM ShoppingListRows"))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShoppingListItemsAreAddedMovedMergedAndDeleted()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (1, 'Nákup')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rQuantity, rUnit, rCaption) VALUES (1, 1, 1, 200, 'g', 'mouka')")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        mForm.Show()
+        Try
+            Dim mGrid As DataGridView = mForm.FGridIngredients
+            ' A new row filled through FEditIngredient is stored when its cell is validated (Mono's
+            ' grid validates in CommitEdit).
+            For Each mItem As String() In {New String() {"1", "l", "mléko"}, New String() {"300", "G", "Mouka"}}
+                mForm.ToolBar_New.PerformClick()
+                mGrid.CurrentCell = mGrid.Item(3, mGrid.RowCount - 1)
+                TestEnv.DialogActions("FEditIngredient") = Sub(f)
+                                                               Dim mEdit = CType(f, elbeVio.FEditIngredient)
+                                                               mEdit.Text_Quantity.Text = mItem(0)
+                                                               mEdit.Text_Unit.Text = mItem(1)
+                                                               mEdit.Text_Caption.Text = mItem(2)
+                                                               mEdit.OK_Button.PerformClick()
+                                                           End Sub
+                mForm.ToolBar_Edit.PerformClick()
+                mGrid.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            Next
+            Assert.Equal("mouka,mléko,Mouka", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+
+            ' Down moves the first row below the second, in the database too.
+            mGrid.CurrentCell = mGrid.Item(3, 0)
+            mForm.ToolBar_Down.PerformClick()
+            Assert.Equal("mléko,mouka,Mouka", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+
+            ' Merge adds up the same unit and caption, ignoring case.
+            mForm.Button_Merge.PerformClick()
+            Assert.Equal("mléko,mouka", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+            Assert.Equal(500, CDbl(TestEnv.Sql("SELECT rQuantity FROM ShoppingListRows WHERE rCaption = 'mouka'")))
+
+            mGrid.CurrentCell = mGrid.Item(3, 0)
+            mForm.ToolBar_Delete.PerformClick()
+            Assert.Equal("mouka", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+            Assert.Equal(1, mGrid.RowCount)
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecipeIsPlannedShownMovedAndRemovedInTheCalendar()
+        TestEnv.StartProgram()
+        AddRecipe("R1", "Guláš")
+        AddRecipe("R2", "Knedlíky")
+        Dim mDay As Date = New Date(2030, 5, 14)
+        For Each mID As String In {"R1", "R2", "R1"}
+            elbeVio.Main.SelectedIds = {mID}
+            TestEnv.DialogActions("FAddCallendar") = Sub(f)
+                                                         Dim mAdd = CType(f, elbeVio.FAddCallendar)
+                                                         mAdd.Date_Datum.Value = mDay
+                                                         mAdd.RadioButton_Obed.Checked = True
+                                                         mAdd.OK_Button.PerformClick()
+                                                     End Sub
+            elbeVio.My.MyProject.Forms.FAddCallendar.ShowDialog()
+        Next
+        ' The third one is the same recipe on the same meal: refused with a warning.
+        Assert.Single(TestEnv.Messages)
+        Assert.Equal("R1,R2", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rParentID FROM Callendar WHERE rDish = 1 AND rDate = " & elbeVio.Functions.eDateToInteger(mDay) & " ORDER BY rOrder")))
+
+        Dim mForm As elbeVio.FCallendar = elbeVio.My.MyProject.Forms.FCallendar
+        mForm.Show()
+        Try
+            mForm.MonthCalendar1.SetDate(mDay)
+            Assert.Equal({"Guláš", "Knedlíky"}, mForm.List_Obed.Items.Cast(Of String).ToArray())
+            Assert.Empty(mForm.List_snidane.Items)
+
+            mForm.List_Obed.SelectedIndex = 1
+            mForm.ToolStripButton6.PerformClick()
+            Assert.Equal({"Knedlíky", "Guláš"}, mForm.List_Obed.Items.Cast(Of String).ToArray())
+            Assert.Equal("R2,R1", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rParentID FROM Callendar ORDER BY rOrder")))
+
+            mForm.List_Obed.SelectedIndex = 0
+            mForm.ToolStripButton10.PerformClick()
+            Assert.Equal({"Guláš"}, mForm.List_Obed.Items.Cast(Of String).ToArray())
+            Assert.Equal("R1", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rParentID FROM Callendar")))
+
+            ' The week view deletes the whole meal of a day (14 May 2030 is a Tuesday).
+            mForm.TabControl1.SelectedIndex = 1
+            Assert.Single(mForm.List_Ut.Items)
+            mForm.List_Ut.SelectedIndex = 0
+            mForm.Button4.PerformClick()
+            Assert.Equal("0", TestEnv.Sql("SELECT count(*) FROM Callendar"))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintSavesTheRecipeToAFileThroughTheExportTemplate()
+        Dim mData As String = TestEnv.StartProgram()
+        AddRecipe("R1", "Bramboraky")
+        Dim mFile As String = Path.Combine(mData, "export.txt")
+        TestEnv.DialogActions("FPrint") = Sub(f) f.BeginInvoke(Sub()
+                                                                   CType(f, elbeVio.FPrint).Button3.PerformClick()
+                                                                   f.Close()
+                                                               End Sub)
+        TestEnv.DialogActions("DialogForm") = Sub(f)
+                                                  Dim mDialog As SaveFileDialog = elbeVio.My.MyProject.Forms.FPrint.SaveFileDialog
+                                                  Dim mFilters As String() = mDialog.Filter.Split("|"c)
+                                                  mDialog.FilterIndex = Array.IndexOf(mFilters, "*.txt") \ 2 + 1
+                                                  mDialog.FileName = mFile
+                                                  f.DialogResult = DialogResult.OK
+                                              End Sub
+        elbeVio.GlobalProcedurs.PrintRecipeMenu("R1")
+
+        Assert.True(File.Exists(mFile))
+        Dim mText As String = File.ReadAllText(mFile, Text.Encoding.GetEncoding("windows-1250"))
+        Assert.Contains("Bramboraky", mText)
+        Assert.Contains("mouka", mText)
+        Assert.DoesNotContain("<EK_", mText)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsOkStoresTheSettingsAndAUserFieldIsAdded()
+        TestEnv.StartProgram()
+        Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
+        mForm.Show()
+        Try
+            ' A user field of the first pack, through FEditField.
+            TestEnv.DialogActions("FEditField") = Sub(f)
+                                                      Dim mEdit = CType(f, elbeVio.FEditField)
+                                                      mEdit.Text_Name.Text = "Sezóna"
+                                                      mEdit.OK_Button.PerformClick()
+                                                  End Sub
+            mForm.Button1.PerformClick()
+            Assert.Equal("1", TestEnv.Sql("SELECT rUserDefItem FROM UserFields WHERE rName = 'Sezóna'"))
+            Assert.Equal("Sezóna", mForm.TreeView_UserFields.Nodes(0).Text)
+
+            mForm.Text_NewRecipe.Value = 14
+            mForm.Text_RemindCallendar.Value = 3
+            mForm.Check_ShowStartPage.Checked = False
+            mForm.OK_Button.PerformClick()
+        Finally
+            mForm.Close()
+        End Try
+        Assert.Equal("14", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eNewRecipeDays'"))
+        Assert.Equal("3", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eRemindCallendar'"))
+        Assert.Equal("0", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eShowStartPage'"))
+        Assert.Equal(14, elbeVio.Main.App.NovyReceptMaxDni)
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceDeletesEmptyMenusEmptyListsAndOldCalendarEntries()
+        TestEnv.StartProgram()
+        Dim mToday As Integer = elbeVio.Functions.eDateToInteger(Now)
+        Exec("INSERT INTO DiningMenu (rID, rName) VALUES ('M1', 'prázdné')")
+        Exec("INSERT INTO DiningMenu (rID, rName) VALUES ('M2', 'plné')")
+        Exec("INSERT INTO DiningMenuRows (rID, rParent_ID, rList, rRecipe_ID) VALUES ('X1', 'M2', 1, 'R1')")
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (1, 'prázdný')")
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (2, 'plný')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (1, 2, 1, 'chléb')")
+        Exec("INSERT INTO Callendar (rID, rParentID, rDish, rOrder, rDate) VALUES (1, 'R1', 0, 1, " & (mToday - 10) & ")")
+        Exec("INSERT INTO Callendar (rID, rParentID, rDish, rOrder, rDate) VALUES (2, 'R1', 0, 1, " & mToday & ")")
+
+        Using mForm As New elbeVio.FOptimalizeDB
+            mForm.Show()
+            mForm.CheckBox1.Checked = True
+            mForm.CheckBox6.Checked = True
+            mForm.CheckBox7.Checked = True
+            mForm.FBOK.PerformClick()
+        End Using
+        Assert.Equal("M2", TestEnv.Sql("SELECT list(rID) FROM DiningMenu"))
+        Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM ShoppingList"))
+        Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM Callendar"))
+    End Sub
+
+    <Fact>
+    Public Sub BackupToEcbAndExtendedRestoreBringTheDataBack()
+        Dim mData As String = TestEnv.StartProgram()
+        AddRecipe("R1", "Svíčková")
+        Dim mBackup As String = mData & "\Data\Backup\test.ecb"
+        TestEnv.DialogActions("DialogForm") = Sub(f)
+                                                  elbeVio.My.MyProject.Forms.FSettings.SaveFileDialog.FileName = mBackup
+                                                  f.DialogResult = DialogResult.OK
+                                              End Sub
+        ' The backup link is not wired to any control: called as its handler.
+        GetType(elbeVio.FSettings).GetMethod("LinkLabel2_LinkClicked_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(elbeVio.My.MyProject.Forms.FSettings, {Nothing, Nothing})
+        elbeVio.My.MyProject.Forms.FSettings.Close()
+        Assert.True(File.Exists(TestEnv.Native(mBackup)))
+        Assert.Equal("EC", File.ReadAllText(TestEnv.Native(mBackup)).Substring(0, 2))
+
+        Exec("DELETE FROM Ingredients")
+        Exec("UPDATE Recipe SET rName = 'jiný'")
+        Exec("INSERT INTO Recipe (rID, rName) VALUES ('R2', 'nový')")
+
+        ' FBackupLoad's extended restore: unpack, then BackupRemoveDB (the restart after it is left out).
+        Assert.NotEqual("", elbeVio.Functions.eUnZipFile(mBackup, "\Temp\~3", True))
+        elbeVio.xUpdateDatabase.BackupRemoveDB(elbeVio.Main.App.PathApplicationData & "\Temp\~3\data.dnk")
+        Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
+        Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM Ingredients WHERE rIsTitle = 0"))
+
+        ' A damaged archive is reported and leaves the database as it is.
+        File.WriteAllText(TestEnv.Native(mData & "\broken.ecb"), "EC not a zip")
+        Using mForm As New elbeVio.FBackupLoad
+            mForm.Show()
+            mForm.TextBox1.Text = mData & "\broken.ecb"
+            mForm.FBOK.PerformClick()
+        End Using
+        Assert.Equal(2, TestEnv.Messages.Count)
+        Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsPageIsWrittenWithTheCounts()
+        TestEnv.StartProgram()
+        AddRecipe("R1", "A")
+        AddRecipe("R2", "B")
+        AddRecipe("R3", "C")
+        Exec("UPDATE Recipe SET rIsErrorRecipe = 1 WHERE rID = 'R3'")
+        Dim mMain As elbeVio.FMain = elbeVio.My.MyProject.Forms.FMain
+        mMain.StatistikaToolStripMenuItem.PerformClick()
+        Dim mText As String = File.ReadAllText(Path.Combine(TestEnv.BinDir, "Html", "statistic.htm"), Text.Encoding.GetEncoding("windows-1250"))
+        Assert.DoesNotMatch("%[sv]\d+%", mText)
+        Assert.Contains(elbeVio.Functions.Lng("STA00010"), mText)
+        ' Two recipes count, the faulty one does not.
+        Assert.Contains("<p>2 " & LCase(elbeVio.Functions.Lng("MAI00144")) & "</p>", mText)
+    End Sub
+
+    <Fact>
+    Public Sub BmiShowsTheIndexAndTheNormalWeight()
+        TestEnv.StartProgram()
+        Using mForm As New elbeVio.FBMI
+            mForm.Show()
+            mForm.Text_PohlaviM.Checked = True
+            mForm.Text_Vyska.Value = 180
+            mForm.Text_Hmotnost.Value = 70
+            Assert.Equal(CStr(21.6), mForm.Label_BMIIndex.Text)
+            Assert.Equal(elbeVio.Functions.Lng("BMI00013"), mForm.Label_Riziko.Text)
+            Assert.Equal(CStr(64.8) & " - " & CStr(80.7) & " kg", mForm.Label_Vaha.Text)
+            ' A zero weight shows no result.
+            mForm.Text_Hmotnost.Value = 0
+            Assert.Equal("....", mForm.Label_BMIIndex.Text)
+        End Using
+    End Sub
+
+End Class
