@@ -58,7 +58,7 @@ Public Class FCallendar
         If mDateTime(0) <> "1.1.0001 0:00:00" Then
             MonthCalendar1.BoldedDates = mDateTime
         Else
-            MonthCalendar1.BoldedDates = Nothing
+            MonthCalendar1.BoldedDates = New Date() {}
         End If
     End Sub
 
@@ -380,15 +380,18 @@ Public Class FCallendar
             xInteger = mListBox.SelectedIndex
             xOrder(0) = Firebird.SelectSQL("SELECT rOrder FROM Callendar WHERE rID = " & mDayRecords(mDish, xInteger))
             xOrder(1) = Firebird.SelectSQL("SELECT rOrder FROM Callendar WHERE rID = " & mDayRecords(mDish, xInteger - 1))
-            ' The two neighbours swap their stored rOrder values, and the list texts are swapped
-            ' below without a reload. When both rows hold the same rOrder, the stored order does
-            ' not change.
+            ' The two neighbours swap their stored rOrder values, and the list texts and their
+            ' mDayRecords ids are swapped below without a reload. When both rows hold the same
+            ' rOrder, the stored order does not change.
             ExecuteSQL("UPDATE Callendar SET rOrder = " & xOrder(1) & " WHERE rID = " & mDayRecords(mDish, xInteger), False)
             ExecuteSQL("UPDATE Callendar SET rOrder = " & xOrder(0) & " WHERE rID = " & mDayRecords(mDish, xInteger - 1), False)
             Dim x As String = mListBox.Items(xInteger).ToString
             Dim y As String = mListBox.Items(xInteger - 1).ToString
             mListBox.Items(xInteger) = y
             mListBox.Items(xInteger - 1) = x
+            Dim z As String = mDayRecords(mDish, xInteger)
+            mDayRecords(mDish, xInteger) = mDayRecords(mDish, xInteger - 1)
+            mDayRecords(mDish, xInteger - 1) = z
             mListBox.SelectedIndex = xInteger - 1
         End If
     End Sub
@@ -407,6 +410,9 @@ Public Class FCallendar
             Dim y As String = mListBox.Items(xInteger + 1).ToString
             mListBox.Items(xInteger) = y
             mListBox.Items(xInteger + 1) = x
+            Dim z As String = mDayRecords(mDish, xInteger)
+            mDayRecords(mDish, xInteger) = mDayRecords(mDish, xInteger + 1)
+            mDayRecords(mDish, xInteger + 1) = z
             mListBox.SelectedIndex = xInteger + 1
         End If
     End Sub

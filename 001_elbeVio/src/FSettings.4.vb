@@ -541,7 +541,7 @@ Partial Public Class FSettings
     Private Sub FTTemplate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTTemplate.SelectedIndexChanged
         If File.Exists(App.PathApplicationData & "\Templates\" & App.Language & "\" & FTTemplate.Text & "\Preview.jpg") Then
             ' Image.FromFile keeps the preview file open for as long as the image is in use.
-            FPTemplate.Image = Image.FromFile(App.PathApplicationData & "\Templates\" & App.Language & "\" & FTTemplate.Text & "\Preview.jpg")
+            FPTemplate.Image = Image.FromFile(Replace(App.PathApplicationData & "\Templates\" & App.Language & "\" & FTTemplate.Text & "\Preview.jpg", "\", IO.Path.DirectorySeparatorChar))
         Else
             FPTemplate.Image = Nothing
         End If

@@ -18,6 +18,36 @@ Public Class ToolsTests
         Assert.Equal("OK", elbeVio.AuxiliaryFunction.ExecuteSQL(mSql, False))
     End Sub
 
+    ''' <summary>
+    ''' Runs mAction on the next modal form of that type once its ShowDialog loop runs, outside
+    ''' TestEnv's timer tick, so that the message boxes it opens are answered too. A failing action
+    ''' closes the form and leaves its error in TestEnv.Messages.
+    ''' </summary>
+    Private Sub OnDialog(mType As String, mAction As Action(Of Form))
+        TestEnv.DialogActions(mType) = Sub(f) f.BeginInvoke(Sub()
+                                                             Try
+                                                                 mAction(f)
+                                                             Catch ex As Exception
+                                                                 TestEnv.Messages.Add(ex.ToString())
+                                                                 f.Close()
+                                                             End Try
+                                                         End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog (Mono's CommonDialog.DialogForm) as a user does: types mFile
+    ''' into its name box and presses its Save/Open button; mExt picks the filter entry "*.mExt".
+    ''' </summary>
+    Private Sub AnswerFileDialog(mFile As String, Optional mExt As String = "")
+        TestEnv.DialogActions("DialogForm") = Sub(f)
+                                                  Dim mFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                                  Dim mDialog = CType(f.GetType().GetField("owner", mFlags).GetValue(f), FileDialog)
+                                                  If mExt <> "" Then mDialog.FilterIndex = Array.IndexOf(mDialog.Filter.Split("|"c), "*." & mExt) \ 2 + 1
+                                                  CType(GetType(FileDialog).GetField("fileNameComboBox", mFlags).GetValue(mDialog), ComboBox).Text = mFile
+                                                  CType(f.AcceptButton, Button).PerformClick()
+                                              End Sub
+    End Sub
+
     ''' <summary>Answers the next InputBox (a plain Form under Mono) with mText.</summary>
     Private Sub AnswerInputBox(mText As String)
         TestEnv.DialogActions("Form") = Sub(f)
@@ -30,12 +60,13 @@ Public Class ToolsTests
     Public Sub RecipeIngredientsGoToANewShoppingList()
         TestEnv.StartProgram()
         AddRecipe("R1", "Palačinky")
-        TestEnv.DialogActions("FAddShoppingList") = Sub(f)
-                                                        Dim mForm = CType(f, elbeVio.FAddShoppingList)
-                                                        mForm.Text_name.Text = "Víkend"
-                                                        mForm.Button_insert.PerformClick()
-                                                    End Sub
+        OnDialog("FAddShoppingList", Sub(f)
+                                         Dim mForm = CType(f, elbeVio.FAddShoppingList)
+                                         mForm.Text_name.Text = "Víkend"
+                                         mForm.Button_insert.PerformClick()
+                                     End Sub)
         elbeVio.GlobalProcedurs.mAddRecipesToShoppingList({"R1"})
+        Assert.Empty(TestEnv.Messages)
 
         Dim mList As String = TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Víkend'")
         Assert.NotEqual("", mList)
@@ -49,14 +80,12 @@ Public Class ToolsTests
 
         ' The same recipe again: the duplicate warning answered No adds nothing.
         TestEnv.Answers.Enqueue(DialogResult.No)
-        TestEnv.DialogActions("FAddShoppingList") = Sub(f)
-                                                        Dim mForm = CType(f, elbeVio.FAddShoppingList)
-                                                        mForm.Text_name.Text = "Víkend"
-                                                        mForm.BeginInvoke(Sub()
-                                                                              mForm.Button_insert.PerformClick()
-                                                                              mForm.Close()
-                                                                          End Sub)
-                                                    End Sub
+        OnDialog("FAddShoppingList", Sub(f)
+                                         Dim mForm = CType(f, elbeVio.FAddShoppingList)
+                                         mForm.Text_name.Text = "Víkend"
+                                         mForm.Button_insert.PerformClick()
+                                         mForm.Button_Cancel.PerformClick()
+                                     End Sub)
         elbeVio.GlobalProcedurs.mAddRecipesToShoppingList({"R1"})
         Assert.Single(TestEnv.Messages)
         Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM ShoppingListRows"))
@@ -113,13 +142,13 @@ Public Class ToolsTests
             For Each mItem As String() In {New String() {"1", "l", "mléko"}, New String() {"300", "G", "Mouka"}}
                 mForm.ToolBar_New.PerformClick()
                 mGrid.CurrentCell = mGrid.Item(3, mGrid.RowCount - 1)
-                TestEnv.DialogActions("FEditIngredient") = Sub(f)
-                                                               Dim mEdit = CType(f, elbeVio.FEditIngredient)
-                                                               mEdit.Text_Quantity.Text = mItem(0)
-                                                               mEdit.Text_Unit.Text = mItem(1)
-                                                               mEdit.Text_Caption.Text = mItem(2)
-                                                               mEdit.OK_Button.PerformClick()
-                                                           End Sub
+                OnDialog("FEditIngredient", Sub(f)
+                                                Dim mEdit = CType(f, elbeVio.FEditIngredient)
+                                                mEdit.Text_Quantity.Text = mItem(0)
+                                                mEdit.Text_Unit.Text = mItem(1)
+                                                mEdit.Text_Caption.Text = mItem(2)
+                                                mEdit.OK_Button.PerformClick()
+                                            End Sub)
                 mForm.ToolBar_Edit.PerformClick()
                 mGrid.CommitEdit(DataGridViewDataErrorContexts.Commit)
             Next
@@ -152,14 +181,15 @@ Public Class ToolsTests
         Dim mDay As Date = New Date(2030, 5, 14)
         For Each mID As String In {"R1", "R2", "R1"}
             elbeVio.Main.SelectedIds = {mID}
-            TestEnv.DialogActions("FAddCallendar") = Sub(f)
-                                                         Dim mAdd = CType(f, elbeVio.FAddCallendar)
-                                                         mAdd.Date_Datum.Value = mDay
-                                                         mAdd.RadioButton_Obed.Checked = True
-                                                         mAdd.OK_Button.PerformClick()
-                                                     End Sub
+            OnDialog("FAddCallendar", Sub(f)
+                                          Dim mAdd = CType(f, elbeVio.FAddCallendar)
+                                          mAdd.Date_Datum.Value = mDay
+                                          mAdd.RadioButton_Obed.Checked = True
+                                          mAdd.OK_Button.PerformClick()
+                                      End Sub)
             elbeVio.My.MyProject.Forms.FAddCallendar.ShowDialog()
         Next
+        elbeVio.My.MyProject.Forms.FAddCallendar = Nothing
         ' The third one is the same recipe on the same meal: refused with a warning.
         Assert.Single(TestEnv.Messages)
         Assert.Equal("R1,R2", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rParentID FROM Callendar WHERE rDish = 1 AND rDate = " & elbeVio.Functions.eDateToInteger(mDay) & " ORDER BY rOrder")))
@@ -197,17 +227,11 @@ Public Class ToolsTests
         Dim mData As String = TestEnv.StartProgram()
         AddRecipe("R1", "Bramboraky")
         Dim mFile As String = Path.Combine(mData, "export.txt")
-        TestEnv.DialogActions("FPrint") = Sub(f) f.BeginInvoke(Sub()
-                                                                   CType(f, elbeVio.FPrint).Button3.PerformClick()
-                                                                   f.Close()
-                                                               End Sub)
-        TestEnv.DialogActions("DialogForm") = Sub(f)
-                                                  Dim mDialog As SaveFileDialog = elbeVio.My.MyProject.Forms.FPrint.SaveFileDialog
-                                                  Dim mFilters As String() = mDialog.Filter.Split("|"c)
-                                                  mDialog.FilterIndex = Array.IndexOf(mFilters, "*.txt") \ 2 + 1
-                                                  mDialog.FileName = mFile
-                                                  f.DialogResult = DialogResult.OK
-                                              End Sub
+        OnDialog("FPrint", Sub(f)
+                               CType(f, elbeVio.FPrint).Button3.PerformClick()
+                               f.Close()
+                           End Sub)
+        AnswerFileDialog(mFile, "txt")
         elbeVio.GlobalProcedurs.PrintRecipeMenu("R1")
 
         Assert.True(File.Exists(mFile))
@@ -223,12 +247,20 @@ Public Class ToolsTests
         Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
         mForm.Show()
         Try
+            ' Load runs to its end (the template preview picture loads on this system).
+            Assert.Equal(elbeVio.Main.App.PathApplicationData, mForm.FDataPath.Text)
             ' A user field of the first pack, through FEditField.
-            TestEnv.DialogActions("FEditField") = Sub(f)
-                                                      Dim mEdit = CType(f, elbeVio.FEditField)
-                                                      mEdit.Text_Name.Text = "Sezóna"
-                                                      mEdit.OK_Button.PerformClick()
-                                                  End Sub
+            OnDialog("FEditField", Sub(f)
+                                       Dim mEdit = CType(f, elbeVio.FEditField)
+                                       mEdit.Text_Name.Text = "Sezóna"
+                                       mEdit.OK_Button.PerformClick()
+                                   End Sub)
+            ' The user-fields page first, as the settings tree opens it.
+            Dim mPage As Control = mForm.Button1
+            Do Until TypeOf mPage Is TabPage
+                mPage = mPage.Parent
+            Loop
+            CType(mPage.Parent, TabControl).SelectedTab = CType(mPage, TabPage)
             mForm.Button1.PerformClick()
             Assert.Equal("1", TestEnv.Sql("SELECT rUserDefItem FROM UserFields WHERE rName = 'Sezóna'"))
             Assert.Equal("Sezóna", mForm.TreeView_UserFields.Nodes(0).Text)
@@ -276,10 +308,7 @@ Public Class ToolsTests
         Dim mData As String = TestEnv.StartProgram()
         AddRecipe("R1", "Svíčková")
         Dim mBackup As String = mData & "\Data\Backup\test.ecb"
-        TestEnv.DialogActions("DialogForm") = Sub(f)
-                                                  elbeVio.My.MyProject.Forms.FSettings.SaveFileDialog.FileName = mBackup
-                                                  f.DialogResult = DialogResult.OK
-                                              End Sub
+        AnswerFileDialog(TestEnv.Native(mBackup))
         ' The backup link is not wired to any control: called as its handler.
         GetType(elbeVio.FSettings).GetMethod("LinkLabel2_LinkClicked_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(elbeVio.My.MyProject.Forms.FSettings, {Nothing, Nothing})
         elbeVio.My.MyProject.Forms.FSettings.Close()
@@ -297,6 +326,7 @@ Public Class ToolsTests
         Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM Ingredients WHERE rIsTitle = 0"))
 
         ' A damaged archive is reported and leaves the database as it is.
+        TestEnv.Messages.Clear()
         File.WriteAllText(TestEnv.Native(mData & "\broken.ecb"), "EC not a zip")
         Using mForm As New elbeVio.FBackupLoad
             mForm.Show()
@@ -304,6 +334,7 @@ Public Class ToolsTests
             mForm.FBOK.PerformClick()
         End Using
         Assert.Equal(2, TestEnv.Messages.Count)
+        Assert.StartsWith(elbeVio.Functions.Lng("DTB00027"), TestEnv.Messages(1))
         Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
     End Sub
 
