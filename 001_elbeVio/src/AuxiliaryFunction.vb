@@ -318,11 +318,11 @@ Module AuxiliaryFunction
 			ReDim PictureFileSuckAllName(1, 1)
 			' Column 0 of PictureFileSuckAllName is the main picture and column 1 the author
 			' picture. Row 0 holds a source path to copy, and stays empty when nothing is copied.
-			' Row 1 holds the file name stored in the database. A value with no backslash, or one
-			' already inside the Main folder, is treated as stored and passed to mFileSuck. Any
-			' other path is copied under the recipe id plus ".jpg".
-			If InStr(TmpDataRecipe.Picture, "\") = 0 _
-			Or Left(TmpDataRecipe.Picture, Len(App.PicturesPath & "\Main\")) = App.PicturesPath & "\Main\" _
+			' Row 1 holds the file name stored in the database. A value with no backslash (nor the
+			' system's path separator), or one already inside the Main folder, is treated as stored
+			' and passed to mFileSuck. Any other path is copied under the recipe id plus ".jpg".
+			If InStr(Replace(TmpDataRecipe.Picture, IO.Path.DirectorySeparatorChar, "\"), "\") = 0 _
+			Or Left(Replace(TmpDataRecipe.Picture, IO.Path.DirectorySeparatorChar, "\"), Len(App.PicturesPath & "\Main\")) = App.PicturesPath & "\Main\" _
 			Then
 				PictureFileSuckAllName(0, 0) = ""
 				PictureFileSuckAllName(1, 0) = mFileSuck(TmpDataRecipe.Picture)

@@ -179,10 +179,10 @@ Partial Module Functions
         Dim mScale As Single
 
         If Dir(mPathPicture) <> "" Then
-            mPicture.Image = Image.FromFile(mPathPicture)
+            mPicture.Image = Image.FromFile(Replace(mPathPicture, "\", IO.Path.DirectorySeparatorChar))
             mPicture.SizeMode = PictureBoxSizeMode.AutoSize
-            mHeight = mPicture.Height
-            mWidth = mPicture.Width
+            mHeight = mPicture.Image.Height
+            mWidth = mPicture.Image.Width
             If mHeight > mMaxSize Or mWidth > mMaxSize Then
                 If mHeight - mMaxSize > mWidth - mMaxSize Then
                     mRatio = mMaxSize / mHeight

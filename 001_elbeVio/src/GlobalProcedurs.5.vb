@@ -270,7 +270,7 @@ Partial Module GlobalProcedurs
             Dim mCodec As Imaging.ImageCodecInfo = Array.Find(Imaging.ImageCodecInfo.GetImageEncoders(), Function(c) c.FormatID = Imaging.ImageFormat.Jpeg.Guid)
             Dim mParams As New Imaging.EncoderParameters(1)
             mParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, mQuality)
-            mImage.Save(mFile, mCodec, mParams)
+            mImage.Save(Replace(mFile, "\", IO.Path.DirectorySeparatorChar), mCodec, mParams)
         Catch ex As Exception
             errOcr = True
             WriteErrorLog(ex.Message & vbNewLine & vbNewLine & ex.StackTrace)

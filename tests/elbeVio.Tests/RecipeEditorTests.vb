@@ -36,12 +36,6 @@ Public Class RecipeEditorTests
     ''' instance), opened as FMain.mEditRecipe / xGlobal.mNewRecipe open it, but not modal.
     ''' </summary>
     Private Function OpenEditor(mID As String) As elbeVio.FEditRecipe
-        ' The empty picture the editor shows (Functions.mValidPicture) until the program ships it.
-        If Not IO.File.Exists(IO.Path.Combine(TestEnv.BinDir, "Null.gif")) Then
-            Using mEmpty As New Bitmap(1, 1)
-                mEmpty.Save(IO.Path.Combine(TestEnv.BinDir, "Null.gif"), Imaging.ImageFormat.Gif)
-            End Using
-        End If
         elbeVio.My.MyProject.Forms.FEditRecipe = Nothing
         If mID <> "" Then elbeVio.GlobalProcedurs.NacteniReceptuQuick(mID)
         Dim mForm As elbeVio.FEditRecipe = elbeVio.My.MyProject.Forms.FEditRecipe
@@ -362,6 +356,37 @@ Public Class RecipeEditorTests
         Assert.Equal("250,2,0,0", Column("SELECT rQuantity FROM Ingredients WHERE rRecipe_ID = '" & mID & "' ORDER BY rList"))
         Assert.Equal("g,ks,,", Column("SELECT rUnit FROM Ingredients WHERE rRecipe_ID = '" & mID & "' ORDER BY rList"))
         Assert.Equal("0,0,1,0", Column("SELECT rIsTitle FROM Ingredients WHERE rRecipe_ID = '" & mID & "' ORDER BY rList"))
+    End Sub
+
+    <Fact>
+    Public Sub ChosenPictureIsStoredResizedUnderMainShownAgainAndDeleted()
+        Dim mData As String = TestEnv.StartProgram()
+        elbeVio.GlobalProcedurs.ChangeTextDBCategory()
+        Dim mSource As String = IO.Path.Combine(mData, "foto.jpg")
+        Using mImage As New Bitmap(700, 350)
+            mImage.Save(mSource, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim f As elbeVio.FEditRecipe = OpenEditor("")
+        f.FTName.Text = "Řízek"
+        f.FTCategory.Text = "1"
+        ' The path FBPicture's file dialog puts into the field (Mono's dialog itself deadlocks on
+        ' its thumbnail thread when closed from a test).
+        f.FTPictureInfo.Text = mSource
+        f.FBOK.PerformClick()
+
+        Dim mID As String = TestEnv.Sql("SELECT rID FROM Recipe WHERE rName = 'Řízek'")
+        Assert.Equal(mID & ".jpg", TestEnv.Sql("SELECT rPicture FROM Recipe WHERE rID = '" & mID & "'"))
+        Using mSaved As Image = Image.FromFile(IO.Path.Combine(mData, "Data", "Pictures", "Main", mID & ".jpg"))
+            Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, mSaved.RawFormat.Guid)
+            Assert.Equal(350, mSaved.Width)
+        End Using
+
+        f = OpenEditor(mID)
+        Assert.Equal(mID & ".jpg", f.FTPictureInfo.Text)
+        ShowTab(f, f.FBPictureDelete)
+        f.FBPictureDelete.PerformClick()
+        f.FBOK.PerformClick()
+        Assert.Equal("", TestEnv.Sql("SELECT rPicture FROM Recipe WHERE rID = '" & mID & "'"))
     End Sub
 
     <Fact>
