@@ -17,7 +17,7 @@ if [ "${1:-}" = "test" ]; then
   RC=0
   rm -f "$OUT"/results-*.xml
   for CLASS in $(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/\1/p' tests/elbeVio.Tests/*.vb); do
-    (cd "$OUT" && timeout 600 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" elbeVio.Tests.dll -noshadow -parallel none -class "elbeVio.Tests.$CLASS" -xml "results-$CLASS.xml") || RC=1
+    (cd "$OUT" && timeout 600 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" elbeVio.Tests.dll -noshadow -parallel none -appdomains denied -class "elbeVio.Tests.$CLASS" -xml "results-$CLASS.xml") || RC=1
   done
   python3 - "$OUT" <<'PY'
 import glob, sys, xml.etree.ElementTree as ET

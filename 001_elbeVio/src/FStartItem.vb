@@ -7,7 +7,7 @@ Public Class FStartItem
         ComboBox1.Items.Clear()
         pFiles = System.IO.Directory.GetFiles(Main.App.PathApplicationData & "\Templates\Files\Start")
         For I As Integer = 0 To UBound(pFiles)
-            ComboBox1.Items.Add(mFileSuck(pFiles(I)))
+            ComboBox1.Items.Add(IO.Path.GetFileName(pFiles(I)))
         Next
         ' Loading the items again cleared the selection, so the stored picture name is selected
         ' again here. A drop-down list only selects a name that is in its items.
@@ -59,7 +59,7 @@ Public Class FStartItem
                 pInt = pInt + 1
                 ExecuteSQL("INSERT INTO USERQUERY (RID, RORDER, RHIDDEN, RNAME, RSELECT, RPICTURE) " &
                               "VALUES (" & pInt & ", " & FOrder.Value & ", " &
-                              SaveField(FHidden.Checked, enmFieldType.cInt) & ", " &
+                              SaveField(mBoolToInt(FHidden.Checked), enmFieldType.cInt) & ", " &
                               SaveField(FName.Text, enmFieldType.cText) & ", " &
                               SaveField(FSQL.Text, enmFieldType.cText) & ", " &
                               SaveField(ComboBox1.Text, enmFieldType.cText) & ")", False)
@@ -71,7 +71,7 @@ Public Class FStartItem
                 ' written only here.
                 ExecuteSQL("UPDATE USERQUERY SET " &
                                     "RORDER = " & FOrder.Value & ", " &
-                                    "RHIDDEN = " & SaveField(FHidden.Checked, enmFieldType.cInt) & ", " &
+                                    "RHIDDEN = " & SaveField(mBoolToInt(FHidden.Checked), enmFieldType.cInt) & ", " &
                                     "RNAME = " & SaveField(FName.Text, enmFieldType.cText) & ", " &
                                     "RSELECT = " & SaveField(FSQL.Text, enmFieldType.cText) & ", " &
                                     "RPICTURE = " & SaveField(ComboBox1.Text, enmFieldType.cText) & " " &
@@ -96,7 +96,7 @@ Public Class FStartItem
         End If
     End Sub
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        FPicture.Image = Image.FromFile(Main.App.PathApplicationData & "\Templates\Files\Start\" & ComboBox1.Text)
+        FPicture.Image = Image.FromFile(Replace(Main.App.PathApplicationData & "\Templates\Files\Start\" & ComboBox1.Text, "\", IO.Path.DirectorySeparatorChar))
         FPicture = eResizeViewPicture(FPicture, ComboBox1.Text, 128)
     End Sub
 

@@ -356,7 +356,6 @@ Module xInternal
             adapter.Fill(tblBooks)
             mGrid.DataSource = tblBooks
 
-            mGrid.Columns(0).Width = 0
             mGrid.Columns(0).Visible = False
             mGrid.Columns(1).Width = mGrid.Width - 20
             mGrid.Columns(1).ReadOnly = True

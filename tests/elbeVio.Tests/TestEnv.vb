@@ -8,7 +8,7 @@ Imports System.Reflection
 ''' dialogs that the tested code opens, so that a test runs without a person.
 ''' </summary>
 Public Module TestEnv
-    Public ReadOnly BinDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
+    Public ReadOnly BinDir As String = Path.GetDirectoryName(GetType(TestEnv).Assembly.Location)
 
     ''' <summary>Texts of the message boxes answered since the last StartProgram / ClearMessages.</summary>
     Public Messages As New List(Of String)
