@@ -17,15 +17,18 @@ if [ "${1:-}" = "test" ]; then
   RC=0
   rm -f "$OUT"/results-*.xml
   for CLASS in $(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/\1/p' tests/elbeVio.Tests/*.vb); do
-    (cd "$OUT" && timeout 600 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" elbeVio.Tests.dll -noshadow -parallel none -appdomains denied -class "elbeVio.Tests.$CLASS" -xml "results-$CLASS.xml") || RC=1
+    (cd "$OUT" && timeout 600 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" elbeVio.Tests.dll -noshadow -parallel none -appdomains denied -class "elbeVio.Tests.$CLASS" -xml "results-$CLASS.xml") || true
+    # Mono may crash in a finalizer at exit after the results are written: the results decide.
+    [ -f "$OUT/results-$CLASS.xml" ] || { RC=1; echo "$CLASS: no results (the run did not finish)"; }
   done
-  python3 - "$OUT" <<'PY'
+  python3 - "$OUT" <<'PY' || RC=1
 import glob, sys, xml.etree.ElementTree as ET
 p = f = s = 0
 for name in glob.glob(sys.argv[1] + '/results-*.xml'):
     for a in ET.parse(name).getroot().iter('assembly'):
         p += int(a.get('passed')); f += int(a.get('failed')) + int(a.get('errors', 0)); s += int(a.get('skipped'))
 print('%d passed, %d failed, %d skipped' % (p, f, s))
+sys.exit(1 if f else 0)
 PY
   exit $RC
 fi
