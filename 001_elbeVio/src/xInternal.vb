@@ -263,6 +263,7 @@ Module xInternal
                 dsBooks.Tables.Add(tblBooks)
 
                 ' Fill table
+                FMain.FGrid2.CurrentCell = Nothing
                 FMain.FGrid2.Columns.Clear()
                 adapter.Fill(tblBooks)
                 FMain.FGrid2.DataSource = tblBooks

@@ -24,6 +24,19 @@ Public Class FormsTests
                                        End Sub
     End Sub
 
+    ''' <summary>
+    ''' Runs mAction from a timer of its own, after the dialog action that calls this has returned:
+    ''' TestEnv's timer does not tick inside its own tick, so a dialog opened there would get no action.
+    ''' </summary>
+    Private Sub Later(mAction As Action)
+        Dim mTimer As New Timer With {.Interval = 10}
+        AddHandler mTimer.Tick, Sub()
+                                    mTimer.Stop()
+                                    mAction()
+                                End Sub
+        mTimer.Start()
+    End Sub
+
     Private Sub AddRecipes(ParamArray mIDs() As String)
         For Each mID As String In mIDs
             Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO RECIPE (RID, RNAME, RISERRORRECIPE) VALUES ('" & mID & "', 'Recept " & mID & "', 0)"))
@@ -53,6 +66,34 @@ Public Class FormsTests
         Assert.Equal(Functions.Lng("DEL00006"), Forms.FInfo.FInfoText.Text)
         Assert.Equal(11, Forms.FInfo.FProgress.Value)
         Assert.Equal("0", TestEnv.Sql("SELECT COUNT(*) FROM RECIPE"))
+    End Sub
+
+    <Fact>
+    Public Sub NewMenuIsSavedWithThePickedRecipesInOrder()
+        TestEnv.StartProgram()
+        AddRecipes("r1", "r2", "r3")
+        ' New menu (toolbar "new menu"): name, two recipes from the picker, OK.
+        TestEnv.DialogActions("FEditMenu") = Sub(f)
+                                                  Dim mForm As FEditMenu = CType(f, FEditMenu)
+                                                  mForm.FTName.Text = "Nedelni obed"
+                                                  ' The picker lists the recipes on its first timer tick, showing MAI00121 meanwhile.
+                                                  WhenReady("FAddRecipe", Function(p) CType(p, FAddRecipe).FGrid2.Rows.Count > 0 AndAlso Not CType(p, FAddRecipe).Label1.Text.StartsWith(Functions.Lng("MAI00121")),
+                                                            Sub(p)
+                                                                CType(p, FAddRecipe).AddRemoveRecipe("r2", True)
+                                                                CType(p, FAddRecipe).AddRemoveRecipe("r1", True)
+                                                                CType(p, FAddRecipe).FBOK.PerformClick()
+                                                            End Sub)
+                                                  Later(Sub()
+                                                            mForm.Button4.PerformClick()
+                                                            mForm.FBOK.PerformClick()
+                                                        End Sub)
+                                              End Sub
+        xGlobal.mNewMenu()
+        Assert.Equal(DialogResult.OK, Forms.FEditMenu.DialogResult)
+        Dim mMenuID As String = TestEnv.Sql("SELECT RID FROM DININGMENU WHERE RNAME = 'Nedelni obed'")
+        Assert.NotEqual("", mMenuID)
+        Assert.Equal("r2", TestEnv.Sql("SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RLIST = 1 AND RPARENT_ID = '" & mMenuID & "'"))
+        Assert.Equal("r1", TestEnv.Sql("SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RLIST = 2 AND RPARENT_ID = '" & mMenuID & "'"))
     End Sub
 
     <Fact>

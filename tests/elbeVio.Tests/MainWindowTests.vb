@@ -325,4 +325,35 @@ Public Class MainWindowTests
         Assert.Equal("T2", GridIds(Win.FGrid))
     End Sub
 
+    <Fact>
+    Public Sub AddToMenuAppendsTheMarkedRecipeToAnExistingMenu()
+        StartMainWindow()
+        Exec("INSERT INTO RECIPE (RID, RNAME) VALUES ('T1', 'Guláš')",
+             "INSERT INTO RECIPE (RID, RNAME) VALUES ('T2', 'Knedlíky')",
+             "INSERT INTO DININGMENU (RID, RNAME) VALUES ('M1', 'Oběd')",
+             "INSERT INTO DININGMENUROWS (RID, RPARENT_ID, RLIST, RRECIPE_ID) VALUES ('D1', 'M1', 1, 'T1')")
+        ShowAllRecipes()
+        Mark(Win.FGrid, "T2")
+        TestEnv.DialogActions("FAddNewEditMenu") = Sub(f)
+                                                       Dim mForm As elbeVio.FAddNewEditMenu = CType(f, elbeVio.FAddNewEditMenu)
+                                                       ' Mono raises no Activated for a dialog (README): raised here as Windows does on showing it.
+                                                       GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mForm, {EventArgs.Empty})
+                                                       mForm.RadioButton2.Checked = True
+                                                       mForm.FGrid2.CurrentCell = mForm.FGrid2.Item(1, 0)
+                                                       mForm.FBOK.PerformClick()
+                                                   End Sub
+        Dim mLoaded As String = ""
+        TestEnv.DialogActions("FEditMenu") = Sub(f)
+                                                 Dim mForm As elbeVio.FEditMenu = CType(f, elbeVio.FEditMenu)
+                                                 For Each mRow As DataGridViewRow In mForm.FGrid.Rows
+                                                     mLoaded &= mRow.Cells(2).Value & ";"
+                                                 Next
+                                                 mForm.FBOK.PerformClick()
+                                             End Sub
+        Win.ToolStripButton25.PerformClick()
+        ' The editor shows the stored row and the marked recipe after it; saving keeps both, once.
+        Assert.Equal("Guláš;Knedlíky;", mLoaded)
+        Assert.Equal("T1,T2", TestEnv.Sql("SELECT LIST(RRECIPE_ID, ',') FROM (SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RPARENT_ID = 'M1' ORDER BY RLIST)"))
+    End Sub
+
 End Class

@@ -325,14 +325,19 @@ Public Class ToolsTests
         Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
         Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM Ingredients WHERE rIsTitle = 0"))
 
-        ' A damaged archive is reported and leaves the database as it is.
+        ' Databáze › Obnova dat: a damaged archive is reported and leaves the database as it is.
         TestEnv.Messages.Clear()
         File.WriteAllText(TestEnv.Native(mData & "\broken.ecb"), "EC not a zip")
-        Using mForm As New elbeVio.FBackupLoad
-            mForm.Show()
-            mForm.TextBox1.Text = mData & "\broken.ecb"
-            mForm.FBOK.PerformClick()
-        End Using
+        TestEnv.DialogActions("FBackupLoad") = Sub(f)
+                                                    Dim mForm As elbeVio.FBackupLoad = CType(f, elbeVio.FBackupLoad)
+                                                    mForm.TextBox1.Text = mData & "\broken.ecb"
+                                                    ' Clicked after this timer tick, so its message boxes get answered.
+                                                    mForm.BeginInvoke(Sub()
+                                                                          mForm.FBOK.PerformClick()
+                                                                          mForm.Close()
+                                                                      End Sub)
+                                                End Sub
+        elbeVio.My.MyProject.Forms.FMain.ObnovaToolStripMenuItem.PerformClick()
         Assert.Equal(2, TestEnv.Messages.Count)
         Assert.StartsWith(elbeVio.Functions.Lng("DTB00027"), TestEnv.Messages(1))
         Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
