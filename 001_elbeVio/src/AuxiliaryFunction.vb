@@ -332,8 +332,8 @@ Module AuxiliaryFunction
 			End If
 
 			'RECEPT AUTOR
-			If InStr(TmpDataRecipe.PictureAuthor, "\") = 0 _
-			Or Left(TmpDataRecipe.PictureAuthor, Len(App.PicturesPath & "\Author\")) = App.PicturesPath & "\Author\" _
+			If InStr(Replace(TmpDataRecipe.PictureAuthor, IO.Path.DirectorySeparatorChar, "\"), "\") = 0 _
+			Or Left(Replace(TmpDataRecipe.PictureAuthor, IO.Path.DirectorySeparatorChar, "\"), Len(App.PicturesPath & "\Author\")) = App.PicturesPath & "\Author\" _
 			Then
 				PictureFileSuckAllName(0, 1) = ""
 				PictureFileSuckAllName(1, 1) = mFileSuck(TmpDataRecipe.PictureAuthor)
@@ -351,8 +351,8 @@ Module AuxiliaryFunction
 			For SaveTestInt = 0 To UBound(TmpDataRecipe.Procedures)
 				ReDim Preserve PictureFileSuck(1, SaveTestInt)
 				If TmpDataRecipe.Procedures(SaveTestInt).Picture <> "" Then
-					If InStr(TmpDataRecipe.Procedures(SaveTestInt).Picture, "\") = 0 _
-					Or Left(TmpDataRecipe.Procedures(SaveTestInt).Picture, Len(App.PicturesPath & "\Procedure\")) = App.PicturesPath & "\Procedure\" _
+					If InStr(Replace(TmpDataRecipe.Procedures(SaveTestInt).Picture, IO.Path.DirectorySeparatorChar, "\"), "\") = 0 _
+					Or Left(Replace(TmpDataRecipe.Procedures(SaveTestInt).Picture, IO.Path.DirectorySeparatorChar, "\"), Len(App.PicturesPath & "\Procedure\")) = App.PicturesPath & "\Procedure\" _
 					Then
 						PictureFileSuck(0, SaveTestInt) = ""
 						PictureFileSuck(1, SaveTestInt) = mFileSuck(TmpDataRecipe.Procedures(SaveTestInt).Picture)
@@ -554,8 +554,8 @@ Module AuxiliaryFunction
 						' An ingredient picture with no backslash, or one already in the
 						' Ingredient folder, needs no copy. In that case the stored name stays as
 						' it is.
-						If InStr(PictureFileSuckAllName(0, 0), "\") = 0 _
-						Or Left(PictureFileSuckAllName(0, 0), Len(App.PicturesPath & "\Ingredient\")) = App.PicturesPath & "\Ingredient\" _
+						If InStr(Replace(PictureFileSuckAllName(0, 0), IO.Path.DirectorySeparatorChar, "\"), "\") = 0 _
+						Or Left(Replace(PictureFileSuckAllName(0, 0), IO.Path.DirectorySeparatorChar, "\"), Len(App.PicturesPath & "\Ingredient\")) = App.PicturesPath & "\Ingredient\" _
 						Then PictureFileSuckAllName(0, 0) = ""
 
 						' A picture that must be copied is named after the ingredient id. The id

@@ -270,7 +270,7 @@ Partial Public Class FEditRecipe
                         ' A value containing "\" is taken as a full path. Anything else is
                         ' resolved under App.PicturesPath; for example, "soup.jpg" in the
                         ' procedures grid becomes PicturesPath\Procedure\soup.jpg.
-                        If InStr(CStr(mGrid.Item(mIndex, mRow).Value), "\") <> 0 Then
+                        If InStr(Replace(CStr(mGrid.Item(mIndex, mRow).Value), IO.Path.DirectorySeparatorChar, "\"), "\") <> 0 Then
                             mFile = CStr(mGrid.Item(mIndex, mRow).Value)
                         Else
                             If mGrid.Name = "FGridProcedures" Then

@@ -372,6 +372,7 @@ Public Class RecipeEditorTests
         ' The path FBPicture's file dialog puts into the field (Mono's dialog itself deadlocks on
         ' its thumbnail thread when closed from a test).
         f.FTPictureInfo.Text = mSource
+        f.FTAuthorPictureInfo.Text = mSource
         f.FBOK.PerformClick()
 
         Dim mID As String = TestEnv.Sql("SELECT rID FROM Recipe WHERE rName = 'Řízek'")
@@ -379,6 +380,11 @@ Public Class RecipeEditorTests
         Using mSaved As Image = Image.FromFile(IO.Path.Combine(mData, "Data", "Pictures", "Main", mID & ".jpg"))
             Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, mSaved.RawFormat.Guid)
             Assert.Equal(350, mSaved.Width)
+        End Using
+        ' The author picture (FBAuthorPicture) goes under Author, 150 wide.
+        Assert.Equal(mID & ".jpg", TestEnv.Sql("SELECT rPictureAuthor FROM Recipe WHERE rID = '" & mID & "'"))
+        Using mSaved As Image = Image.FromFile(IO.Path.Combine(mData, "Data", "Pictures", "Author", mID & ".jpg"))
+            Assert.Equal(150, mSaved.Width)
         End Using
 
         f = OpenEditor(mID)
