@@ -88,7 +88,7 @@ Public Class FormsTests
                                                             mForm.FBOK.PerformClick()
                                                         End Sub)
                                               End Sub
-        xGlobal.mNewMenu()
+        Forms.FMain.ToolStripButton6.PerformClick()
         Assert.Equal(DialogResult.OK, Forms.FEditMenu.DialogResult)
         Dim mMenuID As String = TestEnv.Sql("SELECT RID FROM DININGMENU WHERE RNAME = 'Nedelni obed'")
         Assert.NotEqual("", mMenuID)
