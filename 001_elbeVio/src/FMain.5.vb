@@ -410,18 +410,6 @@ Partial Public Class FMain
         mNewRecipe()
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
-        mEditRecipe()
-    End Sub
-
-    Private Sub ToolStripButton21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton21.Click
-        mMassCorrection(True, False)
-    End Sub
-
-    Private Sub ToolStripButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton20.Click
-        mDeleteRecipes()
-    End Sub
-
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, ToolStripButton29.Click
         mShowFull(sender Is ToolStripButton29)
     End Sub
@@ -451,29 +439,9 @@ Partial Public Class FMain
         mPrint(sender Is ToolStripButton32)
     End Sub
 
-    Private Sub ToolStripButton33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton33.Click
-        AddRatingRecipe()
-    End Sub
-
-    Private Sub ToolStripButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton17.Click
-        ShowPostRecipe()
-    End Sub
-
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         mNewMenu()
         If FEditMenu.DialogResult = DialogResult.OK Then NodeSelectRecipeMenu(True, False)
-    End Sub
-
-    Private Sub ToolStripButton26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton26.Click
-        mEditMenu()
-    End Sub
-
-    Private Sub ToolStripButton27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton27.Click
-        mMassCorrection(True, True)
-    End Sub
-
-    Private Sub ToolStripButton28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton28.Click
-        RunDeleteMenu()
     End Sub
 
     Private Sub ToolStripButton30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton30.Click
