@@ -2,7 +2,8 @@
 # Starts elbeVio (default) or ixteNia under Mono, after ./build.sh.
 #   ./run.sh [elbeVio|ixteNia] [DATA_FOLDER]
 # DATA_FOLDER (default ~/elbeVio-data) becomes the registry value DataPath that both programs read;
-# the data-folder templates are copied into it when missing. Without a DISPLAY it runs under Xvfb.
+# the data-folder templates are copied into it when missing. Without a DISPLAY it runs under Xvfb
+# with the openbox window manager.
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")" && pwd)
 PROG=${1:-elbeVio}
@@ -32,5 +33,6 @@ cd "$BIN"   # Mono finds libfbembed.so only in the current folder
 if [ -n "${DISPLAY:-}" ]; then
   exec mono "$PROG.exe"
 else
-  exec xvfb-run -a -s "-screen 0 1280x1024x24" mono "$PROG.exe"
+  # with a window manager, as the programs' users have one
+  exec xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & exec mono "$0"' "$PROG.exe"
 fi

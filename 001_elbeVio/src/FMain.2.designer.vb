@@ -35,7 +35,6 @@ Partial Class FMain
         Me.DatabazeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ZalohaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.UdrzbaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ObnovaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
         Me.WwwToolStripMenuItem21 = New System.Windows.Forms.ToolStripMenuItem
         Me.OProgramuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -502,7 +501,7 @@ Partial Class FMain
         '
         'DatabazeToolStripMenuItem
         '
-        Me.DatabazeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZalohaToolStripMenuItem, Me.ObnovaToolStripMenuItem, Me.UdrzbaToolStripMenuItem})
+        Me.DatabazeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZalohaToolStripMenuItem, Me.UdrzbaToolStripMenuItem})
         Me.DatabazeToolStripMenuItem.Name = "DatabazeToolStripMenuItem"
         Me.DatabazeToolStripMenuItem.Size = New System.Drawing.Size(297, 38)
         Me.DatabazeToolStripMenuItem.Tag = "DTB00001"
@@ -516,13 +515,6 @@ Partial Class FMain
         Me.ZalohaToolStripMenuItem.Size = New System.Drawing.Size(153, 38)
         Me.ZalohaToolStripMenuItem.Tag = "DTB00002"
         Me.ZalohaToolStripMenuItem.Text = "_Záloha"
-        '
-        'ObnovaToolStripMenuItem
-        '
-        Me.ObnovaToolStripMenuItem.Name = "ObnovaToolStripMenuItem"
-        Me.ObnovaToolStripMenuItem.Size = New System.Drawing.Size(153, 38)
-        Me.ObnovaToolStripMenuItem.Tag = "DTB00010"
-        Me.ObnovaToolStripMenuItem.Text = "_Obnova dat"
         '
         'UdrzbaToolStripMenuItem
         '

@@ -510,11 +510,6 @@ Partial Public Class FMain
         mRunFileAndWait(Main.App.Path & "\ixteNia.exe")
     End Sub
 
-    Private Sub ObnovaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ObnovaToolStripMenuItem.Click
-        ' Restore of a .ecb or .dnk backup, with the extended restore (BackupRemoveDB) as an option.
-        FBackupLoad.ShowDialog(Me)
-    End Sub
-
 #End Region
 
 End Class

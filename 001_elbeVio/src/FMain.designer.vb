@@ -90,7 +90,6 @@ Partial Class FMain
     Friend WithEvents DatabazeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ZalohaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UdrzbaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ObnovaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FMainWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents FTCheckUpdate As System.Windows.Forms.Timer
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton

@@ -43,7 +43,7 @@ Partial Public Class FSettings
             ' Moving left needs a grandparent, so children of the root node stay where they are. A
             ' node without a Parent raises an exception that ends up in the message box.
             If Nod.Parent.Parent IsNot Nothing Then
-                Nod.Parent.Parent.Nodes.Insert(Nod.Parent.Parent.Index + 2, CType(Nod.Clone, TreeNode))
+                Nod.Parent.Parent.Nodes.Insert(Nod.Parent.Index + 1, CType(Nod.Clone, TreeNode))
                 Nod.Remove()
             End If
         Catch ex As Exception

@@ -87,6 +87,8 @@ Public Class IxteNiaTests
         mForm.FStart.PerformClick()
         Assert.Equal(ixteNia.xGlobal.Lng("SET00099") & ": " & mBackup, TestEnv.Messages.Last())
         Assert.False(mForm.Visible)
+        ' elbeVio started on that data folder reads the restored recipe.
+        TestEnv.StartProgram(mData)
         Assert.Equal("Bábovka", TestEnv.Sql("SELECT RNAME FROM RECIPE WHERE RID = 'ix1'"))
     End Sub
 

@@ -28,11 +28,11 @@ Public Module TestEnv
     ''' <summary>
     ''' The start as the program does it: FSplash's settings (registry DataPath pointing at a new data
     ''' folder), FMain's LoadParameters1, the database that ixteNia installs from data.int,
-    ''' PripojeniTabulky and LoadParameters2.
+    ''' PripojeniTabulky and LoadParameters2. With mData, on that data folder and its database.
     ''' </summary>
-    Public Function StartProgram() As String
+    Public Function StartProgram(Optional mData As String = Nothing) As String
         ClearMessages()
-        Dim mData As String = NewDataFolder()
+        If mData Is Nothing Then mData = NewDataFolder()
         elbeVio.Functions.SetRegistryValue("DataPath", mData)
         elbeVio.Functions.SetRegistryValue("Language", "czech")
         ixteNia.Firebird.CloseSQLConnection()
@@ -46,7 +46,7 @@ Public Module TestEnv
         elbeVio.xGlobal.LoadParameters1()
         CopyTemplates(mData)
         Directory.CreateDirectory(Path.GetDirectoryName(Native(elbeVio.Main.App.DBPath)))
-        File.Copy(Path.Combine(BinDir, "data.int"), Native(elbeVio.Main.App.DBPath))
+        If Not File.Exists(Native(elbeVio.Main.App.DBPath)) Then File.Copy(Path.Combine(BinDir, "data.int"), Native(elbeVio.Main.App.DBPath))
         Assert.True(elbeVio.xInternal.PripojeniTabulky())
         elbeVio.xGlobal.LoadParameters2()
         Return mData

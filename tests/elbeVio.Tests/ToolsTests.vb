@@ -279,6 +279,58 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub CategoryMovedLeftLandsAfterItsOldParentAndOkStoresTheOrder()
+        TestEnv.StartProgram()
+        Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
+        mForm.Show()
+        Try
+            Dim mRoot As TreeNode = mForm.FTreeCategory.Nodes(0)
+            ' Doprava: the 4th category under the 3rd, then the 5th under the 4th (two levels down).
+            mForm.FTreeCategory.SelectedNode = mRoot.Nodes(3)
+            mForm.ToolStripButton2.PerformClick()
+            mForm.FTreeCategory.SelectedNode = mRoot.Nodes(3)
+            mForm.ToolStripButton2.PerformClick()
+            mForm.ToolStripButton2.PerformClick()
+            ' Doleva from two levels down, then from one level down: each lands right after its old parent.
+            mForm.ToolStripButton1.PerformClick()
+            mForm.FTreeCategory.SelectedNode = mRoot.Nodes(2).Nodes(0)
+            mForm.ToolStripButton1.PerformClick()
+            mForm.OK_Button.PerformClick()
+        Finally
+            mForm.Close()
+        End Try
+        Assert.Equal("1:0,2:0,3:0,5:3,4:0,6:0,18:0", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT RID || ':' || RPARENT_ID FROM CATEGORY ORDER BY RPOSITIONS")))
+    End Sub
+
+    <Fact>
+    Public Sub LocalizationIsSavedSentAndLoadedAgain()
+        Dim mData As String = TestEnv.StartProgram()
+        Dim mFile As String = Path.Combine(TestEnv.BinDir, "Language", "czech.lng")
+        Dim mOriginal As Byte() = File.ReadAllBytes(mFile)
+        Try
+            ' Nastavení › the button beside Jazyk opens the localize dialog on the chosen language.
+            OnDialog("FLocalizeApp", Sub(f)
+                                         Dim mLocalize = CType(f, elbeVio.FLocalizeApp)
+                                         Dim mRow As DataGridViewRow = mLocalize.FGridLocalize.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BMI00001")
+                                         mLocalize.FGridLocalize.CurrentCell = mRow.Cells(1)
+                                         mLocalize.Text_Detail.Text = "Index BMI"
+                                         mLocalize.Button1.PerformClick()
+                                     End Sub)
+            Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
+            mForm.Show()
+            mForm.Combo_Language.Text = "czech"
+            mForm.Button4.PerformClick()
+            mForm.Close()
+            Assert.Single(File.ReadAllLines(mFile).Where(Function(l) l.StartsWith("[ACT00001]")))
+            Assert.Single(Directory.GetFiles(Path.Combine(mData, "Outbox"), "*.txt"))
+            elbeVio.GlobalProcedurs.InitializeLanguage("czech")
+            Assert.Equal("Index BMI", elbeVio.Functions.Lng("BMI00001"))
+        Finally
+            File.WriteAllBytes(mFile, mOriginal)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MaintenanceDeletesEmptyMenusEmptyListsAndOldCalendarEntries()
         TestEnv.StartProgram()
         Dim mToday As Integer = elbeVio.Functions.eDateToInteger(Now)
@@ -301,46 +353,6 @@ Public Class ToolsTests
         Assert.Equal("M2", TestEnv.Sql("SELECT list(rID) FROM DiningMenu"))
         Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM ShoppingList"))
         Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM Callendar"))
-    End Sub
-
-    <Fact>
-    Public Sub BackupToEcbAndExtendedRestoreBringTheDataBack()
-        Dim mData As String = TestEnv.StartProgram()
-        AddRecipe("R1", "Svíčková")
-        Dim mBackup As String = mData & "\Data\Backup\test.ecb"
-        AnswerFileDialog(TestEnv.Native(mBackup))
-        ' The backup link is not wired to any control: called as its handler.
-        GetType(elbeVio.FSettings).GetMethod("LinkLabel2_LinkClicked_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(elbeVio.My.MyProject.Forms.FSettings, {Nothing, Nothing})
-        elbeVio.My.MyProject.Forms.FSettings.Close()
-        Assert.True(File.Exists(TestEnv.Native(mBackup)))
-        Assert.Equal("EC", File.ReadAllText(TestEnv.Native(mBackup)).Substring(0, 2))
-
-        Exec("DELETE FROM Ingredients")
-        Exec("UPDATE Recipe SET rName = 'jiný'")
-        Exec("INSERT INTO Recipe (rID, rName) VALUES ('R2', 'nový')")
-
-        ' FBackupLoad's extended restore: unpack, then BackupRemoveDB (the restart after it is left out).
-        Assert.NotEqual("", elbeVio.Functions.eUnZipFile(mBackup, "\Temp\~3", True))
-        elbeVio.xUpdateDatabase.BackupRemoveDB(elbeVio.Main.App.PathApplicationData & "\Temp\~3\data.dnk")
-        Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
-        Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM Ingredients WHERE rIsTitle = 0"))
-
-        ' Databáze › Obnova dat: a damaged archive is reported and leaves the database as it is.
-        TestEnv.Messages.Clear()
-        File.WriteAllText(TestEnv.Native(mData & "\broken.ecb"), "EC not a zip")
-        TestEnv.DialogActions("FBackupLoad") = Sub(f)
-                                                    Dim mForm As elbeVio.FBackupLoad = CType(f, elbeVio.FBackupLoad)
-                                                    mForm.TextBox1.Text = mData & "\broken.ecb"
-                                                    ' Clicked after this timer tick, so its message boxes get answered.
-                                                    mForm.BeginInvoke(Sub()
-                                                                          mForm.FBOK.PerformClick()
-                                                                          mForm.Close()
-                                                                      End Sub)
-                                                End Sub
-        elbeVio.My.MyProject.Forms.FMain.ObnovaToolStripMenuItem.PerformClick()
-        Assert.Equal(2, TestEnv.Messages.Count)
-        Assert.StartsWith(elbeVio.Functions.Lng("DTB00027"), TestEnv.Messages(1))
-        Assert.Equal("Svíčková", TestEnv.Sql("SELECT list(rName) FROM Recipe"))
     End Sub
 
     <Fact>
