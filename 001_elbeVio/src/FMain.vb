@@ -91,7 +91,7 @@ Partial Public Class FMain
                 End If
                 ' The path of the update tool depends on the Development flag.
                 If Main.App.Development = True Then
-                    mRunFileAndWait("c:\Private\Project\ixteNia\bin\Debug\ixteNia.exe")
+                    mRunFileAndWait(Main.App.PathProject & "\ixteNia\bin\Debug\ixteNia.exe")
                 Else
                     mRunFileAndWait(Main.App.Path & "\ixteNia.exe")
                 End If

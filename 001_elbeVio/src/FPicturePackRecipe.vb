@@ -16,7 +16,7 @@ Public Class FPicturePackRecipe
                 row = 0
                 FGrid.Rows.Clear()
                 Dim FmPicture As PictureBox = FMain.FmPicture
-                DirArr = IO.Directory.GetDirectories(App.PathApplicationData & "\Sendrecipes\")
+                DirArr = IO.Directory.GetDirectories(App.PathApplicationData & "\SendRecipes\")
                 Dim m As Integer = 0
                 For i = 0 To UBound(DirArr)
                     If Directory.Exists(DirArr(i) & "\pictures") Then

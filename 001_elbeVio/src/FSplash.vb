@@ -26,11 +26,12 @@ Public Class FSplash
 
         ' Default for Application - easy access
         App.EKAdmin = mCBool(GetRegistryValue("ECAdmin", ""))
+        App.PathProject = GetRegistryValue("ProjectPath", "c:\Private\Project")
         If App.EKAdmin = True Then
-            App.PathApplicationData = "c:\Private\Project\elbeVio\bin\Debug\_ProgramData"
+            App.PathApplicationData = App.PathProject & "\elbeVio\bin\Debug\_ProgramData"
         Else
             If App.Development = True Then
-                App.PathApplicationData = "c:\Private\Project\elbeVio\bin\Debug\_ProgramData"
+                App.PathApplicationData = App.PathProject & "\elbeVio\bin\Debug\_ProgramData"
             Else
                 App.PathApplicationData = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\elbeVio"
                 ' A DataPath registry value overrides the common application data default.
@@ -61,7 +62,7 @@ Public Class FSplash
         App.Path = Application.StartupPath
 
         If App.EKAdmin = True Then
-            App.DBPath = "c:\Private\Project\elbeVio\bin\Debug\NK_data.dnk"
+            App.DBPath = App.PathProject & "\elbeVio\bin\Debug\NK_data.dnk"
             App.PicturesPath = App.Path & "\NK_Pictures"
         Else
             mDNKName = GetRegistryValue("DBName", "data.dnk")

@@ -251,9 +251,9 @@ Partial Module Functions
         mImportedTip = 0
         Dim xFZC As Integer = 1
         '*******Import recipe packs*********************************************
-        If Directory.Exists("c:\Private\Project\_ZaslaneRecepty") Then
+        If Directory.Exists(App.PathProject & "\_ZaslaneRecepty") Then
             ' aktualizovat
-            xPack = Directory.GetFiles("c:\Private\Project\_ZaslaneRecepty", "*.ecf")
+            xPack = Directory.GetFiles(App.PathProject & "\_ZaslaneRecepty", "*.ecf")
             ' UBound of an empty array is -1, so this skips the work when no pack is present.
             If UBound(xPack) > -1 Then
                 mBackbroundLabelText = Lng("IMR00139") + "..."
@@ -332,7 +332,7 @@ Partial Module Functions
                                     ' The timestamp keeps logs from successive packs apart. Two
                                     ' packs finishing in the same second overwrite each other's
                                     ' copy.
-                                    File.Copy(mImportFileAfter & "errorlog.log", "c:\Private\Project\_ZaslaneRecepty\ERR\errorlog_" & Format(Now, "yyyyMMdd_HHmmss") & ".log", True)
+                                    File.Copy(mImportFileAfter & "errorlog.log", App.PathProject & "\_ZaslaneRecepty\ERR\errorlog_" & Format(Now, "yyyyMMdd_HHmmss") & ".log", True)
                                 End If
                                 ' The pack is deleted even when some of its recipes failed.
                                 File.Delete(xPack(i))

@@ -140,7 +140,7 @@ Partial Module Functions
             mFiles_Temp = Directory.GetFiles(App.PathApplicationData & "\Temp\~1")
             For i = 0 To UBound(mFiles_Temp)
                 If LCase(Right(mFiles_Temp(i), 4)) = ".jpg" Or LCase(Right(mFiles_Temp(i), 4)) = ".gif" Then
-                    File.Copy(mFiles_Temp(i), "c:\Private\Project\elbeVio\bin\Debug\NK_Pictures\Main\" & mFileSuck(mFiles_Temp(i)), True)
+                    File.Copy(mFiles_Temp(i), App.PathProject & "\elbeVio\bin\Debug\NK_Pictures\Main\" & mFileSuck(mFiles_Temp(i)), True)
                 End If
             Next
         End If

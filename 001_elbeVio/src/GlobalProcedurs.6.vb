@@ -262,7 +262,7 @@ Partial Module GlobalProcedurs
     Public Sub LoadOldECF()
 
         FInfo.Show()
-        Dim mFiles() As String = System.IO.Directory.GetFiles("c:\Private\Project\_ZaslaneRecepty\Načíst\")
+        Dim mFiles() As String = System.IO.Directory.GetFiles(App.PathProject & "\_ZaslaneRecepty\Načíst\")
         ' UBound is the file count minus one, which matches the last mI passed to InfoRepainted.
         FInfo.FProgress.Maximum = UBound(mFiles)
         InfoRepainted(1)
@@ -276,8 +276,8 @@ Partial Module GlobalProcedurs
                     ' The source is deleted only after the copy is confirmed to exist, so a failed
                     ' copy never loses the file. File.Copy throws when the target already exists,
                     ' and files that fail import stay where they are.
-                    System.IO.File.Copy(mFiles(mI), "c:\Private\Project\_ZaslaneRecepty\Načteno\" & mFileSuck(mFiles(mI)))
-                    If System.IO.File.Exists("c:\Private\Project\_ZaslaneRecepty\Načteno\" & mFileSuck(mFiles(mI))) Then
+                    System.IO.File.Copy(mFiles(mI), App.PathProject & "\_ZaslaneRecepty\Načteno\" & mFileSuck(mFiles(mI)))
+                    If System.IO.File.Exists(App.PathProject & "\_ZaslaneRecepty\Načteno\" & mFileSuck(mFiles(mI))) Then
                         System.IO.File.Delete(mFiles(mI))
                     End If
                 End If

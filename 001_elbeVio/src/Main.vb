@@ -225,6 +225,7 @@ Module Main
         Dim Path As String
         Dim PathApplicationData As String
         Dim PathStartup As String
+        Dim PathProject As String
         Dim Work As String
         Dim Development As Boolean
         Dim EditInidata As Boolean
