@@ -174,6 +174,29 @@ Public Class PackTests
         Assert.False(File.Exists(mNew))
     End Sub
 
+    ''' <summary>
+    ''' A pack a user's program exported (named by the user's ID and the time) and placed in the submitted-packs
+    ''' folder of the admin's project folder is imported by Administrace › Načtení zaslaných balíčků.
+    ''' </summary>
+    <Fact>
+    Public Sub AdminImportsASubmittedPack()
+        TestEnv.StartProgram()
+        AddRecipe("U1", "Bramboračka")
+        Assert.Equal("True", elbeVio.Functions.eExportECF_New(elbeVio.Main.App.PathApplicationData & "\SendRecipes"))
+        Dim mSent As String = Directory.GetFiles(TestEnv.Native(elbeVio.Main.App.PathApplicationData & "\SendRecipes"), "*.ecf").Single()
+        Dim mSubmitted As String = Path.Combine(TestEnv.StartProgram(True), "_ZaslaneRecepty", Path.GetFileName(mSent))
+        Directory.CreateDirectory(Path.GetDirectoryName(mSubmitted))
+        File.Copy(mSent, mSubmitted)
+        Using mAdmin As New elbeVio.FAdmin
+            mAdmin.Show()
+            mAdmin.FBLoadRecipePacks.PerformClick()
+        End Using
+        Assert.Equal({elbeVio.Functions.Lng("ADM00004")}, TestEnv.Messages)
+        Assert.Equal("Bramboračka", TestEnv.Sql("SELECT RNAME FROM RECIPE"))
+        ' The code deletes an imported pack.
+        Assert.False(File.Exists(mSubmitted))
+    End Sub
+
     <Fact>
     Public Sub WizardDownloadsAndImportsTheChosenPackForAPaidUser()
         ServePack("20310401", "Polévky|1|0|0", MakePack("20310401", "Kulajda"))

@@ -25,6 +25,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AdminStartWorksInTheProjectFolderOfTheSetting()
+        Dim mProject As String = TestEnv.StartProgram(True)
+        Assert.True(elbeVio.Main.App.EKAdmin)
+        Assert.Equal(mProject & "\elbeVio\bin\Debug\_ProgramData", elbeVio.Main.App.PathApplicationData)
+        Assert.Equal(mProject & "\elbeVio\bin\Debug\NK_data.dnk", elbeVio.Main.App.DBPath)
+        ' The working folders were made and can be written to: no message.
+        Assert.Empty(TestEnv.Messages)
+        Assert.Equal(Data.ConnectionState.Open, ixteNia.Firebird.myConnection.State)
+    End Sub
+
+    <Fact>
     Public Sub EveryFormFindsItsResources()
         TestEnv.StartProgram()
         Dim mFailed As New List(Of String)

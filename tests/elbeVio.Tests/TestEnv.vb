@@ -28,13 +28,16 @@ Public Module TestEnv
     ''' <summary>
     ''' The start as the program does it: FSplash's settings (registry DataPath pointing at a new data
     ''' folder), FMain's LoadParameters1, the database that ixteNia installs from data.int,
-    ''' PripojeniTabulky and LoadParameters2.
+    ''' PripojeniTabulky and LoadParameters2. With mAdmin: admin mode (ECAdmin), the new folder being the
+    ''' maker's project folder (ProjectPath).
     ''' </summary>
-    Public Function StartProgram() As String
+    Public Function StartProgram(Optional mAdmin As Boolean = False) As String
         ClearMessages()
         Dim mData As String = NewDataFolder()
         elbeVio.Functions.SetRegistryValue("DataPath", mData)
         elbeVio.Functions.SetRegistryValue("Language", "czech")
+        elbeVio.Functions.SetRegistryValue("ECAdmin", If(mAdmin, "1", "0"))
+        elbeVio.Functions.SetRegistryValue("ProjectPath", mData)
         ixteNia.Firebird.CloseSQLConnection()
         elbeVio.Main.App = New elbeVio.Main.SetingsEK
         elbeVio.Main.LngTmp.Clear()
@@ -44,7 +47,7 @@ Public Module TestEnv
         End Using
         elbeVio.Main.App.Path = BinDir
         elbeVio.xGlobal.LoadParameters1()
-        CopyTemplates(mData)
+        CopyTemplates(Native(elbeVio.Main.App.PathApplicationData))
         Directory.CreateDirectory(Path.GetDirectoryName(Native(elbeVio.Main.App.DBPath)))
         File.Copy(Path.Combine(BinDir, "data.int"), Native(elbeVio.Main.App.DBPath))
         Assert.True(elbeVio.xInternal.PripojeniTabulky())
