@@ -12,6 +12,9 @@ if [ "${1:-}" = "test" ]; then
   RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
   OUT=$PWD/tests/elbeVio.Tests/bin/$CONF/net48
   export MONO_IOMAP=all
+  # The users' culture and the .NET Framework 4 key, as run.sh sets them.
+  unset LC_ALL; export LANG=cs_CZ.UTF-8
+  mkdir -p "${MONO_REGISTRY_PATH:-/etc/mono/registry}/LocalMachine/software/microsoft/.netframework/v4.0.30319/skus/.netframework,version=v4.0"
   # Each test class runs in a process of its own: the program keeps its state in modules and in the
   # forms' default instances, as one run of the program does.
   RC=0

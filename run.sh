@@ -23,8 +23,15 @@ ET.ElementTree(root).write(f)
 PY
 mkdir -p "$DATA/Templates"
 cp -rn "$BIN/Templates/." "$DATA/Templates/"
+# The key under which Windows registers the full .NET Framework 4 (Mono is the full 4.x framework):
+# the crash report looks for it in LocalMachine, which Mono keeps in /etc/mono/registry.
+mkdir -p "${MONO_REGISTRY_PATH:-/etc/mono/registry}/LocalMachine/software/microsoft/.netframework/v4.0.30319/skus/.netframework,version=v4.0"
 
 export MONO_IOMAP=all
+# The users' culture: the stored values are in Czech format (Mono carries its own culture data).
+unset LC_ALL; export LANG=cs_CZ.UTF-8
+# Windows' file manager: the stand-in stubs/explorer/explorer.exe.
+export PATH="$ROOT/stubs/explorer:$PATH"
 # The programs start each other as App.Path & "\x.exe": Mono then takes the folder above as the
 # application base, so the assemblies are looked up here too.
 export MONO_PATH="$BIN"

@@ -900,7 +900,8 @@ Module xInternal
 
         For i = 0 To (UBound(GridRecipeCollumn))
             If (i > (FMain.FGrid.ColumnCount - 1)) Then Exit For
-            FMain.FGrid.Columns(i).Width = FMain.FGrid.Width * (GridRecipeCollumn(i).mWidth / 100)
+            ' A width below the column's minimum becomes the minimum, as .NET does (Mono throws).
+            FMain.FGrid.Columns(i).Width = Math.Max(FMain.FGrid.Columns(i).MinimumWidth, FMain.FGrid.Width * (GridRecipeCollumn(i).mWidth / 100))
         Next
 
         FMain.FGrid.Columns(1).Width = 30
@@ -947,7 +948,8 @@ Module xInternal
 
         For i = 0 To (UBound(GridMenuCollumn))
             If (i > (FMain.FGrid2.ColumnCount - 1)) Then Exit For
-            FMain.FGrid2.Columns(i).Width = FMain.FGrid2.Width * (GridMenuCollumn(i).mWidth / 100)
+            ' A width below the column's minimum becomes the minimum, as .NET does (Mono throws).
+            FMain.FGrid2.Columns(i).Width = Math.Max(FMain.FGrid2.Columns(i).MinimumWidth, FMain.FGrid2.Width * (GridMenuCollumn(i).mWidth / 100))
         Next
 
         FMain.FGrid2.Columns(1).Width = 30

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports Microsoft.Win32
 
 ''' <summary>
 ''' The texts of the language file on the screens, and the crash report that hands the error log on.
@@ -28,8 +27,8 @@ Public Class LanguageAndReportTests
     End Sub
 
     ''' <summary>
-    ''' The handler first looks for .NET Framework 4 Extended in HKLM (always there on Windows, not under
-    ''' Mono): the key is made for the test if missing, and removed again.
+    ''' The handler first looks for .NET Framework 4 Extended in HKLM, which the test step registers
+    ''' as run.sh does.
     ''' </summary>
     <Fact>
     Public Sub CrashReportHandsOnTheErrorLogAndRemovesIt()
@@ -40,33 +39,22 @@ Public Class LanguageAndReportTests
         Dim mHandler As MethodInfo = GetType(elbeVio.My.MyApplication).GetMethod("MyApplication_UnhandledException", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim mArgs As Object() = {elbeVio.My.MyProject.Application, New Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs(False, New Exception("x"))}
 
-        Const mKey As String = "SOFTWARE\Microsoft\.NETFramework\v4.0.30319\SKUs\.NETFramework,Version=v4.0"
-        Dim mMissing As String = Nothing
-        Dim mParts() As String = mKey.Split("\"c)
-        For mI As Integer = 1 To mParts.Length
-            If Registry.LocalMachine.OpenSubKey(String.Join("\", mParts, 0, mI)) Is Nothing Then mMissing = String.Join("\", mParts, 0, mI) : Exit For
-        Next
-        If mMissing IsNot Nothing Then Registry.LocalMachine.CreateSubKey(mKey).Close()
-        Try
-            ' "No" to the question: nothing is sent, the log stays.
-            TestEnv.Answers.Enqueue(DialogResult.No)
-            mHandler.Invoke(elbeVio.My.MyProject.Application, mArgs)
-            Assert.Single(TestEnv.Messages)
-            Assert.False(Directory.Exists(mOutbox))
-            Assert.True(File.Exists(TestEnv.Native(mLog)))
+        ' "No" to the question: nothing is sent, the log stays.
+        TestEnv.Answers.Enqueue(DialogResult.No)
+        mHandler.Invoke(elbeVio.My.MyProject.Application, mArgs)
+        Assert.StartsWith("V programu došlo k chybě!", TestEnv.Messages.Single())
+        Assert.False(Directory.Exists(mOutbox))
+        Assert.True(File.Exists(TestEnv.Native(mLog)))
 
-            TestEnv.Answers.Enqueue(DialogResult.Yes)
-            mHandler.Invoke(elbeVio.My.MyProject.Application, mArgs)
-            Dim mMail As String = File.ReadAllText(Directory.GetFiles(mOutbox, "*.txt").Single())
-            Assert.Contains("To: err@recipes-app.example", mMail)
-            Assert.Contains("Attachment: " & mLog, mMail)
-            Assert.Contains("tix: logged before the crash", mMail)
-            Assert.Contains("System.Exception: x", mMail)
-            Assert.False(File.Exists(TestEnv.Native(mLog)))
-            Assert.Equal("Program bude ukončen", TestEnv.Messages.Last())
-        Finally
-            If mMissing IsNot Nothing Then Registry.LocalMachine.DeleteSubKeyTree(mMissing)
-        End Try
+        TestEnv.Answers.Enqueue(DialogResult.Yes)
+        mHandler.Invoke(elbeVio.My.MyProject.Application, mArgs)
+        Dim mMail As String = File.ReadAllText(Directory.GetFiles(mOutbox, "*.txt").Single())
+        Assert.Contains("To: err@recipes-app.example", mMail)
+        Assert.Contains("Attachment: " & mLog, mMail)
+        Assert.Contains("tix: logged before the crash", mMail)
+        Assert.Contains("System.Exception: x", mMail)
+        Assert.False(File.Exists(TestEnv.Native(mLog)))
+        Assert.Equal("Program bude ukončen", TestEnv.Messages.Last())
     End Sub
 
 End Class

@@ -95,6 +95,8 @@ Public Class MainWindowTests
         ' The top node and then the search button: the grid is loaded twice in a row.
         ShowAllRecipes()
         Assert.Equal("T1,T2", GridIds(Win.FGrid))
+        ' The columns take their stored shares of the grid ("…|38,13559|…", in Czech format).
+        Assert.Equal(CInt(Win.FGrid.Width * 38.13559 / 100), Win.FGrid.Columns(2).Width)
         SelectNode(Win.FStrom.Nodes(0).Nodes("2"))
         Assert.Equal("T1", GridIds(Win.FGrid))
         SelectNode(Win.FStrom.Nodes("ErrorRecipe"))
@@ -269,6 +271,7 @@ Public Class MainWindowTests
         Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabMenu")
         Win.FBHledej2.PerformClick()
         Assert.Equal("M1,M2", GridIds(Win.FGrid2))
+        Assert.Equal(CInt(Win.FGrid2.Width * 63.48074 / 100), Win.FGrid2.Columns(2).Width)
 
         ' Delete asks first; No keeps everything.
         Mark(Win.FGrid2, "M1")

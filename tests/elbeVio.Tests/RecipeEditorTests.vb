@@ -326,7 +326,7 @@ Public Class RecipeEditorTests
         Assert.StartsWith(elbeVio.Functions.Lng("EDR00086"), TestEnv.Messages.Single())
         Dim mID As String = TestEnv.Sql("SELECT rID FROM Recipe WHERE rName = 'Chléb'")
         Assert.Equal("1421", TestEnv.Sql("SELECT rEnergyValue FROM Recipe WHERE rID = '" & mID & "'"))
-        Assert.Equal("1.5", TestEnv.Sql("SELECT rFats FROM Recipe WHERE rID = '" & mID & "'"))
+        Assert.Equal("1,5", TestEnv.Sql("SELECT rFats FROM Recipe WHERE rID = '" & mID & "'"))
     End Sub
 
     <Fact>
