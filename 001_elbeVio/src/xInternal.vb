@@ -738,7 +738,7 @@ Module xInternal
             'pridani novych hodnot do databaze a ziskani jejich id
             For i = 0 To UBound(mNewCategory)
                 If IsNumeric(mNewCategory(i)) = False Then
-                    mNewCategory(i) = eCategoryToID(mNewCategory(i), False)
+                    mNewCategory(i) = eCategoryToID(mNewCategory(i), mIsMenu)
                 End If
                 If mNewCategory(i) <> "" Then
                     ExecuteSQL("INSERT INTO " & mTable & " (RCATEGORY_ID, ITEM_ID" & mANameField & ") VALUES (" & mNewCategory(i) & ", " & SaveField(mRecipeID, 0) & mANameFieldValue & ")", False)

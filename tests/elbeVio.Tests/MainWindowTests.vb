@@ -354,6 +354,9 @@ Public Class MainWindowTests
         ' The editor shows the stored row and the marked recipe after it; saving keeps both, once.
         Assert.Equal("Guláš;Knedlíky;", mLoaded)
         Assert.Equal("T1,T2", TestEnv.Sql("SELECT LIST(RRECIPE_ID, ',') FROM (SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RPARENT_ID = 'M1' ORDER BY RLIST)"))
+        ' The menu had no category: it is linked to the menu categories' default (2, "Ostatní
+        ' menu"), not to the recipe categories' one (18).
+        Assert.Equal("2", TestEnv.Sql("SELECT LIST(RCATEGORY_ID) FROM CATEGORIESMENULINK WHERE ITEM_ID = 'M1'"))
     End Sub
 
 End Class
