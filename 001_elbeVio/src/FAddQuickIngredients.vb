@@ -1,12 +1,12 @@
 Public Class FAddQuickIngredients
     Private Sub FBStorno_Click(sender As Object, e As EventArgs) Handles FBStorno.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub FBOK_Click(sender As Object, e As EventArgs) Handles FBOK.Click
         ' Only OK clears this hidden flag; Cancel leaves it unchanged.
         FIsStorno.Checked = False
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub FAddQuickIngredients_Activated(sender As Object, e As EventArgs) Handles Me.Activated

@@ -163,8 +163,8 @@ Public Class FAddRecipe
     End Sub
 
     Private Sub FBStorno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FBStorno.Click
-        ' Hide keeps mSelectedID and leaves FSelectRecipesID untouched.
-        Me.Hide()
+        ' Ending the dialog keeps mSelectedID and leaves FSelectRecipesID untouched.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click

@@ -69,10 +69,11 @@ Public Class FCategory
 
     Private Sub FBStorno_Click(sender As System.Object, e As System.EventArgs) Handles FBStorno.Click
 
-        ' The form is hidden, not closed, so the caller can read FTextValues after it closes.
+        ' Ending the dialog through DialogResult hides it without disposing it, so the caller can
+        ' read FTextValues after it closes.
         FTextValues.Text = ""
 
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
 
     End Sub
 
@@ -92,7 +93,7 @@ Public Class FCategory
             FTextValues.Text = "DELALL"
         End If
 
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
 
     End Sub
 

@@ -50,6 +50,10 @@ Partial Public Class FMain
             TabControl2.SizeMode = TabSizeMode.Normal
             TabControl2.SizeMode = TabSizeMode.Fixed
 
+            ' Mono lays a ToolStripTextBox out at the width of its text, AutoSize False or not: the
+            ' empty quick-search box would be 1 px wide there, so its designed size is its minimum.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then FQuickSearch.TextBox.MinimumSize = FQuickSearch.Size
+
             SetSplitContainers()
 
             ' Localization runs only while ToolStripButton2 still carries this exact text. With

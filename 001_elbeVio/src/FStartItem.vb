@@ -20,7 +20,7 @@ Public Class FStartItem
     End Sub
 
     Private Sub FBStorno_Click(sender As Object, e As EventArgs) Handles FBStorno.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub FBOK_Click(sender As Object, e As EventArgs) Handles FBOK.Click
@@ -85,7 +85,7 @@ Public Class FStartItem
                 .FText.Text = Lng("GLO00029")
                 .Show()
             End With
-            Me.Hide()
+            Me.DialogResult = DialogResult.Cancel
         Else
             If FName.Text = "" Then
                 I = MessageBox.Show(Lng("ERR00010") & " '" & Label1.Text & "'", Lng("ERR00011"), MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -69,13 +69,17 @@ Public Class FormsTests
     End Sub
 
     <Fact>
-    Public Sub NewMenuIsSavedWithThePickedRecipesInOrder()
+    Public Sub NewMenuIsSavedWithThePickedCategoryAndRecipesInOrder()
         TestEnv.StartProgram()
         AddRecipes("r1", "r2", "r3")
-        ' New menu (toolbar "new menu"): name, two recipes from the picker, OK.
+        ' New menu (toolbar "new menu"): name, a menu category and two recipes from the pickers, OK.
         TestEnv.DialogActions("FEditMenu") = Sub(f)
                                                   Dim mForm As FEditMenu = CType(f, FEditMenu)
                                                   mForm.FTName.Text = "Nedelni obed"
+                                                  TestEnv.DialogActions("FCategory") = Sub(p)
+                                                                                            CType(p, FCategory).FTreeCategory.Nodes.Find("1", True)(0).Checked = True
+                                                                                            CType(p, FCategory).FBOK.PerformClick()
+                                                                                        End Sub
                                                   ' The picker lists the recipes on its first timer tick, showing MAI00121 meanwhile.
                                                   WhenReady("FAddRecipe", Function(p) CType(p, FAddRecipe).FGrid2.Rows.Count > 0 AndAlso Not CType(p, FAddRecipe).Label1.Text.StartsWith(Functions.Lng("MAI00121")),
                                                             Sub(p)
@@ -84,6 +88,7 @@ Public Class FormsTests
                                                                 CType(p, FAddRecipe).FBOK.PerformClick()
                                                             End Sub)
                                                   Later(Sub()
+                                                            mForm.Button1.PerformClick()
                                                             mForm.Button4.PerformClick()
                                                             mForm.FBOK.PerformClick()
                                                         End Sub)
@@ -94,6 +99,7 @@ Public Class FormsTests
         Assert.NotEqual("", mMenuID)
         Assert.Equal("r2", TestEnv.Sql("SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RLIST = 1 AND RPARENT_ID = '" & mMenuID & "'"))
         Assert.Equal("r1", TestEnv.Sql("SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RLIST = 2 AND RPARENT_ID = '" & mMenuID & "'"))
+        Assert.Equal("1", TestEnv.Sql("SELECT LIST(RCATEGORY_ID) FROM CATEGORIESMENULINK WHERE ITEM_ID = '" & mMenuID & "'"))
     End Sub
 
     <Fact>

@@ -119,6 +119,12 @@ Public Class MainWindowTests
         Win.FBNoHledej.PerformClick()
         Assert.Equal("T3,T4", GridIds(Win.FGrid))
         Assert.True(Win.FCIsBio.Checked)
+        ' The toolbar's quick-search box has its designed width and moves to the first name that
+        ' starts with its text.
+        Win.ToolStrip2.PerformLayout()
+        Assert.Equal(200, Win.FQuickSearch.TextBox.Width)
+        Win.FQuickSearch.Text = "pol"
+        Assert.Equal("T4", Trim(CStr(Win.FGrid.CurrentRow.Cells(0).Value)))
     End Sub
 
     <Fact>

@@ -15,6 +15,7 @@ Public Class RecipeEditorTests
         With elbeVio.My.MyProject.Forms
             .FAddTag = Nothing
             .FAddQuickIngredients = Nothing
+            .FCategory = Nothing
             .FLinkNutrition = Nothing
             .FEditNutrition = Nothing
             .FConvertRecipe = Nothing
@@ -47,7 +48,8 @@ Public Class RecipeEditorTests
     ''' <summary>
     ''' What to do in a modal form of the given type when it opens. The action runs from the
     ''' dialog's own message loop, so a dialog it opens in turn is answered too; a dialog the
-    ''' action leaves open is closed, so that a failing step cannot hang the test.
+    ''' action leaves open is ended, so that a failing step cannot hang the test (through
+    ''' DialogResult: Mono ignores Close on a dialog left disabled).
     ''' </summary>
     Private Sub OnDialog(mType As String, mAction As Action(Of Form))
         TestEnv.DialogActions(mType) =
@@ -56,7 +58,7 @@ Public Class RecipeEditorTests
                     Try
                         mAction(mDialog)
                     Finally
-                        If mDialog.Visible Then mDialog.Close()
+                        If mDialog.Visible Then mDialog.DialogResult = DialogResult.Cancel
                     End Try
                 End Sub))
     End Sub
@@ -125,11 +127,23 @@ Public Class RecipeEditorTests
     <Fact>
     Public Sub NewRecipeFromTheMenuSavesNameIngredientsProceduresRatingAndTags()
         StartProgram()
+        Dim mEnabled As Boolean = False
         OnDialog("FEditRecipe",
             Sub(mDialog)
                 Dim f As elbeVio.FEditRecipe = CType(mDialog, elbeVio.FEditRecipe)
                 f.FTName.Text = "Bábovka"
-                f.FTCategory.Text = "1"
+                ' Two categories ticked in the picker and taken with its own OK; the editor must
+                ' take input again afterwards.
+                OnDialog("FCategory",
+                    Sub(mPicker)
+                        With CType(mPicker, elbeVio.FCategory)
+                            .FTreeCategory.Nodes.Find("1", True)(0).Checked = True
+                            .FTreeCategory.Nodes.Find("2", True)(0).Checked = True
+                            .FBOK.PerformClick()
+                        End With
+                    End Sub)
+                f.Button7.PerformClick()
+                mEnabled = f.Enabled
                 TypeIngredient(f, 250, "g", "mouka")
                 f.ToolButtonIngredients.PerformClick()
                 f.FGridIngredients.CurrentCell = f.FGridIngredients.Item(3, 1)
@@ -150,6 +164,7 @@ Public Class RecipeEditorTests
             End Sub)
         elbeVio.xGlobal.mNewRecipe()
 
+        Assert.True(mEnabled)
         Assert.Equal("", String.Join("|", TestEnv.Messages))
         Dim mID As String = TestEnv.Sql("SELECT rID FROM Recipe WHERE rName = 'Bábovka'")
         Assert.NotEqual("", mID)
@@ -161,7 +176,7 @@ Public Class RecipeEditorTests
         Assert.Contains("<P><T><![CDATA[Smíchat.]]></T><I></I></P><P><T><![CDATA[Péct 40 minut.]]></T><I></I></P>",
                         TestEnv.Sql("SELECT rProcedure FROM Recipe WHERE rID = '" & mID & "'"))
         Assert.Equal("sladké", TestEnv.Sql("SELECT T.rText FROM TAGS T JOIN TAGSLINK L ON L.rTag_ID = T.rID WHERE L.rLink_ID = '" & mID & "' AND L.rTypeLink = 0"))
-        Assert.Equal("1", TestEnv.Sql("SELECT rCategory_ID FROM CATEGORIESLINK WHERE Item_ID = '" & mID & "'"))
+        Assert.Equal("1,2", Column("SELECT rCategory_ID FROM CATEGORIESLINK WHERE Item_ID = '" & mID & "' ORDER BY rCategory_ID"))
     End Sub
 
     <Fact>
@@ -337,18 +352,19 @@ Public Class RecipeEditorTests
         f.FTCategory.Text = "1"
         OnDialog("FAddQuickIngredients",
             Sub(mDialog)
-                CType(mDialog, elbeVio.FAddQuickIngredients).FIngredients.Text = "1 l mléka"
-                CType(mDialog, elbeVio.FAddQuickIngredients).FBStorno.PerformClick()
-            End Sub)
-        f.ToolStripButton1.PerformClick()
-        Assert.Equal(1, f.FGridIngredients.RowCount)
-
-        OnDialog("FAddQuickIngredients",
-            Sub(mDialog)
                 CType(mDialog, elbeVio.FAddQuickIngredients).FIngredients.Text = "250 g mouka" & vbCrLf & "2 ks vejce" & vbCrLf & "Náplň:" & vbCrLf & "džem"
                 CType(mDialog, elbeVio.FAddQuickIngredients).FBOK.PerformClick()
             End Sub)
         f.ToolStripButton1.PerformClick()
+        Assert.True(f.Enabled)
+
+        OnDialog("FAddQuickIngredients",
+            Sub(mDialog)
+                CType(mDialog, elbeVio.FAddQuickIngredients).FIngredients.Text = "1 l mléka"
+                CType(mDialog, elbeVio.FAddQuickIngredients).FBStorno.PerformClick()
+            End Sub)
+        f.ToolStripButton1.PerformClick()
+        Assert.Equal(4, f.FGridIngredients.RowCount)
         f.FBOK.PerformClick()
 
         Dim mID As String = TestEnv.Sql("SELECT rID FROM Recipe WHERE rName = 'Palačinky'")
