@@ -121,6 +121,12 @@ Public Class MainWindowTests
         Win.FBNoHledej.PerformClick()
         Assert.Equal("T3,T4", GridIds(Win.FGrid))
         Assert.True(Win.FCIsBio.Checked)
+        ' The toolbar's quick-search box has its designed width and moves to the first name that
+        ' starts with its text.
+        Win.ToolStrip2.PerformLayout()
+        Assert.Equal(200, Win.FQuickSearch.TextBox.Width)
+        Win.FQuickSearch.Text = "pol"
+        Assert.Equal("T4", Trim(CStr(Win.FGrid.CurrentRow.Cells(0).Value)))
     End Sub
 
     <Fact>
@@ -357,6 +363,9 @@ Public Class MainWindowTests
         ' The editor shows the stored row and the marked recipe after it; saving keeps both, once.
         Assert.Equal("Guláš;Knedlíky;", mLoaded)
         Assert.Equal("T1,T2", TestEnv.Sql("SELECT LIST(RRECIPE_ID, ',') FROM (SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RPARENT_ID = 'M1' ORDER BY RLIST)"))
+        ' The menu had no category: it is linked to the menu categories' default (2, "Ostatní
+        ' menu"), not to the recipe categories' one (18).
+        Assert.Equal("2", TestEnv.Sql("SELECT LIST(RCATEGORY_ID) FROM CATEGORIESMENULINK WHERE ITEM_ID = 'M1'"))
     End Sub
 
 End Class
