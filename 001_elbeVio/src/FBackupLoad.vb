@@ -45,7 +45,7 @@ Public Class FBackupLoad
                                 ' The flag is written before Restart, so it is already in the
                                 ' registry when the program starts again.
                                 Call SetRegistryValue("DatabaseUpdate", "1")
-                                System.Windows.Forms.Application.Restart()
+                                mRestartApplication()
                             End If
                         Else
 
@@ -195,7 +195,7 @@ Public Class FBackupLoad
                                 FInfo.Hide()
                                 MsgBox(Lng("DTB00029") & "." & vbNewLine & vbNewLine & Lng("SET00103") & ".", MsgBoxStyle.Information, Lng("DTB00010"))
                                 Call SetRegistryValue("DatabaseUpdate", "1")
-                                System.Windows.Forms.Application.Restart()
+                                mRestartApplication()
                             Else
                                 FInfo.Hide()
                                 MsgBox(Lng("DTB00027") & "!" & vbNewLine & vbNewLine & Lng("DTB00031"), MsgBoxStyle.Critical, Lng("ERR00011"))

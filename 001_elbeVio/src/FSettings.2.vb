@@ -398,7 +398,7 @@ Partial Public Class FSettings
             ' just above.
             System.IO.File.Copy(OpenFileDialog.FileName, Main.App.DBPath)
             ' Restarting makes the application open the restored file as its database.
-            Application.Restart()
+            mRestartApplication()
 					End If
 				End If
 			End If

@@ -508,7 +508,7 @@ Partial Public Class FSettings
                         End If
                         MsgBox(Lng("SET00103") & ".", MsgBoxStyle.Information, Lng("SET00131"))
                         ' A restart makes the application open the database from the new folder.
-                        Application.Restart()
+                        mRestartApplication()
                     End If
                 End If
 

@@ -348,6 +348,22 @@ Partial Module GlobalProcedurs
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Application.Restart. Under Mono its Application.Exit, called from a dialog, ends only the
+    ''' dialog's message loop, so the process stays; and it starts the new process at once, which
+    ''' hands over to this one through the single-instance pipe and ends. So under Mono the forms are
+    ''' closed, the process ends, and a shell starts the program again once it is gone.
+    ''' </summary>
+    Public Sub mRestartApplication()
+        If Type.GetType("Mono.Runtime") Is Nothing Then
+            Application.Restart()
+        Else
+            Application.Exit()
+            Process.Start("/bin/sh", "-c 'while kill -0 " & Process.GetCurrentProcess.Id & " 2>/dev/null; do sleep 0.2; done; exec mono ""$0"" ""$@""' """ & String.Join(""" """, Environment.GetCommandLineArgs()) & """")
+            Environment.Exit(0)
+        End If
+    End Sub
+
 #Region "Nastaveni seznamu polozek TreeView pro *UsefDefFields*"
     Public Sub mInsertNode(ByVal mName As String, ByVal mID As Integer, ByVal mParentID As Integer, ByRef mNodes() As TreeNode, ByVal mIndex As Integer, ByRef mTreeView As TreeView, Optional ByVal mPrefixKey As String = "", Optional ByVal mPictureIndex As Integer = 0)
         Dim i, mTextIndex As Integer

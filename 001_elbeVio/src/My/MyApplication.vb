@@ -46,6 +46,16 @@ Partial Friend Class MyApplication
             MsgBox("Program bude ukončen", MsgBoxStyle.Information, "Ukončení programu")
         End If
     End Sub
+
+    ''' <summary>
+    ''' Under Mono the Application.Exit that follows the handler ends only the message loop of the dialog
+    ''' the exception came from, so the process would stay with the database open and a new start would
+    ''' hand over to it. The process ends here instead.
+    ''' </summary>
+    Protected Overrides Function OnUnhandledException(ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) As Boolean
+        OnUnhandledException = MyBase.OnUnhandledException(e)
+        If e.ExitApplication AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Environment.Exit(0)
+    End Function
 End Class
 
 End Namespace
