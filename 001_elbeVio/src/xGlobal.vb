@@ -34,6 +34,8 @@ Module xGlobal
             .Height = mCInt(GetRegistryValue("WindowHeight", "600"))
             .Top = mCInt(GetRegistryValue("WindowTop", "0"))
             .Left = mCInt(GetRegistryValue("WindowLeft", "0"))
+            ' Under Mono a CenterScreen form is centred after Load, over the position set here.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then .StartPosition = FormStartPosition.Manual
 
             ' The stored number is cast to FormWindowState: 0 Normal, 1 Minimized, 2 Maximized.
             .WindowState = mCInt(GetRegistryValue("WindowState", "1"))

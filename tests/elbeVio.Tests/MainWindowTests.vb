@@ -3,7 +3,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The Recipes and Menu tabs of the main window: grid loading and search, marking rows, deleting,
-''' mass correction and advanced search, favourites, menus and the in-app elbeviosite: links.
+''' mass correction and advanced search, favourites, menus and the in-app elbeviosite: links; the
+''' window's place kept from one start to the next.
 ''' </summary>
 Public Class MainWindowTests
 
@@ -354,6 +355,16 @@ Public Class MainWindowTests
         ' The editor shows the stored row and the marked recipe after it; saving keeps both, once.
         Assert.Equal("Guláš;Knedlíky;", mLoaded)
         Assert.Equal("T1,T2", TestEnv.Sql("SELECT LIST(RRECIPE_ID, ',') FROM (SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RPARENT_ID = 'M1' ORDER BY RLIST)"))
+    End Sub
+
+    <Fact>
+    Public Sub WindowOpensWhereItWasClosed()
+        StartMainWindow()
+        Win.Location = New Point(123, 45)
+        ' Closing stores the place; the next window is a new default instance whose Load reads it.
+        Win.Close()
+        StartMainWindow()
+        Assert.Equal(New Point(123, 45), Win.Location)
     End Sub
 
 End Class
