@@ -504,6 +504,9 @@ Partial Public Class FMain
     End Sub
 
     Private Sub ZalohaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZalohaToolStripMenuItem.Click
+        ' Under Mono the clicked menu leaves the screen and lets go of the pointer only when messages
+        ' are processed, and none are while this waits for ixteNia.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Application.DoEvents()
         ' ixteNia.exe offers backup and restore of the database when it is current; the connection
         ' is closed so the file is free, and the next query opens it again.
         CloseSQLConnection()
