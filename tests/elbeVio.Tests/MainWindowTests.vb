@@ -3,7 +3,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The Recipes and Menu tabs of the main window: grid loading and search, marking rows, deleting,
-''' mass correction and advanced search, favourites, menus and the in-app elbeviosite: links.
+''' mass correction and advanced search, favourites, menus and the in-app elbeviosite: links; the
+''' window's place kept from one start to the next.
 ''' </summary>
 Public Class MainWindowTests
 
@@ -366,6 +367,16 @@ Public Class MainWindowTests
         ' The menu had no category: it is linked to the menu categories' default (2, "Ostatní
         ' menu"), not to the recipe categories' one (18).
         Assert.Equal("2", TestEnv.Sql("SELECT LIST(RCATEGORY_ID) FROM CATEGORIESMENULINK WHERE ITEM_ID = 'M1'"))
+    End Sub
+
+    <Fact>
+    Public Sub WindowOpensWhereItWasClosed()
+        StartMainWindow()
+        Win.Location = New Point(123, 45)
+        ' Closing stores the place; the next window is a new default instance whose Load reads it.
+        Win.Close()
+        StartMainWindow()
+        Assert.Equal(New Point(123, 45), Win.Location)
     End Sub
 
 End Class
