@@ -1,16 +1,15 @@
 #!/bin/bash
 # Starts elbeVio (default) or ixteNia under Mono, after ./build.sh.
 #   ./run.sh [elbeVio|ixteNia] [DATA_FOLDER]
-# DATA_FOLDER (default ~/elbeVio-data) becomes the registry value DataPath that both programs read;
-# the data-folder templates are copied into it when missing. Without a DISPLAY it runs under Xvfb
-# with the openbox window manager.
+# DATA_FOLDER becomes the registry value DataPath that both programs read (without it the stored one
+# stays, ~/elbeVio-data the first time); the data-folder templates are copied into it when missing.
+# Without a DISPLAY it runs under Xvfb with the openbox window manager.
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")" && pwd)
 PROG=${1:-elbeVio}
-DATA=$(mkdir -p "${2:-$HOME/elbeVio-data}" && cd "${2:-$HOME/elbeVio-data}" && pwd)
 BIN=$ROOT/001_elbeVio/src/bin/${CONF:-Release}/net48
 
-python3 - "$DATA" <<'PY'
+DATA=$(python3 - "${2:-}" <<'PY'
 import os, sys, xml.etree.ElementTree as ET
 d = os.path.expanduser('~/.mono/registry/CurrentUser/software/elbevio')
 os.makedirs(d, exist_ok=True)
@@ -19,9 +18,13 @@ root = ET.parse(f).getroot() if os.path.exists(f) else ET.Element('values')
 v = next((e for e in root if e.get('name') == 'DataPath'), None)
 if v is None:
     v = ET.SubElement(root, 'value', name='DataPath', type='string')
-v.text = sys.argv[1]
+if sys.argv[1] or not v.text:
+    v.text = os.path.abspath(os.path.expanduser(sys.argv[1] or '~/elbeVio-data'))
+os.makedirs(v.text, exist_ok=True)
 ET.ElementTree(root).write(f)
+print(v.text)
 PY
+)
 mkdir -p "$DATA/Templates"
 cp -rn "$BIN/Templates/." "$DATA/Templates/"
 # The key under which Windows registers the full .NET Framework 4 (Mono is the full 4.x framework):
