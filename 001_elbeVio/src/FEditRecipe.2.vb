@@ -241,7 +241,7 @@ Partial Public Class FEditRecipe
                 ' Without an imported picture no image is shown. FTPictureInfo still takes the
                 ' imported value.
                 If CashRecipeImportHtml.Picture IsNot Nothing Then
-                    FPicture.Image = Image.FromFile(mValidPicture(CashRecipeImportHtml.Picture))
+                    FPicture.Image = Image.FromFile(Replace(mValidPicture(CashRecipeImportHtml.Picture), "\", IO.Path.DirectorySeparatorChar))
                     FPicture = eResizeViewPicture(FPicture, CashRecipeImportHtml.Picture, 300)
                 Else
                     FPicture.Image = Nothing

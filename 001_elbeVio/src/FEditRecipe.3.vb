@@ -284,7 +284,7 @@ Partial Public Class FEditRecipe
                         If Dir(mFile) <> "" Then
                             ' Image.FromFile keeps the file open for as long as the image is
                             ' alive.
-                            .FPicture.Image = Image.FromFile(mFile)
+                            .FPicture.Image = Image.FromFile(Replace(mFile, "\", IO.Path.DirectorySeparatorChar))
                             .FTPictureInfo.Text = CStr(mGrid.Item(mIndex, mRow).Value)
                         End If
                     End If

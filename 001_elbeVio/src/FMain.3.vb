@@ -36,11 +36,12 @@ Partial Public Class FMain
         ' The menu toolbar's twin button takes the selection from the menu preview.
         Dim mHtml As WebBrowser = If(sender Is ToolStripButton34, FHtmlMenu, FHtmlRecipe)
         Dim DocText As HtmlDocument = mHtml.Document
-        If mHtml.DocumentText <> "" Then
+        ' Mono's browser keeps no document (README): there the calculator opens with nothing copied.
+        If mHtml.DocumentText <> "" Or Type.GetType("Mono.Runtime") IsNot Nothing Then
             ' The clipboard is cleared before copying so that an empty selection yields empty text
             ' instead of whatever was copied last.
             Clipboard.Clear()
-            DocText.ExecCommand("copy", False, Nothing)
+            If DocText IsNot Nothing Then DocText.ExecCommand("copy", False, Nothing)
             Dim Pole() As String = Split(Clipboard.GetText(), " ")
             With FConvertUnit
                 ' Clears the unit left from the last conversion, so a selection with no known unit
@@ -200,7 +201,7 @@ Partial Public Class FMain
                 Else
                     PictureBox31.Image = IppImage
                     mText = App.PathApplicationData & "\Temp\~3\~" & GenerCislo() & ".jpg"
-                    PictureBox31.Image.Save(mText)
+                    PictureBox31.Image.Save(Replace(mText, "\", IO.Path.DirectorySeparatorChar))
                 End If
             End If
             ' The numbers 0 to 8 map to name, ingredients, procedure, servings, time, author,
@@ -208,7 +209,7 @@ Partial Public Class FMain
             Select Case mTyp
                 Case 0
                     CashRecipeImportHtml.Name = QuickCleanString(mText)
-                    CashRecipeImportHtml.WWW = FHtmlWww.Document.Url.Host
+                    If FHtmlWww.Document IsNot Nothing Then CashRecipeImportHtml.WWW = FHtmlWww.Document.Url.Host
                     Button2.ImageIndex = 2
                 Case 1
                     ' The ingredients are passed together with those already captured.
@@ -219,7 +220,7 @@ Partial Public Class FMain
                     Button4.ImageIndex = 2
                     ' The language is guessed from the page's domain only when none is set yet, so
                     ' a language the user picked is never overwritten here.
-                    If CashRecipeImportHtml.Language = "" Then
+                    If CashRecipeImportHtml.Language = "" AndAlso FHtmlWww.Document IsNot Nothing Then
                         CashRecipeImportHtml.Language = mGetLanguageFromDomain(FHtmlWww.Document.Url.Host)
                         If CashRecipeImportHtml.Language <> "" And FTLanguage.Visible = True Then
                             FTLanguage.Text = CashRecipeImportHtml.Language

@@ -18,7 +18,7 @@ Public Class FView
 
     Public Sub RefreshView()
         ' A page loaded from an http address is left as is; only the generated preview is rebuilt.
-        If LCase(Strings.Left(FHtml.Url.ToString, 7)) = "http://" Then Exit Sub
+        If FHtml.Url IsNot Nothing AndAlso LCase(Strings.Left(FHtml.Url.ToString, 7)) = "http://" Then Exit Sub
         ' An empty template type becomes "2" and is kept, so later refreshes use the same
         ' template.
         If Text_TemplateType.Text = "" Then Text_TemplateType.Text = "2"
@@ -40,7 +40,7 @@ Public Class FView
         ' Clearing first means an empty selection yields empty text rather than whatever was on
         ' the clipboard before; the user's clipboard contents are replaced either way.
         Clipboard.Clear()
-        Document.ExecCommand("copy", False, args)
+        If Document IsNot Nothing Then Document.ExecCommand("copy", False, args)
         Dim txtClip As String = Clipboard.GetText()
         Dim arrTxtClip As String() = Split(txtClip, " ")
         Dim keyChar As Integer

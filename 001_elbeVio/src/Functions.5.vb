@@ -241,7 +241,7 @@ Partial Module Functions
         Dim mImage As Image
 
         If Trim(mPicturePath) <> "" Then
-            mImage = Image.FromFile(mPicturePath)
+            mImage = Image.FromFile(Replace(mPicturePath, "\", IO.Path.DirectorySeparatorChar))
             If Not mImage Is Nothing Then
                 If mImage.Width > mImage.Height Then
                     If mImage.Width > mMaxSize Then

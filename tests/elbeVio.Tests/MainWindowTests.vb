@@ -84,6 +84,34 @@ Public Class MainWindowTests
         GetType(elbeVio.FMain).GetMethod(mName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Win, mArgs)
     End Sub
 
+    ''' <summary>
+    ''' What to do in the next modal form of that type, run from its own message loop (so a dialog it
+    ''' opens in turn is answered too); the form is closed afterwards.
+    ''' </summary>
+    Private Shared Sub OnDialog(mType As String, mAction As Action(Of Form))
+        TestEnv.DialogActions(mType) = Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                  Try
+                                                                                      mAction(f)
+                                                                                  Finally
+                                                                                      If f.Visible Then f.Close()
+                                                                                  End Try
+                                                                              End Sub))
+    End Sub
+
+    ''' <summary>A JPEG picture of the given size, as the program stores them.</summary>
+    Private Shared Sub SaveJpg(mFile As String, mWidth As Integer, mHeight As Integer)
+        Directory.CreateDirectory(Path.GetDirectoryName(mFile))
+        Using mBitmap As New Bitmap(mWidth, mHeight)
+            mBitmap.Save(mFile, Imaging.ImageFormat.Jpeg)
+        End Using
+    End Sub
+
+    ''' <summary>A convertible recipe for 4 portions with 250 g of flour.</summary>
+    Private Shared Sub AddPortionRecipe()
+        Exec("INSERT INTO RECIPE (RID, RNAME, RBODYCOUNT, RUNIT) VALUES ('V1', 'Knedlíky', 4, 'porce')",
+             "INSERT INTO INGREDIENTS (RID, RRECIPE_ID, RLIST, RCAPTION, RQUANTITY, RUNIT) VALUES ('V1-1', 'V1', 1, 'mouka', 250, 'g')")
+    End Sub
+
     <Fact>
     Public Sub RecipeGridFollowsTheTreeAndHidesFaultyRecipes()
         StartMainWindow()
@@ -354,6 +382,104 @@ Public Class MainWindowTests
         ' The editor shows the stored row and the marked recipe after it; saving keeps both, once.
         Assert.Equal("Guláš;Knedlíky;", mLoaded)
         Assert.Equal("T1,T2", TestEnv.Sql("SELECT LIST(RRECIPE_ID, ',') FROM (SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RPARENT_ID = 'M1' ORDER BY RLIST)"))
+    End Sub
+
+    <Fact>
+    Public Sub RecipePreviewShowsItsMainAndProcedurePicturesScaled()
+        StartMainWindow()
+        Dim mPictures As String = TestEnv.Native(elbeVio.Main.App.PicturesPath)
+        SaveJpg(Path.Combine(mPictures, "Main", "p1.jpg"), 800, 600)
+        SaveJpg(Path.Combine(mPictures, "Procedure", "k1.jpg"), 700, 400)
+        Exec("INSERT INTO RECIPE (RID, RNAME, RPICTURE, RPROCEDURE) VALUES ('P1', 'Palačinky', 'p1.jpg', '<?xml version=""1.0"" encoding=""windows-1250""?><RP><P><T>Umíchat</T><I>k1.jpg</I></P><P><T>Smažit</T><I></I></P></RP>')")
+        ' Loading the grid shows the preview of its current recipe.
+        ShowAllRecipes()
+        Dim mHtml As String = elbeVio.Main.PreviewHtml(1)
+        Assert.Contains("/Main/p1.jpg"" width=""200"" height=""150""", mHtml)
+        Assert.Contains("k1.jpg"" align=""right"" width=""100"" height=""57""", mHtml)
+        Assert.Empty(Directory.GetFiles(TestEnv.Native(elbeVio.Main.App.PathApplicationData), "*_errorlog.log"))
+    End Sub
+
+    <Fact>
+    Public Sub FullViewRebuildsItsPageForTheTextSizeAndThePortions()
+        StartMainWindow()
+        AddPortionRecipe()
+        ShowAllRecipes()
+        Dim mSize As Integer = elbeVio.Main.App.TemplateMasterSize
+        Dim mPages As New List(Of String)
+        OnDialog("FView", Sub(f)
+                              Dim mView As elbeVio.FView = CType(f, elbeVio.FView)
+                              mPages.Add(elbeVio.Main.PreviewHtml(2))
+                              mView.ToolStripButton1.PerformClick()
+                              mPages.Add(elbeVio.Main.PreviewHtml(2))
+                              mView.ToolStripButton2.PerformClick()
+                              mPages.Add(elbeVio.Main.PreviewHtml(2))
+                              OnDialog("FConvertRecipe", Sub(c)
+                                                             CType(c, elbeVio.FConvertRecipe).FTBodyCount.Value = 8
+                                                             CType(c, elbeVio.FConvertRecipe).OK_Button.PerformClick()
+                                                         End Sub)
+                              mView.ToolStripButton3.PerformClick()
+                              mPages.Add(elbeVio.Main.PreviewHtml(2))
+                          End Sub)
+        Win.ToolStripButton1.PerformClick()
+        Assert.Equal(4, mPages.Count)
+        Assert.Contains("size=""" & mSize & """", mPages(0))
+        Assert.Contains("mouka 250 ", mPages(0))
+        Assert.Contains("size=""" & (mSize + 1) & """", mPages(1))
+        Assert.Contains("size=""" & mSize & """", mPages(2))
+        Assert.Contains("mouka 500 ", mPages(3))
+    End Sub
+
+    <Fact>
+    Public Sub UnitCalculatorOpensFromTheRecipeToolbarAndTheFullViewAndConverts()
+        StartMainWindow()
+        AddPortionRecipe()
+        ShowAllRecipes()
+        Dim mResults As New List(Of String)
+        Dim mConvert As Action(Of Form) = Sub(f)
+                                              Dim mUnit As elbeVio.FConvertUnit = CType(f, elbeVio.FConvertUnit)
+                                              mUnit.FTQuantity.Text = "250"
+                                              mUnit.FTUnit.Text = "g"
+                                              mUnit.FTUnit_Event.Text = "kg"
+                                              mResults.Add(mUnit.FTQuantity_Event.Text)
+                                          End Sub
+        OnDialog("FConvertUnit", mConvert)
+        Win.ToolStripButton23.PerformClick()
+        OnDialog("FView", Sub(f)
+                              OnDialog("FConvertUnit", mConvert)
+                              CType(f, elbeVio.FView).ToolStripButton4.PerformClick()
+                          End Sub)
+        Win.ToolStripButton1.PerformClick()
+        Assert.Equal(2, mResults.Count)
+        Assert.All(mResults, Sub(r) Assert.Equal(0.25, CDbl(r)))
+    End Sub
+
+    <Fact>
+    Public Sub RecipeCapturedFromATextFileOpensInTheEditor()
+        StartMainWindow()
+        Dim mFile As String = Path.Combine(TestEnv.NewDataFolder(), "recept.txt")
+        File.WriteAllText(mFile, "Bramboraky" & vbCrLf & "250 g mouka" & vbCrLf & "2 ks vejce" & vbCrLf & "Vse smichat a smazit.")
+        Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabWww")
+        ' The address box with a .txt file loads it into the text box; each button takes the selection.
+        Win.mNavigateDocument(mFile)
+        Dim mCapture = Sub(mFrom As String, mTo As String, mButton As Button)
+                           Dim mStart As Integer = Win.RTFBox.Text.IndexOf(mFrom)
+                           Win.RTFBox.Select(mStart, Win.RTFBox.Text.IndexOf(mTo) + mTo.Length - mStart)
+                           mButton.PerformClick()
+                       End Sub
+        mCapture("Bramboraky", "Bramboraky", Win.Button2)
+        mCapture("250 g", "vejce", Win.Button3)
+        mCapture("Vse", "smazit.", Win.Button4)
+        Assert.Empty(TestEnv.Messages)
+        Assert.True(Win.FBOK.Enabled)
+
+        Dim mSeen As String = ""
+        OnDialog("FEditRecipe", Sub(f)
+                                    Dim mEditor As elbeVio.FEditRecipe = CType(f, elbeVio.FEditRecipe)
+                                    mSeen = mEditor.FTName.Text & "|" & String.Join(",", mEditor.FGridIngredients.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(5).Value))) &
+                                            "|" & CStr(mEditor.FGridProcedures.Item(0, 0).Value)
+                                End Sub)
+        Win.FBOK.PerformClick()
+        Assert.Equal("Bramboraky|mouka,vejce,|Vse smichat a smazit.", mSeen)
     End Sub
 
 End Class

@@ -18,6 +18,7 @@ Public Class RecipeEditorTests
             .FLinkNutrition = Nothing
             .FEditNutrition = Nothing
             .FConvertRecipe = Nothing
+            .FEditPicture = Nothing
             .FEditRecipe = Nothing
         End With
     End Sub
@@ -393,6 +394,31 @@ Public Class RecipeEditorTests
         f.FBPictureDelete.PerformClick()
         f.FBOK.PerformClick()
         Assert.Equal("", TestEnv.Sql("SELECT rPicture FROM Recipe WHERE rID = '" & mID & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub StoredIngredientPictureOpensInThePictureDialogAndStays()
+        StartProgram()
+        Dim mID As String = SaveNewRecipe("Guláš", "", 0, "maso")
+        Dim mFile As String = TestEnv.Native(elbeVio.Main.App.PicturesPath & "\Ingredient\maso.jpg")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(mFile))
+        Using mBitmap As New Bitmap(500, 400)
+            mBitmap.Save(mFile, Imaging.ImageFormat.Jpeg)
+        End Using
+        Assert.Equal("OK", elbeVio.AuxiliaryFunction.ExecuteSQL("UPDATE Ingredients SET rPicture = 'maso.jpg' WHERE rRecipe_ID = '" & mID & "'", False))
+
+        Dim f As elbeVio.FEditRecipe = OpenEditor(mID)
+        f.FGridIngredients.CurrentCell = f.FGridIngredients.Item(3, 0)
+        Dim mShown As String = ""
+        OnDialog("FEditPicture",
+            Sub(mDialog)
+                mShown = CType(mDialog, elbeVio.FEditPicture).FTPictureInfo.Text
+                CType(mDialog, elbeVio.FEditPicture).OK_Button.PerformClick()
+            End Sub)
+        f.ToolStripButton9.PerformClick()
+        Assert.Equal("maso.jpg", mShown)
+        Assert.Equal("maso.jpg", CStr(f.FGridIngredients.Item(8, 0).Value))
+        Assert.Empty(TestEnv.Messages)
     End Sub
 
     <Fact>
