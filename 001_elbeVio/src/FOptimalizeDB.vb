@@ -296,13 +296,12 @@ Public Class FOptimalizeDB
                     If LCase(Strings.Right(Files(G), 4)) = ".jpg" Or LCase(Strings.Right(Files(G), 4)) = ".gif" Then
                         ' The copy in Temp\~2 is loaded rather than the original because
                         ' Image.FromFile keeps its file locked while the image is in use. Loading
-                        ' the original would make the File.Delete below fail. With AutoSize, the
-                        ' picture box takes the image's pixel size, so Height and Width read the
-                        ' picture's dimensions.
-                        FMain.FmPicture.Image = Image.FromFile(Files(G))
+                        ' the original would make the File.Delete below fail. The size is the
+                        ' image's own: Mono's AutoSize does not resize the hidden picture box.
+                        FMain.FmPicture.Image = Image.FromFile(Replace(Files(G), "\", IO.Path.DirectorySeparatorChar))
                         FMain.FmPicture.SizeMode = PictureBoxSizeMode.AutoSize
-                        H = FMain.FmPicture.Height
-                        A = FMain.FmPicture.Width
+                        H = FMain.FmPicture.Image.Height
+                        A = FMain.FmPicture.Image.Width
                         ' The limit is 350 pixels on either side. For example, 400x300 is
                         ' rewritten, but 350x350 is left alone.
                         If A > 350 Or H > 350 Then

@@ -264,7 +264,7 @@ Partial Public Class FSettings
                         ' Image.FromFile keeps its file locked while the image lives, so the
                         ' picture is loaded from the temp copy and the original in the pictures
                         ' folder can still be deleted and rewritten below.
-                        FMain.FmPicture.Image = System.Drawing.Image.FromFile(files(i))
+                        FMain.FmPicture.Image = System.Drawing.Image.FromFile(Replace(files(i), "\", IO.Path.DirectorySeparatorChar))
                         ' AutoSize makes the picture box take the image's pixel size, so Height
                         ' and Width below are the image dimensions.
                         FMain.FmPicture.SizeMode = PictureBoxSizeMode.AutoSize

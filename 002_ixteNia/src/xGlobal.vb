@@ -804,7 +804,9 @@ Module xGlobal
             If (IndexReklam > UBound(Banners)) Then
                 IndexReklam = 0
             End If
-            FMain.PictureBox1.Image = System.Drawing.Image.FromFile(Banners(IndexReklam))
+            FMain.PictureBox1.Image = System.Drawing.Image.FromFile(Replace(Banners(IndexReklam), "\", IO.Path.DirectorySeparatorChar))
+            ' Mono's libgdiplus paints no 24-bit picture (a .jpg) that fills its box; a 32-bit copy it paints.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then FMain.PictureBox1.Image = New System.Drawing.Bitmap(FMain.PictureBox1.Image)
             IndexReklam = IndexReklam + 1
 
         Catch ex As Exception

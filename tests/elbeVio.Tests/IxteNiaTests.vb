@@ -101,6 +101,8 @@ Public Class IxteNiaTests
 
         Dim mForm As ixteNia.FMain = StartIxteNia(mData)
         Assert.Equal(1, ixteNia.xGlobal.App.RunUpdateState)
+        ' The banner (tip*.jpg beside the exe) shows while it converts.
+        Assert.NotNull(mForm.PictureBox1.Image)
         ' The form's timer closes it when the conversion thread has ended.
         Dim mEnd As Date = Now.AddMinutes(3)
         Do Until mForm.IsDisposed Or Now > mEnd

@@ -279,7 +279,7 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
-    Public Sub MaintenanceDeletesEmptyMenusEmptyListsAndOldCalendarEntries()
+    Public Sub MaintenanceDeletesEmptyMenusListsOldCalendarEntriesAndShrinksLargePictures()
         TestEnv.StartProgram()
         Dim mToday As Integer = elbeVio.Functions.eDateToInteger(Now)
         Exec("INSERT INTO DiningMenu (rID, rName) VALUES ('M1', 'prázdné')")
@@ -290,17 +290,27 @@ Public Class ToolsTests
         Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (1, 2, 1, 'chléb')")
         Exec("INSERT INTO Callendar (rID, rParentID, rDish, rOrder, rDate) VALUES (1, 'R1', 0, 1, " & (mToday - 10) & ")")
         Exec("INSERT INTO Callendar (rID, rParentID, rDish, rOrder, rDate) VALUES (2, 'R1', 0, 1, " & mToday & ")")
+        Dim mPicture As String = TestEnv.Native(elbeVio.Main.App.PicturesPath & "\Main\big.jpg")
+        Directory.CreateDirectory(Path.GetDirectoryName(mPicture))
+        Using mBitmap As New Bitmap(800, 600)
+            mBitmap.Save(mPicture, Imaging.ImageFormat.Jpeg)
+        End Using
 
         Using mForm As New elbeVio.FOptimalizeDB
             mForm.Show()
             mForm.CheckBox1.Checked = True
             mForm.CheckBox6.Checked = True
             mForm.CheckBox7.Checked = True
+            mForm.CheckBox3.Checked = True
             mForm.FBOK.PerformClick()
         End Using
         Assert.Equal("M2", TestEnv.Sql("SELECT list(rID) FROM DiningMenu"))
         Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM ShoppingList"))
         Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM Callendar"))
+        ' A picture over 350 pixels is written again 350 wide.
+        Using mShrunk As Image = Image.FromFile(mPicture)
+            Assert.Equal(New Size(350, 262), mShrunk.Size)
+        End Using
     End Sub
 
     <Fact>
