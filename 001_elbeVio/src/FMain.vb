@@ -371,6 +371,7 @@ Partial Public Class FMain
                                               FTInfo, _
                                               mCurentSearch)
                 Else
+                    ChangeDefaultConstraintsMenu("", False, FTHledejText2)
                     LoadRecipeMenuToGridQuick(Main.App.DefaultRazeni2 & " " & Main.App.DefaultRazeniSmer2, _
                                               Main.MyOmezeni, _
                                               Main.App.QuickOmezeniMenu2, _

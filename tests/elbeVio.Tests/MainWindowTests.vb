@@ -294,6 +294,8 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub MenuToolbarEditsAndDeletesTheSelectedMenus()
+        ' A new window, whose menu tab is loaded for the first time below.
+        Win.Close()
         StartMainWindow()
         Exec("INSERT INTO RECIPE (RID, RNAME) VALUES ('T1', 'Guláš')",
              "INSERT INTO CATEGORIESLINK (RCATEGORY_ID, ITEM_ID) VALUES (2, 'T1')",
@@ -303,8 +305,10 @@ Public Class MainWindowTests
              "INSERT INTO DININGMENUROWS (RID, RPARENT_ID, RLIST, RRECIPE_ID) VALUES ('R2', 'M2', 1, 'T1')",
              "INSERT INTO TAGS (RID, RTEXT) VALUES (1, 'svátek')",
              "INSERT INTO TAGSLINK (RTAG_ID, RLINK_ID, RTYPELINK) VALUES (1, 'M1', 1)")
+        ' After a search on the Recipes tab, the menu tab's first load lists the menus with the
+        ' menus' own filter, not the recipes' one.
+        ShowAllRecipes()
         Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabMenu")
-        Win.FBHledej2.PerformClick()
         Assert.Equal("M1,M2", GridIds(Win.FGrid2))
         Assert.Equal(CInt(Win.FGrid2.Width * 63.48074 / 100), Win.FGrid2.Columns(2).Width)
 
