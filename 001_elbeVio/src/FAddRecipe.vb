@@ -11,6 +11,9 @@ Public Class FAddRecipe
         ' One blank slot is the empty selection; later code indexes element 0 and calls UBound
         ' without checking.
         ReDim mSelectedID(0)
+        ' As FMain's quick search: Mono lays the empty search box out 0 px wide (AutoSize has already
+        ' taken its size here), so its designed width is its minimum.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripTextBox1.TextBox.MinimumSize = New Size(300, 0)
         SendGAnalytics("FAddRecipe", "Load", "", "", "")
     End Sub
     

@@ -39,6 +39,10 @@ Public Class FCategory
 
         End If
 
+        ' As FMain's quick search: Mono lays the empty search box out 0 px wide (AutoSize has already
+        ' taken its size here), so its designed width is its minimum.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripTextBox1.TextBox.MinimumSize = New Size(300, 0)
+
         GlobalProcedurs.SendGAnalytics("FCategory", "Load", "", "", "")
 
     End Sub

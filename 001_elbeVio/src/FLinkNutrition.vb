@@ -8,6 +8,9 @@ Public Class FLinkNutrition
         If Me.Text = "_Odkaz na nutriční hodnotu suroviny" Then LokalForm(Me)
 
         ToolStripTextBox1.Text = ""
+        ' As FMain's quick search: Mono lays the empty search box out 0 px wide (AutoSize has already
+        ' taken its size here), so its designed width is its minimum.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripTextBox1.TextBox.MinimumSize = New Size(300, 0)
         ' Passing the ingredient caption as the search text forces the first-run path in
         ' LoadNutritionList, including the shortened-name retries.
         LoadNutritionList(TextBox3.Text, True)

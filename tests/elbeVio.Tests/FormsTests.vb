@@ -72,17 +72,20 @@ Public Class FormsTests
     Public Sub NewMenuIsSavedWithThePickedCategoryAndRecipesInOrder()
         TestEnv.StartProgram()
         AddRecipes("r1", "r2", "r3")
+        Dim mSearchWidths(1) As Integer
         ' New menu (toolbar "new menu"): name, a menu category and two recipes from the pickers, OK.
         TestEnv.DialogActions("FEditMenu") = Sub(f)
                                                   Dim mForm As FEditMenu = CType(f, FEditMenu)
                                                   mForm.FTName.Text = "Nedelni obed"
                                                   TestEnv.DialogActions("FCategory") = Sub(p)
+                                                                                            mSearchWidths(0) = CType(p, FCategory).ToolStripTextBox1.TextBox.Width
                                                                                             CType(p, FCategory).FTreeCategory.Nodes.Find("1", True)(0).Checked = True
                                                                                             CType(p, FCategory).FBOK.PerformClick()
                                                                                         End Sub
                                                   ' The picker lists the recipes on its first timer tick, showing MAI00121 meanwhile.
                                                   WhenReady("FAddRecipe", Function(p) CType(p, FAddRecipe).FGrid2.Rows.Count > 0 AndAlso Not CType(p, FAddRecipe).Label1.Text.StartsWith(Functions.Lng("MAI00121")),
                                                             Sub(p)
+                                                                mSearchWidths(1) = CType(p, FAddRecipe).ToolStripTextBox1.TextBox.Width
                                                                 CType(p, FAddRecipe).AddRemoveRecipe("r2", True)
                                                                 CType(p, FAddRecipe).AddRemoveRecipe("r1", True)
                                                                 CType(p, FAddRecipe).FBOK.PerformClick()
@@ -100,6 +103,8 @@ Public Class FormsTests
         Assert.Equal("r2", TestEnv.Sql("SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RLIST = 1 AND RPARENT_ID = '" & mMenuID & "'"))
         Assert.Equal("r1", TestEnv.Sql("SELECT RRECIPE_ID FROM DININGMENUROWS WHERE RLIST = 2 AND RPARENT_ID = '" & mMenuID & "'"))
         Assert.Equal("1", TestEnv.Sql("SELECT LIST(RCATEGORY_ID) FROM CATEGORIESMENULINK WHERE ITEM_ID = '" & mMenuID & "'"))
+        ' The pickers' toolbar search boxes had their designed width.
+        Assert.Equal({300, 300}, mSearchWidths)
     End Sub
 
     <Fact>

@@ -308,11 +308,13 @@ Public Class RecipeEditorTests
         f.FTName.Text = "Chléb"
         f.FTCategory.Text = "1"
         TypeIngredient(f, 500, "g", "mouka")
+        Dim mSearchWidth As Integer
         ' The nutrition icon of the row opens FLinkNutrition; "Nový" there adds the NUTRITION row
         ' (FEditNutrition), which is then linked to the ingredient.
         OnDialog("FLinkNutrition",
             Sub(mDialog)
                 Dim mLink As elbeVio.FLinkNutrition = CType(mDialog, elbeVio.FLinkNutrition)
+                mSearchWidth = mLink.ToolStripTextBox1.TextBox.Width
                 mLink.ToolStripButton5.PerformClick()
                 mLink.FBOK.PerformClick()
             End Sub)
@@ -327,6 +329,7 @@ Public Class RecipeEditorTests
                 mNutrition.FBOK.PerformClick()
             End Sub)
         Raise(f.FGridIngredients, "OnCellContentClick", New DataGridViewCellEventArgs(9, 0))
+        Assert.Equal(300, mSearchWidth)
         Assert.Equal("Mouka hladká", TestEnv.Sql("SELECT NUTRITION_NAME FROM NUTRITIONLINK WHERE INGREDIENTS_CAPTION = 'mouka'"))
         Assert.Equal("340", TestEnv.Sql("SELECT rEnergy FROM NUTRITION WHERE rName = 'Mouka hladká'"))
 
