@@ -27,7 +27,8 @@ Public Class FPicturePackRecipe
                             FGrid.Rows(row).Height = 300
                             FmPicture = eResizePicture(FmPicture, File_Arr(m), 200)
                             FGrid.Rows(row).Cells(2).Value = FmPicture.Image
-                            FGrid.Rows(row).Cells(0).Value = File_Arr(m)
+                            ' OK splits the path at "\": a "/" that Mono puts into it becomes "\" here.
+                            FGrid.Rows(row).Cells(0).Value = Replace(File_Arr(m), "/", "\")
                             ' In this mode every picture starts ticked; pack pictures start
                             ' unticked.
                             FGrid.Rows(row).Cells(1).Value = True

@@ -61,4 +61,27 @@ Public Class FtpUploadTests
         Assert.Equal("1", TestEnv.Sql("SELECT RADMINSENDING FROM RECIPE"))
     End Sub
 
+    <Fact>
+    Public Sub ApprovedPictureOfASentRecipeGoesToItsFtpFolders()
+        TestEnv.StartProgram()
+        Dim mSent As String = TestEnv.Native(elbeVio.Main.App.PathApplicationData & "\SendRecipes\7")
+        For Each mFolder As String In {"pictures", "preview"}
+            Directory.CreateDirectory(Path.Combine(mSent, mFolder))
+            File.Copy(Path.Combine(TestEnv.BinDir, If(mFolder = "pictures", "Logo.jpg", "ErrorPicture.jpg")), Path.Combine(mSent, mFolder, "x.jpg"))
+            Directory.CreateDirectory(Path.Combine(Root, "www", "recipes", "7", mFolder))
+        Next
+        elbeVio.Functions.SetRegistryValue("FTPAddress", "127.0.0.1:" & Port)
+        elbeVio.Functions.SetRegistryValue("FTPUserName", "admin")
+        elbeVio.Functions.SetRegistryValue("FTPPassword", "heslo")
+        ' Administrace › Schválení obrázků receptů: the pictures of the sent recipes, all ticked; OK uploads them.
+        Using mForm As New elbeVio.FPicturePackRecipe
+            mForm.TextBox_PackName.Text = "pictures"
+            mForm.Show()
+            mForm.Button1.PerformClick()
+        End Using
+        For Each mFolder As String In {"pictures", "preview"}
+            Assert.Equal(File.ReadAllBytes(Path.Combine(mSent, mFolder, "x.jpg")), File.ReadAllBytes(Path.Combine(Root, "www", "recipes", "7", mFolder, "x.jpg")))
+        Next
+    End Sub
+
 End Class
