@@ -153,9 +153,9 @@ Partial Public Class FEditRecipe
 
             xGlobal.LoadTags(FTagsList, FID.Text, False)
 
-            If Main.App.UserFieldDefVisible1 = True Then FTUserItem1.Text = GetFieldValueRecipe("RUSERITEM1_ID", False)
-            If Main.App.UserFieldDefVisible2 = True Then FTUserItem2.Text = GetFieldValueRecipe("RUSERITEM2_ID", False)
-            If Main.App.UserFieldDefVisible3 = True Then FTUserItem3.Text = GetFieldValueRecipe("RUSERITEM3_ID", False)
+            If Main.App.UserFieldDefVisible1 = True Then FTUserItem1.Text = mConvertUserFieldToStr(mCInt(GetFieldValueRecipe("RUSERITEM1_ID", False)), 1)
+            If Main.App.UserFieldDefVisible2 = True Then FTUserItem2.Text = mConvertUserFieldToStr(mCInt(GetFieldValueRecipe("RUSERITEM2_ID", False)), 2)
+            If Main.App.UserFieldDefVisible3 = True Then FTUserItem3.Text = mConvertUserFieldToStr(mCInt(GetFieldValueRecipe("RUSERITEM3_ID", False)), 3)
 
             ' These run after the checkboxes are set, so they see the loaded values.
             ZmenaPrepocitavani()
@@ -190,6 +190,14 @@ Partial Public Class FEditRecipe
             FTPictureInfo.Text = ""
             FTextProcedures.Text = ""
             FTEnergyValue.Value = 0
+            FTProtein.Value = 0
+            FTCarbohydrate.Value = 0
+            FTFats.Value = 0
+            FTSearchText.Text = ""
+            FTSubCategory.SelectedIndex = -1
+            FTUserItem1.Text = ""
+            FTUserItem2.Text = ""
+            FTUserItem3.Text = ""
             FTagsList.Items.Clear()
 
             FTag.Text = ""

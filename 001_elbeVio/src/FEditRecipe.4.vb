@@ -106,9 +106,9 @@ Partial Public Class FEditRecipe
             TmpDataRecipe.TagList = SetTagItem(FTagsList)
 
             'uživatelské položky
-            If FTUserItem1.Visible Then TmpDataRecipe.UserItem1 = FTUserItem1.Text
-            If FTUserItem2.Visible Then TmpDataRecipe.UserItem2 = FTUserItem2.Text
-            If FTUserItem3.Visible Then TmpDataRecipe.UserItem3 = FTUserItem3.Text
+            If Main.App.UserFieldDefVisible1 Then TmpDataRecipe.UserItem1 = FTUserItem1.Text
+            If Main.App.UserFieldDefVisible2 Then TmpDataRecipe.UserItem2 = FTUserItem2.Text
+            If Main.App.UserFieldDefVisible3 Then TmpDataRecipe.UserItem3 = FTUserItem3.Text
 
             TmpDataRecipe.WWW = FTWww.Text
 

@@ -465,4 +465,75 @@ Public Class RecipeEditorTests
         Assert.Equal(300.0, CDbl(elbeVio.GlobalProcedurs.GetFieldValueIngredientRecipe("RQUANTITY", 1)))
     End Sub
 
+    ''' <summary>
+    ''' Three user fields of Nastavení with two values each (IDs 1-2, 3-4, 5-6), picked in the editor as
+    ''' xGlobal.mNewRecipe and FMain.mEditRecipe open it (one instance for several openings).
+    ''' </summary>
+    <Fact>
+    Public Sub UserFieldsAreStoredFromAnyTabKeptByAnEditAndANewRecipeStartsEmpty()
+        StartProgram()
+        For mI As Integer = 1 To 3
+            elbeVio.GlobalProcedurs.UlozNastaveni("eUserFieldDefName" & mI, "Pole " & mI)
+            elbeVio.GlobalProcedurs.UlozNastaveni("eUserFieldDefVisible" & mI, "1")
+            For mJ As Integer = 1 To 2
+                elbeVio.AuxiliaryFunction.ExecuteSQL("INSERT INTO UserFields (rID, rUserDefItem, rPositions, rName, rParent_ID) VALUES (" & (2 * mI - 2 + mJ) & ", " & mI & ", " & mJ & ", 'H" & mI & mJ & "', 0)", False)
+            Next
+        Next
+        elbeVio.AuxiliaryFunction.ExecuteSQL("INSERT INTO SubCategory (rID, rCaption) VALUES (1, 'Dezert')", False)
+        elbeVio.xGlobal.LoadParameters2()
+        Dim f As elbeVio.FEditRecipe = elbeVio.My.MyProject.Forms.FEditRecipe
+        Dim mUserIDs As String = "SELECT rUserItem1_ID || '/' || rUserItem2_ID || '/' || rUserItem3_ID FROM Recipe WHERE rName = 'Buchty'"
+
+        ' New: the fields are picked on their tab, the save is pressed on the first one.
+        OnDialog("FEditRecipe",
+            Sub(mDialog)
+                f.FTName.Text = "Buchty"
+                f.FTCategory.Text = "1"
+                ShowTab(f, f.FTUserItem1)
+                f.FTUserItem1.Text = "H11"
+                f.FTUserItem2.Text = "H22"
+                f.FTUserItem3.Text = "H31"
+                f.FTSubCategory.SelectedIndex = 1
+                f.FTSearchText.Text = "kynuté"
+                f.FTEnergyValue.Value = 900
+                f.FTProtein.Value = 8
+                f.FTCarbohydrate.Value = 40
+                f.FTFats.Value = 12
+                f.FTabs.SelectedIndex = 0
+                f.FBOK.PerformClick()
+            End Sub)
+        elbeVio.xGlobal.mNewRecipe()
+        Assert.Equal("1/4/5", TestEnv.Sql(mUserIDs))
+
+        ' New again: nothing of the recipe before.
+        Dim mShown As String = ""
+        OnDialog("FEditRecipe",
+            Sub(mDialog)
+                mShown = String.Join("/", {f.FTUserItem1.Text, f.FTUserItem2.Text, f.FTUserItem3.Text, CStr(f.FTSubCategory.SelectedIndex), f.FTSearchText.Text,
+                                           CStr(f.FTEnergyValue.Value), CStr(f.FTProtein.Value), CStr(f.FTCarbohydrate.Value), CStr(f.FTFats.Value)})
+                f.FBStorno.PerformClick()
+            End Sub)
+        elbeVio.xGlobal.mNewRecipe()
+        Assert.Equal("///-1//0/0/0/0", mShown)
+
+        ' Edit in a new instance (as after a new start): the stored names are shown; saved
+        ' unchanged they stay, a changed one is stored.
+        elbeVio.My.MyProject.Forms.FEditRecipe = Nothing
+        f = elbeVio.My.MyProject.Forms.FEditRecipe
+        Dim mID As String = TestEnv.Sql("SELECT rID FROM Recipe WHERE rName = 'Buchty'")
+        For Each mPick As String In {"", "H12"}
+            OnDialog("FEditRecipe",
+                Sub(mDialog)
+                    mShown = f.FTUserItem1.Text & "/" & f.FTUserItem2.Text & "/" & f.FTUserItem3.Text
+                    If mPick <> "" Then f.FTUserItem1.Text = mPick
+                    f.FBOK.PerformClick()
+                End Sub)
+            elbeVio.GlobalProcedurs.NacteniReceptuQuick(mID)
+            f.FID.Text = mID
+            f.ShowDialog()
+            If mPick = "" Then Assert.Equal("H11/H22/H31", mShown)
+        Next
+        Assert.Equal("2/4/5", TestEnv.Sql(mUserIDs))
+    End Sub
+
 End Class
