@@ -22,6 +22,7 @@ Partial Public Class FMain
                 .FID.Text = mID
                 .ShowDialog()
             End With
+            NodeSelectRecipe(True, False, Nothing)
         End If
     End Sub
 

@@ -584,6 +584,7 @@ Module xGlobal
             .FID.Text = "" 'Protože vkládám nově, tak se nic nezobrazuje
             .ShowDialog()
         End With
+        FMain.NodeSelectRecipe(True, False, Nothing)
 
     End Sub
     Public Sub mNewMenu()
