@@ -364,11 +364,11 @@ Or UCase(Polozka) = "RINGREDIENTS0CHECK" Then
 
                 ' User field 2 item
             Case "RUSERITEM2"
-                HtmlPolozkaRecipeString = mConvertUserFieldToStr(CInt(GetFieldValueRecipe("RUSERITEM1_ID", False)), 2)
+                HtmlPolozkaRecipeString = mConvertUserFieldToStr(CInt(GetFieldValueRecipe("RUSERITEM2_ID", False)), 2)
 
                 ' User field 3 item
             Case "RUSERITEM3"
-                HtmlPolozkaRecipeString = mConvertUserFieldToStr(CInt(GetFieldValueRecipe("RUSERITEM1_ID", False)), 3)
+                HtmlPolozkaRecipeString = mConvertUserFieldToStr(CInt(GetFieldValueRecipe("RUSERITEM3_ID", False)), 3)
 
                 ' User field visible
             Case "RSHOWUSERITEM1"

@@ -90,9 +90,9 @@ Partial Module Functions
             Case "RUSERITEM1"
                 setTemp = mConvertUserFieldToStr(GetFieldValueMenu("RUSERITEM1_ID"), 1)
             Case "RUSERITEM2"
-                setTemp = mConvertUserFieldToStr(GetFieldValueMenu("RUSERITEM1_ID"), 2)
+                setTemp = mConvertUserFieldToStr(GetFieldValueMenu("RUSERITEM2_ID"), 2)
             Case "RUSERITEM3"
-                setTemp = mConvertUserFieldToStr(GetFieldValueMenu("RUSERITEM1_ID"), 3)
+                setTemp = mConvertUserFieldToStr(GetFieldValueMenu("RUSERITEM3_ID"), 3)
 
             Case "RSHOWUSERITEM1"
                 setTemp = mBoolToInt(App.UserFieldDefVisible1)
