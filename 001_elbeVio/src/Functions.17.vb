@@ -111,7 +111,9 @@ Partial Module Functions
         mDataArray = SelectSQLArray("SELECT " & mIDColumn & " FROM " & mTabelName & " ORDER BY " & mIDColumn & " ASC")
 
         For mCurentOrder = 0 To UBound(mDataArray)
-            If mCurentOrder + 1 <> mCInt(mDataArray(mCurentOrder)) Then
+            ' Only an ID above its place leaves a gap: one below it (rID 0 of the default shopping
+            ' list) must not make the next place count as free.
+            If mCurentOrder + 1 < mCInt(mDataArray(mCurentOrder)) Then
                 mID = mCurentOrder + 1
                 Exit For
             End If

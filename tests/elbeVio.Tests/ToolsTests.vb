@@ -174,6 +174,35 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ShoppingListsMadeOneAfterAnotherKeepTheirOwnIDsAndRows()
+        TestEnv.StartProgram()
+        AddRecipe("R1", "Palačinky")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        ' The default list (rID 0), then one from "Přidat do nákupního seznamu", then its copy.
+        mForm.Show()
+        Try
+            OnDialog("FAddShoppingList", Sub(f)
+                                             Dim mAdd = CType(f, elbeVio.FAddShoppingList)
+                                             mAdd.Text_name.Text = "Víkend"
+                                             mAdd.Button_insert.PerformClick()
+                                         End Sub)
+            elbeVio.GlobalProcedurs.mAddRecipesToShoppingList({"R1"})
+            mForm.LoadNamesShoppingLists()
+            mForm.Text_name.Text = "Víkend"
+            AnswerInputBox("Neděle")
+            mForm.menu_copy.PerformClick()
+            Assert.Equal("3", TestEnv.Sql("SELECT count(DISTINCT rID) FROM ShoppingList"))
+
+            ' Deleting the source list leaves the copy its own rows.
+            mForm.Text_name.Text = "Víkend"
+            mForm.menu_delete.PerformClick()
+            Assert.Equal("mouka,mléko", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT A.rCaption FROM ShoppingListRows A JOIN ShoppingList B ON B.rID = A.rParent_ID WHERE B.rName = 'Neděle' ORDER BY A.rOrder")))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RecipeIsPlannedShownMovedAndRemovedInTheCalendar()
         TestEnv.StartProgram()
         AddRecipe("R1", "Guláš")
