@@ -260,7 +260,7 @@ Public Class FShoppingList
 
     Private Sub ToolStripButton1_Click(ByVal Sender As System.Object, ByVal E As System.EventArgs) Handles ToolStripButton1.Click
         Dim mID As String
-        If MsgBox(Functions.Lng("SHL00044") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
+        If MsgBox(Functions.Lng("SHL00041") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
             mID = Firebird.SelectSQL("SELECT rID FROM ShoppingList WHERE rName = " & Functions.SaveField(Text_name.Text, 0))
             ' Removes every item of the current list from the database, not just the visible ones.
             AuxiliaryFunction.ExecuteSQL("DELETE FROM ShoppingListRows WHERE rParent_ID = " & mID, False)
@@ -399,7 +399,7 @@ Public Class FShoppingList
     ''' </summary>
     Public Sub DeleteOneRow()
         If Functions.mIndexCellGrid(FGridIngredients) Then
-            If MsgBox(Functions.Lng("SHL00041") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
+            If MsgBox(Functions.Lng("SHL00044") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
                 With FGridIngredients
                     Dim i As Integer
                     i = Main.mGridRowIndex
