@@ -279,7 +279,8 @@ Public Class FShoppingList
     ''' <summary>
     ''' Swaps every column, including the hidden rID in column 9, so each database row keeps its own
     ''' data. Only rOrder changes, to the new index + 1. Moving index 2 up gives that row rOrder 2
-    ''' and its neighbour rOrder 3. With mMove False the selection is left where it is.
+    ''' and its neighbour rOrder 3. With mMove True the moved row becomes the current row, so the
+    ''' next move takes it on; with mMove False the current row is left where it is.
     ''' </summary>
     Public Sub MoveUpGrid(Optional ByVal mMove As Boolean = True)
         Dim RadekVychoziProHodnotu As String
@@ -293,7 +294,7 @@ Public Class FShoppingList
                         .Item(i, Main.mGridRowIndex).Value = RadekVychoziProHodnotu
                     Next
                     'PRESUN OZNACENI
-                    If mMove Then .Item(3, Main.mGridRowIndex - 1).Selected = True
+                    If mMove Then .CurrentCell = .Item(3, Main.mGridRowIndex - 1)
                     ' The flag is set again before each call because SaveChangesRow clears it
                     ' after the first row.
                     mIsEdited = True : SaveChangesRow(Main.mGridRowIndex - 1)
@@ -316,7 +317,7 @@ Public Class FShoppingList
                         .Item(i, Main.mGridRowIndex).Value = RadekVychoziProHodnotu
                     Next
                     'PRESUN OZNACENI
-                    If mMove Then .Item(3, Main.mGridRowIndex + 1).Selected = True
+                    If mMove Then .CurrentCell = .Item(3, Main.mGridRowIndex + 1)
                     mIsEdited = True : SaveChangesRow(Main.mGridRowIndex + 1)
                     mIsEdited = True : SaveChangesRow(Main.mGridRowIndex)
                 End With

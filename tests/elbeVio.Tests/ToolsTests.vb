@@ -203,6 +203,28 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub TwoMovesTakeAnItemTwoPlaces()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (1, 'Nákup')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (1, 1, 1, 'mouka')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (2, 1, 2, 'mléko')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (3, 1, 3, 'vejce')")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        mForm.Show()
+        Try
+            mForm.FGridIngredients.CurrentCell = mForm.FGridIngredients.Item(3, 2)
+            mForm.ToolBar_Up.PerformClick()
+            mForm.ToolBar_Up.PerformClick()
+            Assert.Equal("vejce,mouka,mléko", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+            mForm.ToolBar_Down.PerformClick()
+            mForm.ToolBar_Down.PerformClick()
+            Assert.Equal("mouka,mléko,vejce", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RecipeIsPlannedShownMovedAndRemovedInTheCalendar()
         TestEnv.StartProgram()
         AddRecipe("R1", "Guláš")
