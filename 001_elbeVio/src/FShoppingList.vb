@@ -241,6 +241,14 @@ Public Class FShoppingList
     End Sub
 
     ''' <summary>
+    ''' Mono raises CellValidated before it commits a typed value, so there the row is saved again
+    ''' once the edit has ended.
+    ''' </summary>
+    Private Sub FGridIngredients_CellEndEdit(ByVal Sender As Object, ByVal E As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridIngredients.CellEndEdit
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then SaveChangesRow(E.RowIndex)
+    End Sub
+
+    ''' <summary>
     ''' Quantity must be numeric or blank. Cancel keeps the editor open until it is.
     ''' </summary>
     Private Sub FGridIngredients_CellValidating(ByVal Sender As Object, ByVal E As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles FGridIngredients.CellValidating

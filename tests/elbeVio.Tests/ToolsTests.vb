@@ -225,6 +225,27 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ItemTypedIntoTheGridIsStoredAsTyped()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (1, 'Nákup')")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        mForm.Show()
+        Try
+            Dim mGrid As DataGridView = mForm.FGridIngredients
+            mForm.ToolBar_New.PerformClick()
+            For Each mCell As Integer In {3, 4, 5}
+                mGrid.CurrentCell = mGrid.Item(mCell, mGrid.RowCount - 1)
+                mGrid.BeginEdit(True)
+                mGrid.EditingControl.Text = {"2", "kg", "mouka"}(mCell - 3)
+                mGrid.EndEdit()
+            Next
+            Assert.Equal("kg mouka", TestEnv.Sql("SELECT rUnit || ' ' || rCaption FROM ShoppingListRows WHERE rQuantity = 2"))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RecipeIsPlannedShownMovedAndRemovedInTheCalendar()
         TestEnv.StartProgram()
         AddRecipe("R1", "Guláš")
