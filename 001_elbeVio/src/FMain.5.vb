@@ -47,7 +47,7 @@ Partial Public Class FMain
     Sub RunDeleteMenu()
         Dim mIDs() As String = GetSelectGridRow(FGrid2)
         If mIDs(0) = "" Then Exit Sub
-        If MsgBox(Lng("GLO00008") & " (" & (UBound(mIDs) + 1) & ")?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Lng("GLO00007")) = MsgBoxResult.Yes Then
+        If MsgBox(Lng("GLO00030") & " (" & (UBound(mIDs) + 1) & ")?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Lng("GLO00007")) = MsgBoxResult.Yes Then
             For Each mID As String In mIDs
                 mDeleteMenu(mID)
             Next
