@@ -127,7 +127,9 @@ Partial Public Class FMain
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
         If mIndexCellGrid(FGrid2) Then
             If FGrid2.Item(0, mGridRowIndex).Value <> "" Then
-                ' Same toggle as for recipes, applied to DININGMENU rows of FGrid2.
+                ' Same toggle as for recipes, applied to DININGMENU rows of FGrid2, with the mark
+                ' read here too.
+                Me.ToolStripMenuItem10.Checked = (mSQLParam("SELECT RFAVOURITE FROM DININGMENU WHERE rID = @p", FGrid2.Item(0, mGridRowIndex).Value) = "1")
                 If Me.ToolStripMenuItem10.Checked Then
                     ExecuteSQL("UPDATE DININGMENU SET RFavourite = 0 WHERE rID = " & SaveField(FGrid2.Item(0, mGridRowIndex).Value, FieldText))
                     Me.ToolStripMenuItem10.Checked = False
