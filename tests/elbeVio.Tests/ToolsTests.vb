@@ -314,6 +314,26 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub PrintSavesAMenuStartingWithItsNameAndNote()
+        Dim mData As String = TestEnv.StartProgram()
+        AddRecipe("R1", "Bramboraky")
+        Exec("INSERT INTO DiningMenu (rID, rName, rNote) VALUES ('M1', 'Nedělní oběd', 'pro čtyři')")
+        Exec("INSERT INTO DiningMenuRows (rID, rParent_ID, rList, rRecipe_ID) VALUES ('X1', 'M1', 1, 'R1')")
+        For Each mExt As String In {"htm", "txt"}
+            Dim mFile As String = Path.Combine(mData, "menu." & mExt)
+            OnDialog("FPrint", Sub(f)
+                                   CType(f, elbeVio.FPrint).Button3.PerformClick()
+                                   f.Close()
+                               End Sub)
+            AnswerFileDialog(mFile, mExt)
+            elbeVio.GlobalProcedurs.PrintRecipeMenu("M1", True)
+            ' Past the page head, without tags: the menu's name, its note, then its recipe.
+            Dim mText As String = Text.RegularExpressions.Regex.Replace(File.ReadAllText(mFile, Text.Encoding.GetEncoding("windows-1250")), "(?s)^.*<body>|<[^>]*>", "")
+            Assert.Matches("^\s*Nedělní oběd\s+pro čtyři\s+=*\s*Bramboraky", mText)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub SettingsOkStoresTheSettingsAndAUserFieldIsAdded()
         TestEnv.StartProgram()
         Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
