@@ -241,6 +241,14 @@ Public Class FShoppingList
     End Sub
 
     ''' <summary>
+    ''' Mono raises CellValidated before it commits a typed value, so there the row is saved again
+    ''' once the edit has ended.
+    ''' </summary>
+    Private Sub FGridIngredients_CellEndEdit(ByVal Sender As Object, ByVal E As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridIngredients.CellEndEdit
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then SaveChangesRow(E.RowIndex)
+    End Sub
+
+    ''' <summary>
     ''' Quantity must be numeric or blank. Cancel keeps the editor open until it is.
     ''' </summary>
     Private Sub FGridIngredients_CellValidating(ByVal Sender As Object, ByVal E As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles FGridIngredients.CellValidating
@@ -260,7 +268,7 @@ Public Class FShoppingList
 
     Private Sub ToolStripButton1_Click(ByVal Sender As System.Object, ByVal E As System.EventArgs) Handles ToolStripButton1.Click
         Dim mID As String
-        If MsgBox(Functions.Lng("SHL00044") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
+        If MsgBox(Functions.Lng("SHL00041") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
             mID = Firebird.SelectSQL("SELECT rID FROM ShoppingList WHERE rName = " & Functions.SaveField(Text_name.Text, 0))
             ' Removes every item of the current list from the database, not just the visible ones.
             AuxiliaryFunction.ExecuteSQL("DELETE FROM ShoppingListRows WHERE rParent_ID = " & mID, False)
@@ -279,7 +287,8 @@ Public Class FShoppingList
     ''' <summary>
     ''' Swaps every column, including the hidden rID in column 9, so each database row keeps its own
     ''' data. Only rOrder changes, to the new index + 1. Moving index 2 up gives that row rOrder 2
-    ''' and its neighbour rOrder 3. With mMove False the selection is left where it is.
+    ''' and its neighbour rOrder 3. With mMove True the moved row becomes the current row, so the
+    ''' next move takes it on; with mMove False the current row is left where it is.
     ''' </summary>
     Public Sub MoveUpGrid(Optional ByVal mMove As Boolean = True)
         Dim RadekVychoziProHodnotu As String
@@ -293,7 +302,7 @@ Public Class FShoppingList
                         .Item(i, Main.mGridRowIndex).Value = RadekVychoziProHodnotu
                     Next
                     'PRESUN OZNACENI
-                    If mMove Then .Item(3, Main.mGridRowIndex - 1).Selected = True
+                    If mMove Then .CurrentCell = .Item(3, Main.mGridRowIndex - 1)
                     ' The flag is set again before each call because SaveChangesRow clears it
                     ' after the first row.
                     mIsEdited = True : SaveChangesRow(Main.mGridRowIndex - 1)
@@ -316,7 +325,7 @@ Public Class FShoppingList
                         .Item(i, Main.mGridRowIndex).Value = RadekVychoziProHodnotu
                     Next
                     'PRESUN OZNACENI
-                    If mMove Then .Item(3, Main.mGridRowIndex + 1).Selected = True
+                    If mMove Then .CurrentCell = .Item(3, Main.mGridRowIndex + 1)
                     mIsEdited = True : SaveChangesRow(Main.mGridRowIndex + 1)
                     mIsEdited = True : SaveChangesRow(Main.mGridRowIndex)
                 End With
@@ -399,7 +408,7 @@ Public Class FShoppingList
     ''' </summary>
     Public Sub DeleteOneRow()
         If Functions.mIndexCellGrid(FGridIngredients) Then
-            If MsgBox(Functions.Lng("SHL00041") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
+            If MsgBox(Functions.Lng("SHL00044") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Functions.Lng("GLO00007")) = MsgBoxResult.Yes Then
                 With FGridIngredients
                     Dim i As Integer
                     i = Main.mGridRowIndex

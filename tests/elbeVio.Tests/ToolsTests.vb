@@ -174,6 +174,78 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ShoppingListsMadeOneAfterAnotherKeepTheirOwnIDsAndRows()
+        TestEnv.StartProgram()
+        AddRecipe("R1", "Palačinky")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        ' The default list (rID 0), then one from "Přidat do nákupního seznamu", then its copy.
+        mForm.Show()
+        Try
+            OnDialog("FAddShoppingList", Sub(f)
+                                             Dim mAdd = CType(f, elbeVio.FAddShoppingList)
+                                             mAdd.Text_name.Text = "Víkend"
+                                             mAdd.Button_insert.PerformClick()
+                                         End Sub)
+            elbeVio.GlobalProcedurs.mAddRecipesToShoppingList({"R1"})
+            mForm.LoadNamesShoppingLists()
+            mForm.Text_name.Text = "Víkend"
+            AnswerInputBox("Neděle")
+            mForm.menu_copy.PerformClick()
+            Assert.Equal("3", TestEnv.Sql("SELECT count(DISTINCT rID) FROM ShoppingList"))
+
+            ' Deleting the source list leaves the copy its own rows.
+            mForm.Text_name.Text = "Víkend"
+            mForm.menu_delete.PerformClick()
+            Assert.Equal("mouka,mléko", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT A.rCaption FROM ShoppingListRows A JOIN ShoppingList B ON B.rID = A.rParent_ID WHERE B.rName = 'Neděle' ORDER BY A.rOrder")))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TwoMovesTakeAnItemTwoPlaces()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (1, 'Nákup')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (1, 1, 1, 'mouka')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (2, 1, 2, 'mléko')")
+        Exec("INSERT INTO ShoppingListRows (rID, rParent_ID, rOrder, rCaption) VALUES (3, 1, 3, 'vejce')")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        mForm.Show()
+        Try
+            mForm.FGridIngredients.CurrentCell = mForm.FGridIngredients.Item(3, 2)
+            mForm.ToolBar_Up.PerformClick()
+            mForm.ToolBar_Up.PerformClick()
+            Assert.Equal("vejce,mouka,mléko", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+            mForm.ToolBar_Down.PerformClick()
+            mForm.ToolBar_Down.PerformClick()
+            Assert.Equal("mouka,mléko,vejce", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT rCaption FROM ShoppingListRows ORDER BY rOrder")))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ItemTypedIntoTheGridIsStoredAsTyped()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO ShoppingList (rID, rName) VALUES (1, 'Nákup')")
+        Dim mForm As elbeVio.FShoppingList = elbeVio.My.MyProject.Forms.FShoppingList
+        mForm.Show()
+        Try
+            Dim mGrid As DataGridView = mForm.FGridIngredients
+            mForm.ToolBar_New.PerformClick()
+            For Each mCell As Integer In {3, 4, 5}
+                mGrid.CurrentCell = mGrid.Item(mCell, mGrid.RowCount - 1)
+                mGrid.BeginEdit(True)
+                mGrid.EditingControl.Text = {"2", "kg", "mouka"}(mCell - 3)
+                mGrid.EndEdit()
+            Next
+            Assert.Equal("kg mouka", TestEnv.Sql("SELECT rUnit || ' ' || rCaption FROM ShoppingListRows WHERE rQuantity = 2"))
+        Finally
+            mForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RecipeIsPlannedShownMovedAndRemovedInTheCalendar()
         TestEnv.StartProgram()
         AddRecipe("R1", "Guláš")
@@ -239,6 +311,26 @@ Public Class ToolsTests
         Assert.Contains("Bramboraky", mText)
         Assert.Contains("mouka", mText)
         Assert.DoesNotContain("<EK_", mText)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSavesAMenuStartingWithItsNameAndNote()
+        Dim mData As String = TestEnv.StartProgram()
+        AddRecipe("R1", "Bramboraky")
+        Exec("INSERT INTO DiningMenu (rID, rName, rNote) VALUES ('M1', 'Nedělní oběd', 'pro čtyři')")
+        Exec("INSERT INTO DiningMenuRows (rID, rParent_ID, rList, rRecipe_ID) VALUES ('X1', 'M1', 1, 'R1')")
+        For Each mExt As String In {"htm", "txt"}
+            Dim mFile As String = Path.Combine(mData, "menu." & mExt)
+            OnDialog("FPrint", Sub(f)
+                                   CType(f, elbeVio.FPrint).Button3.PerformClick()
+                                   f.Close()
+                               End Sub)
+            AnswerFileDialog(mFile, mExt)
+            elbeVio.GlobalProcedurs.PrintRecipeMenu("M1", True)
+            ' Past the page head, without tags: the menu's name, its note, then its recipe.
+            Dim mText As String = Text.RegularExpressions.Regex.Replace(File.ReadAllText(mFile, Text.Encoding.GetEncoding("windows-1250")), "(?s)^.*<body>|<[^>]*>", "")
+            Assert.Matches("^\s*Nedělní oběd\s+pro čtyři\s+=*\s*Bramboraky", mText)
+        Next
     End Sub
 
     <Fact>
