@@ -105,6 +105,10 @@ Module xInternal
                 FMain.FGrid.CurrentCell = Nothing
                 FMain.FGrid.Columns.Clear()
                 adapter.Fill(tblBooks)
+                ' Mono rebuilds a grid's columns from its data source when the grid's handle is made,
+                ' for a grid on a hidden tab page when the page is first shown: the handle is made
+                ' before binding, so the column set-up below stays.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then FMain.FGrid.Handle.ToString()
                 FMain.FGrid.DataSource = tblBooks
                 If UBound(mPoleSQL) > 0 Then LastSelect(0) = Trim(mPoleSQL(1))
 

@@ -368,6 +368,22 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub RecipeGridLoadedBehindTheMenuTabKeepsItsColumns()
+        ' A new window on its start page: the Menu tab loads the recipe grid while its page is hidden.
+        Win.Close()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO RECIPE (RID, RNAME) VALUES ('T1', 'Guláš')",
+             "INSERT INTO RECIPE (RID, RNAME) VALUES ('T2', 'Knedlíky')")
+        Win.Show()
+        Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabMenu")
+        Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabRecipes")
+        ' Shown, the grid keeps its set-up: the hidden ID, the mark, the name; marked rows give their IDs.
+        Assert.Equal("ID False|MARK True|" & elbeVio.Functions.Lng("MAI00104") & " True", String.Join("|", Win.FGrid.Columns.Cast(Of DataGridViewColumn).Take(3).Select(Function(c) If(c.HeaderText = "", c.Name, c.HeaderText) & " " & c.Visible)))
+        Mark(Win.FGrid, "T1", "T2")
+        Assert.Equal({"T1", "T2"}, elbeVio.Functions.GetSelectGridRow(Win.FGrid).Select(Function(s) Trim(s)))
+    End Sub
+
+    <Fact>
     Public Sub AddToMenuAppendsTheMarkedRecipeToAnExistingMenu()
         StartMainWindow()
         Exec("INSERT INTO RECIPE (RID, RNAME) VALUES ('T1', 'Guláš')",
