@@ -617,7 +617,9 @@ Partial Public Class FImportPackageRecipes
         ' programmatic changes from recounting. It is set back to False once the grid is ready for
         ' the user.
         If NoValidate = False Then
-            GridList.EndEdit()
+            ' Under Mono an EndEdit here sets the cell's value again, which raises this event
+            ' again, without end; the value is already set there.
+            If Type.GetType("Mono.Runtime") Is Nothing Then GridList.EndEdit()
             GridNextButtonValidated()
         End If
     End Sub

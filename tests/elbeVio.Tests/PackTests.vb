@@ -219,6 +219,31 @@ Public Class PackTests
         Assert.Equal("20310401.ecf", TestEnv.Sql("SELECT RNAME FROM DOWNLOADEDPACKS"))
     End Sub
 
+    ''' <summary>A left mouse click in the middle of a grid cell, as the grid gets it from the window system.</summary>
+    Private Shared Sub ClickCell(mGrid As DataGridView, mColumn As Integer, mRow As Integer)
+        Dim mCell As Rectangle = mGrid.GetCellDisplayRectangle(mColumn, mRow, False)
+        Dim mArgs As New MouseEventArgs(MouseButtons.Left, 1, mCell.X + mCell.Width \ 2, mCell.Y + mCell.Height \ 2, 0)
+        For Each mName As String In {"OnMouseDown", "OnMouseUp", "OnClick", "OnMouseClick"}
+            GetType(Control).GetMethod(mName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mGrid, {mArgs})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub MouseClicksOnThePackCheckBoxesToggleThem()
+        ServePack("Dezerty", "Dezerty|5|0|0")
+        ServePack("Polevky", "Polévky|12|3|1")
+        TestEnv.StartProgram()
+        Dim mSeen As String = ""
+        ' Both new packs come ticked; on the wizard's first opening each click toggles one and is counted.
+        RunWizard({4}, Sub(w)
+                           For Each mRow As Integer In {0, 1, 0}
+                               ClickCell(w.GridList, 1, mRow)
+                               mSeen &= w.GridList.Item(1, 0).Value & "," & w.GridList.Item(1, 1).Value & "," & w.Label37.Text.Split(" "c).Last() & "|"
+                           Next
+                       End Sub)
+        Assert.Equal("False,True,1|False,False,0|True,False,1|", mSeen)
+    End Sub
+
     <Fact>
     Public Sub WizardStopsAnUnpaidUserAtThePricePage()
         ServePack("Polevky", "Polévky|12|3|1")
