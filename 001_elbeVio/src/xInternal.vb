@@ -365,6 +365,9 @@ Module xInternal
             mGrid.Columns(1).Width = mGrid.Width - 20
             mGrid.Columns(1).ReadOnly = True
             mGrid.Columns(1).HeaderText = Lng("MAI00103")
+            ' Mono leaves the current cell, and with EditOnEnter its edit box, on the hidden ID column
+            ' (.NET keeps it on a visible cell): it goes to the row's name, which opens no editor.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso mGrid.CurrentCellAddress.X = 0 Then mGrid.CurrentCell = mGrid.CurrentRow.Cells(1)
         End If
 
         Application.DoEvents()
@@ -421,6 +424,9 @@ Module xInternal
             End With
 
             mGrid.Columns.Insert(0, checkColumn)
+            ' Mono keeps the name's edit box, opened at the binding (EditOnEnter), over the check box
+            ' column inserted before it; the edit is ended, as the name column is read-only.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then mGrid.EndEdit()
 
             mGrid.Columns(1).HeaderText = Lng("EDR00027")
             mGrid.Columns(2).HeaderText = Lng("EDR00075")
@@ -910,6 +916,9 @@ Module xInternal
 
         FMain.FGrid.Columns(1).Width = 30
         FMain.FGrid.Columns(0).Visible = False
+        ' Mono leaves the current cell, and with EditOnEnter its edit box, on the hidden ID column
+        ' (.NET keeps it on a visible cell): it goes to the row's name, which opens no editor.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso FMain.FGrid.CurrentCellAddress.X = 0 Then FMain.FGrid.CurrentCell = FMain.FGrid.CurrentRow.Cells(2)
 
         App.AppRedyUserAction = True
     End Sub
@@ -958,6 +967,9 @@ Module xInternal
 
         FMain.FGrid2.Columns(1).Width = 30
         FMain.FGrid2.Columns(0).Visible = False
+        ' Mono leaves the current cell, and with EditOnEnter its edit box, on the hidden ID column
+        ' (.NET keeps it on a visible cell): it goes to the row's name, which opens no editor.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso FMain.FGrid2.CurrentCellAddress.X = 0 Then FMain.FGrid2.CurrentCell = FMain.FGrid2.CurrentRow.Cells(2)
 
         App.AppRedyUserAction = True
     End Sub

@@ -379,6 +379,8 @@ Public Class MainWindowTests
         Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabRecipes")
         ' Shown, the grid keeps its set-up: the hidden ID, the mark, the name; marked rows give their IDs.
         Assert.Equal("ID False|MARK True|" & elbeVio.Functions.Lng("MAI00104") & " True", String.Join("|", Win.FGrid.Columns.Cast(Of DataGridViewColumn).Take(3).Select(Function(c) If(c.HeaderText = "", c.Name, c.HeaderText) & " " & c.Visible)))
+        ' The current cell (and its edit box) is not on the hidden ID.
+        Assert.Equal(2, Win.FGrid.CurrentCellAddress.X)
         Mark(Win.FGrid, "T1", "T2")
         Assert.Equal({"T1", "T2"}, elbeVio.Functions.GetSelectGridRow(Win.FGrid).Select(Function(s) Trim(s)))
     End Sub
