@@ -105,6 +105,10 @@ Module xInternal
                 FMain.FGrid.CurrentCell = Nothing
                 FMain.FGrid.Columns.Clear()
                 adapter.Fill(tblBooks)
+                ' Mono rebuilds a grid's columns from its data source when the grid's handle is made,
+                ' for a grid on a hidden tab page when the page is first shown: the handle is made
+                ' before binding, so the column set-up below stays.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then FMain.FGrid.Handle.ToString()
                 FMain.FGrid.DataSource = tblBooks
                 If UBound(mPoleSQL) > 0 Then LastSelect(0) = Trim(mPoleSQL(1))
 
@@ -361,6 +365,9 @@ Module xInternal
             mGrid.Columns(1).Width = mGrid.Width - 20
             mGrid.Columns(1).ReadOnly = True
             mGrid.Columns(1).HeaderText = Lng("MAI00103")
+            ' Mono leaves the current cell, and with EditOnEnter its edit box, on the hidden ID column
+            ' (.NET keeps it on a visible cell): it goes to the row's name, which opens no editor.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso mGrid.CurrentCellAddress.X = 0 Then mGrid.CurrentCell = mGrid.CurrentRow.Cells(1)
         End If
 
         Application.DoEvents()
@@ -417,6 +424,9 @@ Module xInternal
             End With
 
             mGrid.Columns.Insert(0, checkColumn)
+            ' Mono keeps the name's edit box, opened at the binding (EditOnEnter), over the check box
+            ' column inserted before it; the edit is ended, as the name column is read-only.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then mGrid.EndEdit()
 
             mGrid.Columns(1).HeaderText = Lng("EDR00027")
             mGrid.Columns(2).HeaderText = Lng("EDR00075")
@@ -906,6 +916,9 @@ Module xInternal
 
         FMain.FGrid.Columns(1).Width = 30
         FMain.FGrid.Columns(0).Visible = False
+        ' Mono leaves the current cell, and with EditOnEnter its edit box, on the hidden ID column
+        ' (.NET keeps it on a visible cell): it goes to the row's name, which opens no editor.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso FMain.FGrid.CurrentCellAddress.X = 0 Then FMain.FGrid.CurrentCell = FMain.FGrid.CurrentRow.Cells(2)
 
         App.AppRedyUserAction = True
     End Sub
@@ -954,6 +967,9 @@ Module xInternal
 
         FMain.FGrid2.Columns(1).Width = 30
         FMain.FGrid2.Columns(0).Visible = False
+        ' Mono leaves the current cell, and with EditOnEnter its edit box, on the hidden ID column
+        ' (.NET keeps it on a visible cell): it goes to the row's name, which opens no editor.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso FMain.FGrid2.CurrentCellAddress.X = 0 Then FMain.FGrid2.CurrentCell = FMain.FGrid2.CurrentRow.Cells(2)
 
         App.AppRedyUserAction = True
     End Sub
