@@ -112,7 +112,7 @@ Public Class FLocalizeApp
                     text = text & vbNewLine & mCategoryLanguage(UCase(Strings.Left(CStr(Me.FGridLocalize.Item(0, i).Value), 3))) & vbNewLine
                 End If
                 mSkupina = UCase(Strings.Left(CStr(Me.FGridLocalize.Item(0, i).Value), 3))
-                text = text & "[" & Me.FGridLocalize.Item(0, i).Value & "] " & Me.FGridLocalize.Item(1, i).Value & vbNewLine
+                text = text & "[" & Me.FGridLocalize.Item(0, i).Value & "] " & ReplacedString(CStr(Me.FGridLocalize.Item(1, i).Value), vbCrLf, "#ENTER#") & vbNewLine
             Next
             ' This overwrites Language\<name>.lng and does not append.
             My.Computer.FileSystem.WriteAllText(App.Path & "\Language\" & (Me.Combo_Language.Text & ".lng"), text, False, EncodeUTF8)

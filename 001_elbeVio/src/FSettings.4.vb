@@ -489,6 +489,9 @@ Partial Public Class FSettings
                             InfoRepainted(1)
                             FInfo.Hide()
                             SetRegistryValue("DataPath", FDataPath.Text)
+                            App.PathApplicationData = FDataPath.Text
+                            MsgBox(Lng("SET00103") & ".", MsgBoxStyle.Information, Lng("SET00131"))
+                            mRestartApplication()
                         End If
                     Else
                         ' "No copy" needs the database file to be already present in the target's

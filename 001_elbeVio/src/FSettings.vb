@@ -200,6 +200,7 @@ Partial Public Class FSettings
         UlozNastaveni("eShowStartPage", mCIntPlus(Check_ShowStartPage.Checked))
         ' nacteni e-mailu
         App.EmailAdresa = Text_Email.Text
+        UlozNastaveni("eEmailAddress", App.EmailAdresa)
 
         'nacteni zeme
         App.DefaulCountry = eCountryToID(FTCountry.Text)

@@ -360,6 +360,7 @@ Public Class ToolsTests
             mForm.Text_NewRecipe.Value = 14
             mForm.Text_RemindCallendar.Value = 3
             mForm.Check_ShowStartPage.Checked = False
+            mForm.Text_Email.Text = "kuchar@example.cz"
             mForm.OK_Button.PerformClick()
         Finally
             mForm.Close()
@@ -367,6 +368,7 @@ Public Class ToolsTests
         Assert.Equal("14", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eNewRecipeDays'"))
         Assert.Equal("3", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eRemindCallendar'"))
         Assert.Equal("0", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eShowStartPage'"))
+        Assert.Equal("kuchar@example.cz", TestEnv.Sql("SELECT ValueN FROM Settings WHERE NameN = 'eEmailAddress'"))
         Assert.Equal(14, elbeVio.Main.App.NovyReceptMaxDni)
     End Sub
 
@@ -414,9 +416,12 @@ Public Class ToolsTests
             mForm.Button4.PerformClick()
             mForm.Close()
             Assert.Single(File.ReadAllLines(mFile).Where(Function(l) l.StartsWith("[ACT00001]")))
+            ' A text of two lines is written back with its "#ENTER#" marker.
+            Assert.Single(File.ReadAllLines(mFile).Where(Function(l) l.StartsWith("[ACT00039]") And l.Contains("uživateli. Máte možnost získat tisíce receptů.#ENTER#Tato funkčnost")))
             Assert.Single(Directory.GetFiles(Path.Combine(mData, "Outbox"), "*.txt"))
             elbeVio.GlobalProcedurs.InitializeLanguage("czech")
             Assert.Equal("Index BMI", elbeVio.Functions.Lng("BMI00001"))
+            Assert.EndsWith("receptů." & vbCrLf & "Tato funkčnost je zpoplatněna ročním předplatným.", elbeVio.Functions.Lng("ACT00039"))
         Finally
             File.WriteAllBytes(mFile, mOriginal)
         End Try
