@@ -176,25 +176,35 @@ Public Class PackTests
 
     ''' <summary>
     ''' A pack a user's program exported (named by the user's ID and the time) and placed in the submitted-packs
-    ''' folder of the admin's project folder is imported by Administrace › Načtení zaslaných balíčků.
+    ''' folder of the admin's project folder is imported by Administrace › Načtení zaslaných balíčků. Sent
+    ''' again, the recipe waits in the admin tables, with the sender and the nutrition values and link.
     ''' </summary>
     <Fact>
     Public Sub AdminImportsASubmittedPack()
         TestEnv.StartProgram()
         AddRecipe("U1", "Bramboračka")
+        ixteNia.Firebird.ExecuteSQLStmt("UPDATE NUTRITION SET RSTATUS = 1")
+        ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO NUTRITIONLINK (NUTRITION_NAME, INGREDIENTS_CAPTION, RSTATUS) VALUES ('brambory', 'brambory', 1)")
         Assert.Equal("True", elbeVio.Functions.eExportECF_New(elbeVio.Main.App.PathApplicationData & "\SendRecipes"))
         Dim mSent As String = Directory.GetFiles(TestEnv.Native(elbeVio.Main.App.PathApplicationData & "\SendRecipes"), "*.ecf").Single()
         Dim mSubmitted As String = Path.Combine(TestEnv.StartProgram(mAdmin:=True), "_ZaslaneRecepty", Path.GetFileName(mSent))
         Directory.CreateDirectory(Path.GetDirectoryName(mSubmitted))
-        File.Copy(mSent, mSubmitted)
-        Using mAdmin As New elbeVio.FAdmin
-            mAdmin.Show()
-            mAdmin.FBLoadRecipePacks.PerformClick()
-        End Using
-        Assert.Equal({elbeVio.Functions.Lng("ADM00004")}, TestEnv.Messages)
+        For Each mSending As Integer In {1, 2}
+            File.Copy(mSent, mSubmitted)
+            Using mAdmin As New elbeVio.FAdmin
+                mAdmin.Show()
+                mAdmin.FBLoadRecipePacks.PerformClick()
+            End Using
+            ' The code deletes an imported pack.
+            Assert.False(File.Exists(mSubmitted))
+        Next
+        Assert.Equal({elbeVio.Functions.Lng("ADM00004"), elbeVio.Functions.Lng("ADM00004")}, TestEnv.Messages)
         Assert.Equal("Bramboračka", TestEnv.Sql("SELECT RNAME FROM RECIPE"))
-        ' The code deletes an imported pack.
-        Assert.False(File.Exists(mSubmitted))
+        Assert.Equal("Bramboračka|brambory|2|1", TestEnv.Sql("SELECT E.RNAME || '|' || I.RCAPTION || '|' || C.RCATEGORY_ID || '|' || E.REDITORUSER_ID FROM ADMIN_RECIPE_EDITS E JOIN ADMIN_INGREDIENTS_EDITS I ON I.REDITID = E.REDITID JOIN ADMIN_CATEGORIESLINK_EDITS C ON C.REDITID = E.REDITID"))
+        ' One sender, found again by the second pack.
+        Assert.Equal("1", TestEnv.Sql("SELECT count(*) FROM ADMIN_USERS"))
+        Assert.Equal({"brambory|80", "brambory|80"}, ixteNia.Firebird.SelectSQLArray("SELECT RNAME || '|' || RENERGY FROM ADMIN_NUTRITION_EDITS"))
+        Assert.Equal({"brambory|1", "brambory|1"}, ixteNia.Firebird.SelectSQLArray("SELECT INGREDIENTS_CAPTION || '|' || REDITORUSER_ID FROM ADMIN_NUTRITIONLINK_EDITS"))
     End Sub
 
     <Fact>
