@@ -596,12 +596,12 @@ Module AuxiliaryFunction
 							 & ")"
 						End If
 
-						' When an ingredient statement fails, the function returns at once. The
+						' When an ingredient statement fails, the loop stops at once. The
 						' recipe row, categories, tags and pictures written earlier stay in place.
 						SQLResult = ExecuteSQL(SQLText)
 						If SQLResult <> "OK" Then
 							SaveRecipe = False
-							Exit Function
+							Exit For
 						End If
 
 						'Ulozeni obrazku pro vazbu vazbu Ingredience -> Obrazek
@@ -782,6 +782,7 @@ Module AuxiliaryFunction
 				' On success, rows still marked 'DEL' are no longer in the menu and are deleted.
 				If SQLResult = "OK" Then
 					ExecuteSQL("DELETE FROM DININGMENUROWS WHERE RPARENT_ID = " & SaveField(CashMenu.Id, 0) & " AND RTEMP = 'DEL'")
+					SaveMenu = "OK"
 				Else
 					ExecuteSQL("DELETE FROM DININGMENUROWS WHERE RPARENT_ID = " & SaveField(CashMenu.Id, 0) & " AND RTEMP <> 'DEL'")
 					' All marks are cleared so the failed save leaves no row tagged 'DEL'.
@@ -789,8 +790,6 @@ Module AuxiliaryFunction
 					SaveMenu = False
 					MsgBox(Lng("EDM00018") & "!" & vbNewLine & vbNewLine & SQLResult, MsgBoxStyle.Critical, Lng("ERR00012"))
 				End If
-
-				SaveMenu = "OK"
 
 			End If
 
