@@ -75,7 +75,9 @@ Public Class FEditPicture
         ' An existing file is shown, an empty path clears the box, and any other path shows the
         ' kolink resource.
         If IO.File.Exists(Me.FTPictureInfo.Text) Then
+            Dim oldImage As Image = Me.FPicture.Image
             Me.FPicture.Image = Image.FromFile(Me.FTPictureInfo.Text)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Else
             If Me.FTPictureInfo.Text = "" Then
                 Me.FPicture.Image = Nothing
