@@ -111,7 +111,7 @@ Partial Public Class FEditRecipe
             If FTSubCategory.Items.Count > mCInt(GetFieldValueRecipe("RSUBCATEGORY_ID", False)) Then
                 FTSubCategory.SelectedIndex = mCInt(GetFieldValueRecipe("RSUBCATEGORY_ID", False))
             Else
-                FTSubCategory.SelectedItem = 0
+                If FTSubCategory.Items.Count > 0 Then FTSubCategory.SelectedIndex = 0
             End If
 
             FCheckUncheck(FTIsOnline, mCBool(GetFieldValueRecipe("RISONLINERECIPE", False)))
@@ -278,7 +278,7 @@ Partial Public Class FEditRecipe
                     If FTSubCategory.Items.Count > mCInt(CashRecipeImportHtml.SubCategory) Then
                         FTSubCategory.SelectedIndex = mCInt(CashRecipeImportHtml.SubCategory)
                     Else
-                        FTSubCategory.SelectedItem = 0
+                        If FTSubCategory.Items.Count > 0 Then FTSubCategory.SelectedIndex = 0
                     End If
                 End If
 
