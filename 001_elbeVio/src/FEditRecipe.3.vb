@@ -264,6 +264,7 @@ Partial Public Class FEditRecipe
                 With FEditPicture
                     ' FEditPicture is cleared first because the same form instance is reused
                     ' between calls.
+                    If .FPicture.Image IsNot Nothing Then .FPicture.Image.Dispose()
                     .FPicture.Image = Nothing
                     .FTPictureInfo.Text = ""
                     If mGrid.Item(mIndex, mRow).Value <> "" Then
