@@ -322,7 +322,9 @@ Partial Public Class FEditRecipe
                     FTAuthorPictureInfo.Text = .FileName
 
                     ' Image.FromFile keeps the file locked while the image is in use.
+                    Dim mOldImage As Image = FPictureAuthor.Image
                     FPictureAuthor.Image = Image.FromFile(FTAuthorPictureInfo.Text)
+                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
                     FPictureAuthor = eResizeViewPicture(FPictureAuthor, 200, 300)
                     IsChangeItems = True
                 End If
@@ -338,7 +340,9 @@ Partial Public Class FEditRecipe
 
     Private Sub FBAuthorPictureDelete_Click(sender As System.Object, e As System.EventArgs) Handles FBAuthorPictureDelete.Click
         If MsgBox(Lng("GLO00008") & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Lng("GLO00007")) = MsgBoxResult.Yes Then
+            Dim mOldImage As Image = FPictureAuthor.Image
             FPictureAuthor.Image = Nothing
+            If mOldImage IsNot Nothing Then mOldImage.Dispose()
             FTAuthorPictureInfo.Text = ""
             IsChangeItems = True
         End If
