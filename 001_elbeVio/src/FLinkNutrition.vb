@@ -139,11 +139,12 @@ Public Class FLinkNutrition
             .FProteinValue.Value = 0
             .FCarbohydrateValue.Value = 0
             .FFatValue.Value = 0
+            .FPieceOfValue.Value = 0
 
             .FReturnID.Text = ""
             .ShowDialog()
 
-            RecalculateSelectNutrition(.FReturnID.Text)
+            If .FReturnID.Text <> "" Then RecalculateSelectNutrition(.FReturnID.Text)
         End With
     End Sub
 
@@ -262,7 +263,7 @@ Public Class FLinkNutrition
 
     ' --- Zvolit součást a nastavit zaškrtnutou možnost
     Private Sub FGrid2_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGrid2.CellContentClick
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex > -1 Then
             ' An unset cell compares equal to False here and counts as unchecked. Clicking a
             ' checked row unchecks it and empties the nutrition panel.
             If FGrid2.Item(0, e.RowIndex).Value = False Then
