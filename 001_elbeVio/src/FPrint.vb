@@ -98,7 +98,7 @@ Public Class FPrint
                     Template = ReplacedString(Template, "<BR>", "<br>")
                     ' Any other format keeps its "<br>" tags.
                     If LCase(TypeOfExport) = "rtf" Then
-                        Template = ReplacedString(Template, "<br>", "\line")
+                        Template = ReplacedString(Template, "<br>", "\line ")
                     ElseIf LCase(TypeOfExport) = "csv" Or LCase(TypeOfExport) = "txt" Then
                         Template = ReplacedString(Template, "<br>", vbNewLine)
                     End If
