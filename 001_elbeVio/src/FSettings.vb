@@ -84,7 +84,7 @@ Partial Public Class FSettings
         FTLanguage.Text = App.DefaultLanguage
         InitializeTemplates()
 
-        FTCountry.SelectedIndex = App.DefaultCountry
+        FTCountry.SelectedIndex = -1
 
         Text_NewRecipe.Value = App.NovyReceptMaxDni
         Text_RemindCallendar.Value = NactiNastaveni("eRemindCallendar", "0")
