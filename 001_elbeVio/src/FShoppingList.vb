@@ -101,8 +101,9 @@ Public Class FShoppingList
         mList = CInt(MaxID) + 1
         AuxiliaryFunction.ExecuteSQL("INSERT INTO ShoppingList (rID, rName) VALUES (" & mList & ", " & Functions.SaveField(mName, 0) & ")", False)
         ' Appended at the end; the combo is put back in name order at the next reload.
-        Text_name.Items.Add(mName)
+        If Not Text_name.Items.Contains(mName) Then Text_name.Items.Add(mName)
         Text_name.Text = mName
+        LoadShoppingList(mName)
     End Sub
 
     Private Sub menu_rename_Click(ByVal Sender As System.Object, ByVal E As System.EventArgs) Handles menu_rename.Click
@@ -468,6 +469,7 @@ Public Class FShoppingList
 
                         'NACTI DO SEZNAMU
                         LoadNamesShoppingLists()
+                        Text_name.Text = mName
                         LoadShoppingList(mName)
                     End If
                 End If
