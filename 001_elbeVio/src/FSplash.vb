@@ -44,7 +44,7 @@ Public Class FSplash
         If App.Language = "" Then
             App.Language = GetRegistryValue("Language", "")
             If App.Language = "" Then
-                If System.IO.File.Exists(App.Path & "\Language\english.lng") Then
+                If System.IO.File.Exists(Application.StartupPath & "\Language\english.lng") Then
                     App.Language = "english"
                 Else
                     App.Language = "czech"
