@@ -139,10 +139,10 @@ Partial Module Functions
             ' Parent_ID comes from the menu header, so every row carries the ID of the menu being
             ' exported.
             mRes = mRes & "<Recipes>" &
-                    "<ID>" & GetFieldValueMenuRows("RID") & "</ID>" &
+                    "<ID>" & CashMenuRowDataTable.Rows(I).Item("RID").ToString & "</ID>" &
                     "<Parent_ID>" & GetFieldValueMenu("RID") & "</Parent_ID>" &
-                    "<List>" & GetFieldValueMenuRows("RLIST") & "</List>" &
-                    "<Recipe_ID>" & GetFieldValueMenuRows("RRECIPE_ID") & "</Recipe_ID>" &
+                    "<List>" & CashMenuRowDataTable.Rows(I).Item("RLIST").ToString & "</List>" &
+                    "<Recipe_ID>" & CashMenuRowDataTable.Rows(I).Item("RRECIPE_ID").ToString & "</Recipe_ID>" &
                     "</Recipes>"
         Next
 
