@@ -106,10 +106,10 @@ Partial Module Functions
                                             mChangeNutrition = mChangeNutrition + xChangeNutrition
                                             mImportedTip = mImportedTip + xImportedTip
                                             ' The pack is recorded, its pictures copied and its
-                                            ' files deleted only while both error totals are zero.
+                                            ' files deleted only when this pack's own error counts are zero.
                                             ' Otherwise the .ecf stays in NewRecipes and is
                                             ' imported again on the next run.
-                                            If mErrorRecipes = 0 And mErrorNoAccessPackRecipes = 0 Then
+                                            If xErrorRecipes = 0 And xErrorNoAccessPackRecipes = 0 Then
                                                 Dim mImportFileAfter As String
                                                 ' přesunu obrázek do adresáře
                                                 ' Kopírovat i obrázky
