@@ -85,6 +85,7 @@ Partial Module Functions
         Dim xRecipeID As String = ""
 
         Dim ImportStatus As Integer
+        Dim xOldImportRating As Boolean = Main.App.ImportRating
 
 
         Try
@@ -136,6 +137,7 @@ Partial Module Functions
                 nodes = xmlDoc.SelectNodes("/ECF/CookRecipes/Recipe")
                 For Each node In nodes
                     Main.mBackbroundValue1 += 1
+                    mImportCategory = ""
                     '#####################################
                     'Kategorie,rozpracovaná receptura,normy
 
@@ -252,6 +254,8 @@ Partial Module Functions
                                 'Kontrolou je defaněí den HEADING
                                 If eExistRecipe(xRecipeName, xProcedure, False, xRecipeID) = False Then
                                     ImportStatus = eQuickSaveRecipeMenu(xRecipeID, IdentifiSave, ParameterSave, SQL, RecipeGroupValues, mRecipePackName, True, xAuthorEdititng, False, "", False, "", True)
+                                Else
+                                    ImportStatus = 5
                                 End If
                             Else
                                 If UserID = "" Then
@@ -358,14 +362,14 @@ Partial Module Functions
 
                         If CategoryNode.SelectSingleNode("Sending") Is Nothing Then
                             ii = ii + 1
-                            ReDim Preserve IdentifiSave(ii + 1)
-                            ReDim Preserve ParameterSave(ii + 1)
+                            ReDim Preserve IdentifiSave(ii)
+                            ReDim Preserve ParameterSave(ii)
 
-                            IdentifiSave(ii + 1) = "rSending"
+                            IdentifiSave(ii) = "rSending"
                             If mAdminInport Then
-                                ParameterSave(ii + 1) = "0"
+                                ParameterSave(ii) = "0"
                             Else
-                                ParameterSave(ii + 1) = "1"
+                                ParameterSave(ii) = "1"
                             End If
                         End If
                     Next
@@ -547,17 +551,18 @@ Partial Module Functions
                                                  SaveField(ParameterSave(1), 0), ", 0)"}
                         AuxiliaryFunction.ExecuteSQL(String.Concat(SQLArray), False)
 
-                        If Firebird.SelectSQL("SELECT count(*) FROM NUTRITIONLINK Where INGREDIENTS_CAPTION = " & SaveField(ParameterSave(1), 0)) = "0" Then
-                            SQLArray = New String() {"INSERT INTO NUTRITIONLINK (NUTRITION_NAME, INGREDIENTS_CAPTION, RSTATUS) VALUES (", _
-                                                     SaveField(ParameterSave(0), 0), ", ", SaveField(ParameterSave(1), 0), ", 0)"}
-                            AuxiliaryFunction.ExecuteSQL(String.Concat(SQLArray), False)
+                    End If
 
-                            ImportedNutrition += 1
-                        Else
-                            If Main.App.ImportEditNutrition Then
-                                AuxiliaryFunction.ExecuteSQL("UPDATE NUTRITIONLINK SET NUTRITION_NAME = " & SaveField(ParameterSave(0), 0) & ", RSTATUS = 0 WHERE Ingredients_Caption = " & SaveField(ParameterSave(1), 0), False)
-                                ChangeNutrition += 1
-                            End If
+                    If Firebird.SelectSQL("SELECT count(*) FROM NUTRITIONLINK Where INGREDIENTS_CAPTION = " & SaveField(ParameterSave(1), 0)) = "0" Then
+                        SQLArray = New String() {"INSERT INTO NUTRITIONLINK (NUTRITION_NAME, INGREDIENTS_CAPTION, RSTATUS) VALUES (", _
+                                                 SaveField(ParameterSave(0), 0), ", ", SaveField(ParameterSave(1), 0), ", 0)"}
+                        AuxiliaryFunction.ExecuteSQL(String.Concat(SQLArray), False)
+
+                        ImportedNutrition += 1
+                    Else
+                        If Main.App.ImportEditNutrition Then
+                            AuxiliaryFunction.ExecuteSQL("UPDATE NUTRITIONLINK SET NUTRITION_NAME = " & SaveField(ParameterSave(0), 0) & ", RSTATUS = 0 WHERE Ingredients_Caption = " & SaveField(ParameterSave(1), 0), False)
+                            ChangeNutrition += 1
                         End If
                     End If
                 Next nNutritionLinksNode
@@ -604,6 +609,8 @@ Partial Module Functions
             GlobalProcedurs.WriteErrorLog(Lng("ELG00008") & ": " & "RecipePack='" & mFileSuck(EcfFile) & vbNewLine & ex.Message & vbNewLine & vbNewLine & ex.StackTrace & vbNewLine & _
                           If(ex.InnerException Is Nothing, "", ex.InnerException.ToString))
             eImportRecipeFile = False
+        Finally
+            Main.App.ImportRating = xOldImportRating
         End Try
     End Function
 
