@@ -162,7 +162,7 @@ Partial Module Functions
                             For q = 0 To UBound(mFieldHeader)
                                 If LCase(mFieldHeader(q)) = "rcategory_id" Then
                                     mCategoryID = mValueHeader(q)
-                                ElseIf mFieldHeader(q) = "rprocedure" Then
+                                ElseIf LCase(mFieldHeader(q)) = "rprocedure" Then
                                     mValueHeader(q) = ReplacedString(ReplacedString(mValueHeader(q), "#(", "<"), "#)", ">")
                                     mSQL = mSQL & mFieldHeader(q) & " = " & SaveField(mValueHeader(q), eTipeField(mFieldHeader(q))) & ", "
                                 Else
