@@ -253,7 +253,7 @@ Partial Module Functions
                 mReductionRecipes = mCountRecipes - j 'Zmenšování náhodného výběru jen o dosud neposunuté
                 For i = 1 To mReductionRecipes
                     Randomize()
-                    mRandonRecipe = Int((UBound(mIDs) * Rnd()) + 1)
+                    mRandonRecipe = Int((UBound(mIDs) + 1) * Rnd())
                     'Kontrola, zda ID receptu již náhodně nebylo vybráno, nebo jestli již neexistuje
                     If SelectSQL("SELECT count(*) FROM " & mTable & " WHERE " & DestinationSelect & " AND " & mIdentificalField & " = " & SaveField(mIDs(mRandonRecipe), 4)) = "0" Then
                         'Provedení požadované opravy na daný recept
@@ -290,10 +290,9 @@ MassCorrectSQLRange_Cont:
             ftp.Method = Net.WebRequestMethods.Ftp.UploadFile
 
             Dim soubor() As Byte = System.IO.File.ReadAllBytes(mFile)
-            Dim pozadavek As System.IO.Stream = ftp.GetRequestStream()
-            pozadavek.Write(soubor, 0, soubor.Length)
-            pozadavek.Close()
-            pozadavek.Dispose()
+            Using pozadavek As System.IO.Stream = ftp.GetRequestStream()
+                pozadavek.Write(soubor, 0, soubor.Length)
+            End Using
 
             Return True
         Else
@@ -305,7 +304,7 @@ MassCorrectSQLRange_Cont:
         Dim mResult As Boolean
         Dim mPartiion() As String
 
-        mResult = True
+        mResult = False
 
         'Kontrola, zda je dostupný internet
         If App.OnlineRunning Then
@@ -321,10 +320,9 @@ MassCorrectSQLRange_Cont:
                 ftp.Method = Net.WebRequestMethods.Ftp.UploadFile
 
                 Dim soubor() As Byte = System.IO.File.ReadAllBytes(mFile)
-                Dim pozadavek As System.IO.Stream = ftp.GetRequestStream()
-                pozadavek.Write(soubor, 0, soubor.Length)
-                pozadavek.Close()
-                pozadavek.Dispose()
+                Using pozadavek As System.IO.Stream = ftp.GetRequestStream()
+                    pozadavek.Write(soubor, 0, soubor.Length)
+                End Using
 
                 'Zádost o kontrolu nahrávaciho fajlu
                 Dim mAddress As String = mPartiion(3)
