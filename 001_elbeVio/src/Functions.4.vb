@@ -416,7 +416,7 @@ SearchAgain:
                     If SearchPlus Then
                         ' Vyhledavani s mezerami ve hledanect fraze
                         Sd(0, Point) += ZnakP
-                    Else
+                    ElseIf Not First Then
                         First = True
                         Point += 1
                     End If
