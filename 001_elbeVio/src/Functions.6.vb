@@ -87,6 +87,7 @@ Partial Module Functions
                 Case Else
                     ' Řešení dvou množství, které ponechá jen druhé - 2013-12-17
                     If IsQuantity(xWords(0)) And xWords(1) = "-" And IsQuantity(xWords(2)) And UBound(xWords) > 3 Then 'pokud jsou v dvě množství, ponechá jen druhé - to nejvyšší!
+                        xWords(0) = xWords(2)
                         For xWordPos = 3 To UBound(xWords)
                             xWords(xWordPos - 2) = xWords(xWordPos)
                         Next
