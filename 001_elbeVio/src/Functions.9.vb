@@ -124,7 +124,7 @@ Partial Module Functions
                         ' The non-admin branch above uploads them regardless of that flag.
                         If GetFieldValueRecipe("RSENDINGPICTURE") <> "1" Then
                             'FTP
-                            System.IO.File.Copy(App.PicturesPath & "\Procedure\" & varProcedure(w).Picture, App.PathApplicationData & "\Temp\~1\Procedure\" & varProcedure(w).Picture)
+                            System.IO.File.Copy(App.PicturesPath & "\Procedure\" & varProcedure(w).Picture, App.PathApplicationData & "\Temp\~1\Procedure\" & varProcedure(w).Picture, True)
                         End If
                     End If
                 End If
@@ -172,7 +172,7 @@ Partial Module Functions
                                 xGlobal.mUploadXMLRecipeFile(App.PicturesPath & "\Main\" & GetFieldValueRecipe("RPICTURE"), "Main")
                             Else
                                 'FTP
-                                System.IO.File.Copy(App.PicturesPath & "\Main\" & GetFieldValueRecipe("RPICTURE"), App.PathApplicationData & "\Temp\~1\Main\" & GetFieldValueRecipe("RPICTURE"))
+                                System.IO.File.Copy(App.PicturesPath & "\Main\" & GetFieldValueRecipe("RPICTURE"), App.PathApplicationData & "\Temp\~1\Main\" & GetFieldValueRecipe("RPICTURE"), True)
                             End If
                         End If
                     End If
@@ -184,7 +184,7 @@ Partial Module Functions
         If GetFieldValueRecipe("RPICTUREAUTHOR") <> "" And App.EKAdmin = True Then
             If (System.IO.File.Exists(App.PicturesPath & "\Author\" & GetFieldValueRecipe("RPICTUREAUTHOR"))) Then
                 'FTP
-                System.IO.File.Copy(App.PicturesPath & "\Author\" & GetFieldValueRecipe("RPICTUREAUTHOR"), App.PathApplicationData & "\Temp\~1\Author\" & GetFieldValueRecipe("RPICTUREAUTHOR"))
+                System.IO.File.Copy(App.PicturesPath & "\Author\" & GetFieldValueRecipe("RPICTUREAUTHOR"), App.PathApplicationData & "\Temp\~1\Author\" & GetFieldValueRecipe("RPICTUREAUTHOR"), True)
             End If
         End If
 
@@ -236,7 +236,7 @@ Partial Module Functions
                     If (System.IO.File.Exists(App.PicturesPath & "\Ingredient\" & GetFieldValueIngredientRecipe("RPICTURE", i))) Then
                         If (App.EKAdmin) Then
                             'FTP
-                            System.IO.File.Copy(App.PicturesPath & "\Ingredient\" & GetFieldValueIngredientRecipe("RPICTURE", i), App.PathApplicationData & "\Temp\~1\Ingredient\" & GetFieldValueIngredientRecipe("RPICTURE", i))
+                            System.IO.File.Copy(App.PicturesPath & "\Ingredient\" & GetFieldValueIngredientRecipe("RPICTURE", i), App.PathApplicationData & "\Temp\~1\Ingredient\" & GetFieldValueIngredientRecipe("RPICTURE", i), True)
                         Else
                             'SendSoap - now v XML
                             xGlobal.mUploadXMLRecipeFile(App.PicturesPath & "\Ingredient\" & GetFieldValueIngredientRecipe("RPICTURE", i), "Ingredient")
