@@ -78,8 +78,8 @@ Partial Module GlobalProcedurs
                 ExecuteSQL("UPDATE DININGMENU SET rTemp = NULL, rSending = 1 WHERE rSending = 0")
             End If
 
-        Catch
-
+        Catch ex As Exception
+            WriteErrorLog(ex.ToString())
         End Try
 
     End Sub
