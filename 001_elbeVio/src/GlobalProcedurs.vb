@@ -253,7 +253,7 @@ Partial Module GlobalProcedurs
         Catch
             Main.App.Language = "czech"
             ' The fallback always reloads into the first dictionary, whatever mIndexParameter was.
-            InitializeLanguage(Main.App.Language)
+            If LCase(mLanguage) <> "czech" Then InitializeLanguage(Main.App.Language)
             Err.Clear()
             SetRegistryValue("Language", "czech")
             Main.App.Language = "czech"

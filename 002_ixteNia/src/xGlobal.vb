@@ -102,7 +102,7 @@ Module xGlobal
             End Select
         Catch
             App.Language = "czech"                      'pokud nastane nějaka zablba chyba, tak inicalizuju czech
-            xGlobal.InitializeLanguage(App.Language)    'vivolam funkci rekerzivne
+            If LCase(mLanguage) <> "czech" Then xGlobal.InitializeLanguage(App.Language)    'vivolam funkci rekerzivne
             Err.Clear()
             xGlobal.SetRegistryValue("Language", "czech")
             App.Language = "czech"
