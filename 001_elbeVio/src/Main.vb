@@ -708,6 +708,7 @@ Module Main
                     ' A file of the same name already waiting in NewRecipes is kept. File.Copy
                     ' without the overwrite flag would throw on it.
                     If System.IO.File.Exists(RecipePackParam(mI)) And Not System.IO.File.Exists(App.PathApplicationData & "\NewRecipes\" & mFileSuck(RecipePackParam(mI))) Then
+                        CreateAdresar(App.PathApplicationData & "\NewRecipes")
                         System.IO.File.Copy(RecipePackParam(mI), App.PathApplicationData & "\NewRecipes\" & mFileSuck(RecipePackParam(mI)))
                     End If
                 End If
