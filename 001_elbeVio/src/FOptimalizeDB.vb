@@ -128,7 +128,7 @@ Public Class FOptimalizeDB
             fFotoZaznamu += 1
         Next
         For x = 0 To UBound(fImageProcedureArray, 2)
-            If Not (fImageProcedureArray(0, x) = "") Then
+            If Not (fImageProcedureArray(0, x) = "") And fImageProcedureArray(1, x) <> "" Then
                 fIsFile = IO.File.Exists(App.PicturesPath & "\Procedure\" & fImageProcedureArray(1, x))
                 If Not fIsFile Then
                     ' Procedure pictures are referenced inside the rProcedure text. The missing

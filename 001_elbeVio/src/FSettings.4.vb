@@ -485,7 +485,7 @@ Partial Public Class FSettings
                             ' mCopyAllFiles.
                             FInfo.FProgress.Maximum = 1
                             InfoRepainted(0)
-                            mCopyAllFiles(App.PathApplicationData, FDataPath.Text)
+                            If Not mCopyAllFiles(App.PathApplicationData, FDataPath.Text) Then FInfo.Hide() : Throw New IOException(Lng("SET00139"))
                             InfoRepainted(1)
                             FInfo.Hide()
                             SetRegistryValue("DataPath", FDataPath.Text)

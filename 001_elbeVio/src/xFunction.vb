@@ -162,7 +162,7 @@ Module xFunction
     Function GetListProcedurepictures() As String(,)
         ' ReDim Preserve can only grow the last dimension, so rows are stored as (field, row): row
         ' 0 of the first index holds the recipe ID and row 1 holds the picture name.
-        Dim mXMLBody As String(,) = SelectSQLArrayExpanded("SELECT rID, rProcedure FROM Recipe WHERE rprocedure like '%<?xml version=""1.0"" encoding=""windows-1250""?>%' AND rprocedure like '%<I>_</I>%'")
+        Dim mXMLBody As String(,) = SelectSQLArrayExpanded("SELECT rID, rProcedure FROM Recipe WHERE rprocedure like '%<?xml version=""1.0"" encoding=""windows-1250""?>%' AND rprocedure like '%<I>_%</I>%'")
         Dim mPictureLink() As String
         Dim mPictureInMianText(1, 0) As String
         Dim count As Integer = 0
@@ -574,6 +574,7 @@ Module xFunction
         Dim i As Integer = 0
         Dim mLen As Integer = Len(mPathSource)
         Dim mDirectories() As String
+        Dim mResult As Boolean = True
 
         Try
             If Directory.Exists(mPathDestination) = False Then Directory.CreateDirectory(mPathDestination)
@@ -581,7 +582,7 @@ Module xFunction
             FInfo.FInfoText.Text = Lng("SET00137") & "...   " & mPathDestination
             FInfo.Refresh()
 
-            mCopyFiles(mPathSource, mPathDestination)
+            If Not mCopyFiles(mPathSource, mPathDestination) Then mResult = False
 
             'Takhle kopírujeme celý obsah včetně pozadí, piktogramků a kategorií
             mDirectories = Directory.GetDirectories(mPathSource)
@@ -590,13 +591,14 @@ Module xFunction
             ' then copied recursively.
             For i = 0 To UBound(mDirectories)
                 Directory.CreateDirectory(mPathDestination & "\" & mFileSuck(mDirectories(i)))
-                mCopyAllFiles(mDirectories(i), mPathDestination & "\" & mFileSuck(mDirectories(i)))
+                If Not mCopyAllFiles(mDirectories(i), mPathDestination & "\" & mFileSuck(mDirectories(i))) Then mResult = False
             Next
         Catch ex As Exception
             WriteErrorLog(ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
+            mResult = False
         End Try
 
-        Return True
+        Return mResult
     End Function
 
     Function GetIndexColumn(ByVal mGrid As DataGridView, Optional ByVal mHeaderText As String = "ID") As Integer
