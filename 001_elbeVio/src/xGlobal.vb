@@ -38,7 +38,7 @@ Module xGlobal
             If Type.GetType("Mono.Runtime") IsNot Nothing Then .StartPosition = FormStartPosition.Manual
 
             ' The stored number is cast to FormWindowState: 0 Normal, 1 Minimized, 2 Maximized.
-            .WindowState = mCInt(GetRegistryValue("WindowState", "1"))
+            .WindowState = mCInt(GetRegistryValue("WindowState", "0"))
         End With
 
     End Sub
@@ -328,17 +328,17 @@ Module xGlobal
             GlobalProcedurs.UlozNastaveni("eDefaultCapacityUnit", App.DefaultCapacityUnit)
             GlobalProcedurs.UlozNastaveni("eTemplateMasterSize", App.TemplateMasterSize)
             'Systém ulož resolution
-            SetRegistryValue("WindowState", FMain.WindowState)
+            If FMain.WindowState <> FormWindowState.Minimized Then SetRegistryValue("WindowState", FMain.WindowState)
 
-            ' When the window is maximized its Width and Height are the maximized bounds, so the
-            ' normal bounds are kept from the last non-maximized save.
-            If FMain.WindowState <> FormWindowState.Maximized Then
+            ' When the window is maximized or minimized its bounds are not the normal ones, so the
+            ' normal bounds are kept from the last normal save.
+            If FMain.WindowState = FormWindowState.Normal Then
                 SetRegistryValue("WindowWidth", FMain.Width)
                 SetRegistryValue("WindowHeight", FMain.Height)
                 SetRegistryValue("WindowLeft", FMain.Left)
                 SetRegistryValue("WindowTop", FMain.Top)
             End If
-            SetRegistryValue("WindowState", FMain.WindowState)
+            If FMain.WindowState <> FormWindowState.Minimized Then SetRegistryValue("WindowState", FMain.WindowState)
 
             SetRegistryValue("SplitWidth1", FMain.SplitContainer1.SplitterDistance)
             SetRegistryValue("SplitWidth2", FMain.SplitContainer2.SplitterDistance)
@@ -615,8 +615,11 @@ Module xGlobal
     Sub mSetIsSendingPicture(ByVal mFile1 As String, ByVal mFile2 As String, ByVal mIdRecipe As String, Optional ByVal mIsNewRecipe As Boolean = False)
         Try
             If mFile1 <> "" Or mFile2 <> "" Then
-                ' FileInfo rejects an empty path, and Length fails for a missing file. Both
-                ' exceptions end in the empty Catch, leaving RSENDINGPICTURE unchanged.
+                ' An empty or missing path on either side counts as a changed picture.
+                If mFile1 = "" OrElse mFile2 = "" OrElse Not System.IO.File.Exists(mFile1) OrElse Not System.IO.File.Exists(mFile2) Then
+                    ExecuteSQL("UPDATE RECIPE SET RSENDINGPICTURE=0 WHERE RID=" & SaveField(mIdRecipe, 0), False)
+                    Exit Sub
+                End If
                 Dim File1 As New System.IO.FileInfo(mFile1)
                 Dim File2 As New System.IO.FileInfo(mFile2)
 
