@@ -189,6 +189,9 @@ Module xInternal
                     mWhereText2 = "LEFT JOIN Ingredients I ON A.rID=I.rRecipe_ID" & mArrayAdvanched(0) & " " & mGroupBy
 
                     LoadRecipesToGridQuick("", "", "", "", "", mInfoPanel, mWhereText2)
+                Else
+                    WriteErrorLog("SQL:" + vbCrLf & mCommandText + vbCrLf & vbCrLf & x.Message & vbCrLf & vbCrLf & x.StackTrace)
+                    NoAutoChange = False
                 End If
             Catch ex As Exception
                 WriteErrorLog("SQL:" + vbCrLf & mCommandText + vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
@@ -508,6 +511,7 @@ Module xInternal
                 OpenSQLConnection("", False)
             End If
         Catch ex As Exception
+            WriteErrorLog(ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
             PripojeniTabulky = False
         End Try
     End Function
@@ -679,6 +683,7 @@ Module xInternal
                 End Select
             End If
         Catch ex As Exception
+            WriteErrorLog(ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
             Exit Sub
         End Try
     End Sub
