@@ -116,6 +116,7 @@ Module xUpdateDatabase
                 ' The backup name is the current date as yyyy-MM-dd, followed by the
                 ' FindFreeFileNumber result and ".dnk".
                 File.Copy(Source, App.PathApplicationData & "\Data\Backup\" & Format(Now, "yyyy-MM-dd") & FindFreeFileNumber(App.PathApplicationData & "\Data\Backup\" & Format(Now, "yyyy-MM-dd"), ".dnk") & ".dnk")
+                File.Copy(Source, App.DBPath)
 
                 'A provedeme převod aplikačních nastavení do registru a složek do nového umístění
                 SetRegistryValue("timer_alarmfile", GetINIFile(App.Path & "\ekMinutka.ini", "alarmfile", ""))
@@ -200,8 +201,8 @@ Module xUpdateDatabase
                 mVersionDB = mUpdateVersionDatabase(App.PathApplicationData & "\Temp\~1\data.dnk")
                 ' Version 0 means the copy gave no readable, numeric version. On a 64-bit system,
                 ' an extra line DAT00030 is added to the message. Every branch here stops the
-                ' conversion after the template has already replaced App.DBPath. The user's data
-                ' then exists only in the dated backup and in the temp copy.
+                ' conversion after the temp copy has been put back at App.DBPath.
+                If mVersionDB < 31 Then File.Copy(App.PathApplicationData & "\Temp\~1\data.dnk", App.DBPath, True)
                 If mVersionDB = 0 And Environment.Is64BitOperatingSystem Then
                     MessageBox.Show(Lng("DAT00026") & "!" & vbCrLf & vbCrLf & _
                                     Lng("DAT00043") & vbCrLf & _
@@ -296,6 +297,8 @@ Module xUpdateDatabase
                         MsgBox(Lng("DAT00010") & "!" & vbCrLf & _
                                Lng("DAT00011") & "." & vbCrLf & vbCrLf & _
                                Lng("DAT00012") & ": http://www.recipe-app.example", MsgBoxStyle.Critical, Lng("ERR00011"))
+                        CloseSQLConnection()
+                        File.Copy(App.PathApplicationData & "\Temp\~1\data.dnk", App.DBPath, True)
                         mUpdateDatabase = False
                         Exit Function
                 End Select
@@ -309,6 +312,8 @@ Module xUpdateDatabase
             End If
         Catch ex As Exception
             WriteErrorLog(ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
+            mUpdateDatabase = False
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Lng("ERR00011"))
         Finally
             ' Runs on every exit path, including the early Exit Function returns.
             CloseSQLConnection()
@@ -553,7 +558,7 @@ Module xUpdateDatabase
 
                 Update_AccessDB = False
                 ' Stored version 441 counts as current whatever App.DataVersion is.
-                If mData = CStr(App.DataVersion) Or mData = 441 Then IsUpdatedDatabase = True
+                If mData = CStr(App.DataVersion) Or mData = "441" Then IsUpdatedDatabase = True
             Else
                 IsUpdatedDatabase = IsUpdatedDatabaseAccess()
             End If
