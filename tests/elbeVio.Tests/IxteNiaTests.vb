@@ -94,23 +94,7 @@ Public Class IxteNiaTests
 
     <Fact>
     Public Sub CheckDatabaseConvertsAnOlderDatabaseKeepingTheUsersRecipe()
-        TestEnv.ClearMessages()
-        Dim mData As String = NewData(True)
-        ixteNia.Firebird.CloseSQLConnection()
-        Assert.True(ixteNia.Firebird.OpenSQLConnection(mData & "\Data\data.dnk"))
-        Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO RECIPE (RID, RNAME, RDATE) VALUES ('old1', 'Bramboráky', 0)"))
-        Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("UPDATE SETTINGS SET VALUEN = '400' WHERE NAMEN = 'eDataVersion'", True))
-
-        Dim mForm As ixteNia.FMain = StartIxteNia(mData)
-        Assert.Equal(1, ixteNia.xGlobal.App.RunUpdateState)
-        ' The banner (tip*.jpg beside the exe) shows while it converts.
-        Assert.NotNull(mForm.PictureBox1.Image)
-        ' The form's timer closes it when the conversion thread has ended.
-        Dim mEnd As Date = Now.AddMinutes(3)
-        Do Until mForm.IsDisposed Or Now > mEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
+        Dim mData As String = ConvertDatabaseOfVersion("400")
         Try
             Assert.True(ixteNia.xGlobal.ProcesStatusUpdate.mClose)
             Assert.False(File.Exists(Path.Combine(mData, "errorlog.log")))
@@ -122,5 +106,40 @@ Public Class IxteNiaTests
             ixteNia.Firebird.myConnection2.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CheckDatabaseRefusesANewerDatabaseAndKeepsIt()
+        ConvertDatabaseOfVersion("500")
+        Try
+            Assert.StartsWith(ixteNia.xGlobal.Lng("DAT00010"), TestEnv.Messages.Single())
+            Assert.Equal("Bramboráky", TestEnv.Sql("SELECT RNAME FROM RECIPE WHERE RID = 'old1'"))
+        Finally
+            ixteNia.Firebird.myConnection2.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A database of the given version with one recipe, through CheckDatabase; returns the data folder when
+    ''' the form's timer has closed the form at the end of the conversion thread.
+    ''' </summary>
+    Private Function ConvertDatabaseOfVersion(mVersion As String) As String
+        TestEnv.ClearMessages()
+        Dim mData As String = NewData(True)
+        ixteNia.Firebird.CloseSQLConnection()
+        Assert.True(ixteNia.Firebird.OpenSQLConnection(mData & "\Data\data.dnk"))
+        Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO RECIPE (RID, RNAME, RDATE) VALUES ('old1', 'Bramboráky', 0)"))
+        Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("UPDATE SETTINGS SET VALUEN = '" & mVersion & "' WHERE NAMEN = 'eDataVersion'", True))
+
+        Dim mForm As ixteNia.FMain = StartIxteNia(mData)
+        Assert.Equal(1, ixteNia.xGlobal.App.RunUpdateState)
+        ' The banner (tip*.jpg beside the exe) shows while it converts.
+        Assert.NotNull(mForm.PictureBox1.Image)
+        Dim mEnd As Date = Now.AddMinutes(3)
+        Do Until mForm.IsDisposed Or Now > mEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return mData
+    End Function
 
 End Class

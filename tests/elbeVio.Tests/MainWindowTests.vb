@@ -140,6 +140,10 @@ Public Class MainWindowTests
              "INSERT INTO RECIPE (RID, RNAME, RISBIO) VALUES ('T3', 'Palačinky', 1)",
              "INSERT INTO RECIPE (RID, RNAME, RPROCEDURE, RISBIO) VALUES ('T4', 'Polévka', 'jako gulas', 1)")
         ShowAllRecipes()
+        ' A leading space adds no empty term.
+        Win.FTHledejText.Text = " gulas"
+        Win.FBHledej.PerformClick()
+        Assert.Equal("T2,T4", GridIds(Win.FGrid))
         Win.FTHledejText.Text = "gulas"
         Win.FBHledej.PerformClick()
         Assert.Equal("T2,T4", GridIds(Win.FGrid))

@@ -175,6 +175,32 @@ Public Class PackTests
     End Sub
 
     ''' <summary>
+    ''' A pack a user's program sent, dropped into another user's NewRecipes folder, imports each recipe with
+    ''' its own categories, the menu with all its rows and the nutrition links.
+    ''' </summary>
+    <Fact>
+    Public Sub SentPackImportsWithItsCategoriesMenuRowsAndNutritionLinks()
+        TestEnv.StartProgram()
+        AddRecipe("U1", "Bramboračka")
+        AddRecipe("U2", "Kulajda")
+        ixteNia.Firebird.ExecuteSQLStmt("UPDATE CATEGORIESLINK SET RCATEGORY_ID = 3 WHERE ITEM_ID = 'U2'")
+        ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO NUTRITIONLINK (NUTRITION_NAME, INGREDIENTS_CAPTION, RSTATUS) VALUES ('brambory', 'brambory', 1)")
+        ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO DININGMENU (RID, RNAME, RSENDING) VALUES ('M1', 'Oběd', 0)")
+        ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO DININGMENUROWS (RID, RPARENT_ID, RLIST, RRECIPE_ID) VALUES ('M1-1', 'M1', 1, 'U1')")
+        ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO DININGMENUROWS (RID, RPARENT_ID, RLIST, RRECIPE_ID) VALUES ('M1-2', 'M1', 2, 'U2')")
+        Assert.Equal("True", elbeVio.Functions.eExportECF_New(elbeVio.Main.App.PathApplicationData & "\SendRecipes"))
+        Dim mSent As String = Directory.GetFiles(TestEnv.Native(elbeVio.Main.App.PathApplicationData & "\SendRecipes"), "*.ecf").Single()
+        TestEnv.StartProgram()
+        File.Copy(mSent, TestEnv.Native(elbeVio.Main.App.PathApplicationData & "\NewRecipes\" & Path.GetFileName(mSent)))
+        Dim c(16) As Integer
+        elbeVio.Functions.eImportPackage(c(0), c(1), c(2), c(3), c(4), c(5), c(6), c(7), c(8), c(9), c(10), c(11), c(12), c(13), c(14), c(15), c(16))
+        Assert.Equal("2", TestEnv.Sql("SELECT count(*) FROM RECIPE"))
+        Assert.Equal("3", TestEnv.Sql("SELECT LIST(RCATEGORY_ID) FROM CATEGORIESLINK WHERE ITEM_ID = 'U2'"))
+        Assert.Equal("U1,U2", TestEnv.Sql("SELECT LIST(RRECIPE_ID, ',') FROM (SELECT RRECIPE_ID FROM DININGMENUROWS ORDER BY RLIST)"))
+        Assert.Equal("brambory", TestEnv.Sql("SELECT NUTRITION_NAME FROM NUTRITIONLINK"))
+    End Sub
+
+    ''' <summary>
     ''' A pack a user's program exported (named by the user's ID and the time) and placed in the submitted-packs
     ''' folder of the admin's project folder is imported by Administrace › Načtení zaslaných balíčků. Sent
     ''' again, the recipe waits in the admin tables, with the sender and the nutrition values and link.

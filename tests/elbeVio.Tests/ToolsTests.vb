@@ -123,6 +123,11 @@ Public Class ToolsTests
             mForm.menu_delete.PerformClick()
             Assert.Equal("", TestEnv.Sql("SELECT rID FROM ShoppingList WHERE rName = 'Sobota'"))
             Assert.Equal("0", TestEnv.Sql("SELECT count(*) FROM ShoppingListRows"))
+
+            ' A copy is shown under its own name, though another name sorts first.
+            AnswerInputBox("Zbytek")
+            mForm.menu_copy.PerformClick()
+            Assert.Equal("Zbytek", mForm.Text_name.Text)
         Finally
             mForm.Close()
         End Try
@@ -337,6 +342,8 @@ Public Class ToolsTests
     Public Sub SettingsOkStoresTheSettingsAndAUserFieldIsAdded()
         TestEnv.StartProgram()
         Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
+        ' The last country of the list, by its ID.
+        elbeVio.Main.App.DefaultCountry = "16"
         mForm.Show()
         Try
             ' Load runs to its end (the template preview picture loads on this system).
