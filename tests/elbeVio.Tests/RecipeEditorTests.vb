@@ -356,7 +356,7 @@ Public Class RecipeEditorTests
         f.FTCategory.Text = "1"
         OnDialog("FAddQuickIngredients",
             Sub(mDialog)
-                CType(mDialog, elbeVio.FAddQuickIngredients).FIngredients.Text = "250 g mouka" & vbCrLf & "2 ks vejce" & vbCrLf & "Náplň:" & vbCrLf & "džem"
+                CType(mDialog, elbeVio.FAddQuickIngredients).FIngredients.Text = "250 g mouka" & vbCrLf & "1 - 2 ks vejce" & vbCrLf & "Náplň:" & vbCrLf & "džem"
                 CType(mDialog, elbeVio.FAddQuickIngredients).FBOK.PerformClick()
             End Sub)
         f.ToolStripButton1.PerformClick()
