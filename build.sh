@@ -7,7 +7,7 @@ CONF=${CONF:-Release}
 dotnet build tests/elbeVio.Tests/elbeVio.Tests.vbproj -c "$CONF" -nologo -v q
 dotnet build stubs/melreVioTimer/melreVioTimer.vbproj -c "$CONF" -nologo -v q
 # The kitchen timer's stand-in goes where elbeVio starts it (App.Path).
-cp stubs/melreVioTimer/bin/"$CONF"/net48/melreVioTimer.exe 001_elbeVio/src/bin/"$CONF"/net48/
+cp stubs/melreVioTimer/bin/"$CONF"/net48/melreVioTimer.exe elbeVio/bin/"$CONF"/net48/
 if [ "${1:-}" = "test" ]; then
   RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
   OUT=$PWD/tests/elbeVio.Tests/bin/$CONF/net48

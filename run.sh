@@ -7,7 +7,7 @@
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")" && pwd)
 PROG=${1:-elbeVio}
-BIN=$ROOT/001_elbeVio/src/bin/${CONF:-Release}/net48
+BIN=$ROOT/elbeVio/bin/${CONF:-Release}/net48
 
 DATA=$(python3 - "${2:-}" <<'PY'
 import os, sys, xml.etree.ElementTree as ET
