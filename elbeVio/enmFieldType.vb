@@ -1,5 +1,5 @@
 ''' <summary>
-''' Value type codes passed to SaveField (Functions.5.vb): 0 = text, 1 = number.
+''' Value type codes passed to SaveField (Functions.FieldsPicturesZip.vb): 0 = text, 1 = number.
 ''' </summary>
 Public Enum enmFieldType
     cText = 0
