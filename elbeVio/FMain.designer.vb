@@ -259,4 +259,5 @@ Partial Class FMain
     Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents gaWebBrowser As System.Windows.Forms.WebBrowser
     Friend WithEvents WwwToolStripMenuItem21 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents FTUpdate As System.Windows.Forms.Timer
 End Class

@@ -1,4 +1,0 @@
-Partial Class FMain
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FMassCorrection
-    Inherits System.Windows.Forms.Form
-
-End Class
