@@ -21,10 +21,10 @@ Public Class FGenerateRecipePack
         For i = 0 To FList.Items.Count - 1
             ' Items are "date|note" as built in Button10_Click. The date part becomes the yyyyMMdd
             ' pack name, and only the text up to a second "|" is kept as the note.
-            Dim aaa() As String = Split(FList.Items.Item(i).ToString, "|")
-            aaa(0) = Format(CDate(aaa(0)), "yyyyMMdd")
+            Dim mItemParts() As String = Split(FList.Items.Item(i).ToString, "|")
+            mItemParts(0) = Format(CDate(mItemParts(0)), "yyyyMMdd")
             ' Passing True sends every queued pack through the recipepack/ branch of GeneratePack.
-            GeneratePack(aaa(0), aaa(1), True)
+            GeneratePack(mItemParts(0), mItemParts(1), True)
         Next
 
         ' This runs once after the whole queue, not once per pack.

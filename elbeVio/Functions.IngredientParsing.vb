@@ -441,7 +441,7 @@ Partial Module Functions
         Dim xLoop As Integer
         Dim xLoopIni As Integer
         xCount = 0
-        Dim xXMrk As Integer = 0
+        Dim xLoopStart As Integer = 0
         Dim xArr(0) As String
         Try
             ' Commits a pending edit so that a check box just clicked in MARK is read with its new
@@ -450,11 +450,11 @@ Partial Module Functions
 
             If Not OnlyActualRow Then
                 ' Starting at 1 skips the MARK pass and reads only the selection.
-                If OnlyNoMarked Then xXMrk = 1
+                If OnlyNoMarked Then xLoopStart = 1
                 mIdxID = GetIndexColumn(mGrid, "ID")
                 mIdxMARK = GetIndexColumn(mGrid, "MARK")
 
-                For xLoopIni = xXMrk To 1
+                For xLoopIni = xLoopStart To 1
                     If xLoopIni = 0 Then
                         For xLoop = 0 To mGrid.RowCount - 1
                             If Not mGrid(mIdxMARK, xLoop).Value Is Nothing Then

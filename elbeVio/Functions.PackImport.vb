@@ -52,7 +52,6 @@ Partial Module Functions
         Dim xImportedNutrition As Integer = 0
         Dim xChangeNutrition As Integer = 0
         Dim xImportedTip As Integer = 0
-        Dim xFZC As Integer = 1
 
         '*******Import recipe packs*********************************************
         If Directory.Exists(App.PathApplicationData & "\NewRecipes") Then
@@ -229,8 +228,8 @@ Partial Module Functions
 
         ' The COM session is opened before any pack is read, so a failed creation or login throws
         ' before anything is imported.
-        Dim xKsp As Object = CreateObject("AbraOLE.Application")
-        xKsp.Login("Supervisor", GetRegistryValue("LoginGx", ""))
+        Dim xAbra As Object = CreateObject("AbraOLE.Application")
+        xAbra.Login("Supervisor", GetRegistryValue("LoginGx", ""))
 
         Dim xPack() As String
         Dim mReturnValue As Boolean = True
@@ -249,7 +248,6 @@ Partial Module Functions
         mImportedNutrition = 0
         mChangeNutrition = 0
         mImportedTip = 0
-        Dim xFZC As Integer = 1
         '*******Import recipe packs*********************************************
         If Directory.Exists(App.PathProject & "\_ZaslaneRecepty") Then
             ' aktualizovat

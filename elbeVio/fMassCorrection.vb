@@ -83,15 +83,15 @@ Partial Public Class FMassCorrection
                 TableLayoutPanel33.ColumnStyles(1).Width = 20
             End If
             'Readonly
-            Dim ReadOnly_Val As Boolean = Not (FIsMenu.Checked)
-            CheckBox3.Visible = ReadOnly_Val
-            CheckBox4.Visible = ReadOnly_Val
-            CheckBox7.Visible = ReadOnly_Val
-            CheckBox6.Visible = ReadOnly_Val
-            CheckBox15.Visible = ReadOnly_Val
-            CheckBox8.Visible = ReadOnly_Val
-            CheckBox14.Visible = ReadOnly_Val
-            CheckBox20.Visible = ReadOnly_Val
+            Dim mIsRecipe As Boolean = Not (FIsMenu.Checked)
+            CheckBox3.Visible = mIsRecipe
+            CheckBox4.Visible = mIsRecipe
+            CheckBox7.Visible = mIsRecipe
+            CheckBox6.Visible = mIsRecipe
+            CheckBox15.Visible = mIsRecipe
+            CheckBox8.Visible = mIsRecipe
+            CheckBox14.Visible = mIsRecipe
+            CheckBox20.Visible = mIsRecipe
             ' The second boxes hold the upper bounds of ranges and are used only when searching.
             FTTime_hour2.Visible = False
             FTTime_min2.Visible = False

@@ -615,13 +615,13 @@ Module xInternal
                                 Process.Start(mExternalUri.AbsoluteUri)
                             End If
                         ElseIf LCase(Mid(mURL, 13, 11)) = "openrecipe=" Then
-                            Dim mszr() As String = Split(Right(mURL, Len(mURL) - 23), "&", , CompareMethod.Binary)
-                            If mszr(0) <> "" Then
-                                If SelectSQL("SELECT Count(*) FROM Recipe Where rID =" & SaveField(mszr(0), 0)) = "1" Then
-                                    ShowFullRecipe(mszr(0))
+                            Dim mLinkParts() As String = Split(Right(mURL, Len(mURL) - 23), "&", , CompareMethod.Binary)
+                            If mLinkParts(0) <> "" Then
+                                If SelectSQL("SELECT Count(*) FROM Recipe Where rID =" & SaveField(mLinkParts(0), 0)) = "1" Then
+                                    ShowFullRecipe(mLinkParts(0))
                                 Else
-                                    If UBound(mszr) > 0 And mWebBrowser IsNot Nothing Then
-                                        mWebBrowser.Navigate(mszr(1))
+                                    If UBound(mLinkParts) > 0 And mWebBrowser IsNot Nothing Then
+                                        mWebBrowser.Navigate(mLinkParts(1))
                                     End If
                                 End If
                             End If

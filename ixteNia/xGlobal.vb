@@ -238,10 +238,10 @@ Module xGlobal
             For i = 0 To UBound(mDirectories)
                 If mFileSuck(mDirectories(i)) <> ".svn" Then
                     Kill(mDirectories(i) & "\*.*")
-                    Dim mFivalArray() As String = Directory.GetDirectories(mDirectories(i))
-                    For j = 0 To UBound(mFivalArray)
-                        Kill(mFivalArray(j) & "\*.*")
-                        Directory.Delete(mFivalArray(j))
+                    Dim mSubDirectories() As String = Directory.GetDirectories(mDirectories(i))
+                    For j = 0 To UBound(mSubDirectories)
+                        Kill(mSubDirectories(j) & "\*.*")
+                        Directory.Delete(mSubDirectories(j))
                     Next
                     Directory.Delete(mDirectories(i))
                 End If
