@@ -96,7 +96,7 @@ Public Class FShoppingList
 
         'VYPOCET STARE HODNOTY
         MaxID = Firebird.SelectSQL("SELECT Max(rID) FROM ShoppingList")
-        If MaxID = "" Then MaxID = CStr(0)
+        If MaxID = "" Then MaxID = "0"
         ' The new rID is the highest rID + 1, or 1 when the table is empty.
         mList = CInt(MaxID) + 1
         AuxiliaryFunction.ExecuteSQL("INSERT INTO ShoppingList (rID, rName) VALUES (" & mList & ", " & Functions.SaveField(mName, 0) & ")", False)

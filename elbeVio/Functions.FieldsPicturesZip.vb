@@ -110,7 +110,7 @@ Partial Module Functions
             If IsDate(mValue) Then
                 SaveField = eDateToInteger(CDate(mValue))
             Else
-                SaveField = eDateToInteger(CDate(CStr(Now)))
+                SaveField = eDateToInteger(Now)
             End If
         ElseIf mTyp = 4 Then
             If Trim(mValue) = "" Then
