@@ -122,18 +122,18 @@ Partial Public Class FMain
         ' The extension test ignores case. .rtf and .txt files open in RTFBox on tab 1, and
         ' everything else goes to the browser on tab 0.
         If UCase(Strings.Right(mAddress, 4)) = ".RTF" Or UCase(Strings.Right(mAddress, 4)) = ".TXT" Then
-            If UCase(Strings.Right(mAddress, 4)) = ".TXT" Then
-                RTFBox.LoadFile(mAddress, RichTextBoxStreamType.PlainText)
-            Else
-                Try
+            Try
+                If UCase(Strings.Right(mAddress, 4)) = ".TXT" Then
+                    RTFBox.LoadFile(mAddress, RichTextBoxStreamType.PlainText)
+                Else
                     RTFBox.LoadFile(mAddress, RichTextBoxStreamType.RichText)
-                Catch ex As Exception
-                    MsgBox(Lng("ERR00041") & ":" & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Critical, Lng("ERR00011"))
-                    ' A file that fails to load as RTF leaves the selected tab unchanged, because
-                    ' this exits before the tab switch.
-                    Exit Sub
-                End Try
-            End If
+                End If
+            Catch ex As Exception
+                MsgBox(Lng("ERR00041") & ":" & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Critical, Lng("ERR00011"))
+                ' A file that fails to load leaves the selected tab unchanged, because this exits
+                ' before the tab switch.
+                Exit Sub
+            End Try
             TabControl2.SelectedIndex = 1
         Else
             TabControl2.SelectedIndex = 0
@@ -370,7 +370,7 @@ Partial Public Class FMain
                     ReDim Preserve MainInfo(mInfo)
                     MainInfo(mInfo).mText = Lng("MAI00147") & " v." & mVersion & " (" & LCase(Lng("MAI00148")) & " " & (My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build) & ") - <a href=""elbeviosite:externalopenwww-" & sPomocna & """>" & Lng("INF00007") & "</a>"
                     MainInfo(mInfo).mType = 1
-                    ToolStrip_Logo.Image = My.Resources.logo2
+                    If InvokeRequired Then Invoke(New MethodInvoker(Sub() ToolStrip_Logo.Image = My.Resources.logo2)) Else ToolStrip_Logo.Image = My.Resources.logo2
                 End If
             End If
             ' This runs even without a connection, but only on the first call.

@@ -229,7 +229,7 @@ Public Class FOptimalizeDB
             For x = 0 To UBound(LProcedureDir)
                 If LCase(Strings.Right(LProcedureDir(x), 4)) = ".gif" Or LCase(Strings.Right(LProcedureDir(x), 4)) = ".jpg" Or LCase(Strings.Right(LProcedureDir(x), 4)) = ".tif" Or LCase(Strings.Right(LProcedureDir(x), 4)) = ".bmp" Then
                     fSql = mFileSuck(LProcedureDir(x))
-                    If SelectSQL("SELECT rID FROM Recipe WHERE rPicture = " & SaveField(fSql, 0)) = "" Then
+                    If SelectSQL("SELECT rID FROM Recipe WHERE rProcedure LIKE " & SaveField("%<I>" & fSql & "</I>%", 0)) = "" Then
                         fSql = Strings.Left(fSql, InStr(fSql, "."))
                         fSql = RemoveLastSeparator(fSql, ".")
                         If Not fSql = "" Then

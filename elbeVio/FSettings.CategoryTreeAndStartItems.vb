@@ -376,7 +376,7 @@ Partial Public Class FSettings
             ' After deleting the last row the remembered index is past the end, so the selection
             ' falls back to the first row.
             If mPosition > FGridStartItem.Rows.Count - 1 Then mPosition = 0
-            If FGridStartItem.Rows.Count > 0 Then FGridStartItem.Item(1, mPosition).Selected = True
+            If FGridStartItem.Rows.Count > 0 Then FGridStartItem.CurrentCell = FGridStartItem.Item(1, mPosition)
         End If
     End Sub
 
@@ -414,9 +414,9 @@ Partial Public Class FSettings
                     ExecuteSQL("UPDATE USERQUERY SET RORDER = " & mOrder - 1 & " WHERE RORDER = " & mOrder, False)
                 End If
                 ExecuteSQL("UPDATE USERQUERY SET RORDER = " & mOrder & " WHERE RID = " & FGridStartItem.Item(0, mGridRowIndex).Value, False)
-                ' The target row is selected before the refresh, so the remembered position
-                ' follows the moved item.
-                FGridStartItem.Item(1, mGridRowIndex + mStep).Selected = True
+                ' The target row becomes the current row before the refresh, so the remembered
+                ' position follows the moved item.
+                FGridStartItem.CurrentCell = FGridStartItem.Item(1, mGridRowIndex + mStep)
                 RefreshGridStartItems(True)
             End If
         End If
@@ -650,6 +650,7 @@ Partial Public Class FSettings
         ExecuteSQL("DELETE FROM CATEGORYMENU WHERE RID NOT IN (" & SaveIDs & ")", False)
         LoadingTreeCategory(FMain.FStrom2, True)
         FCategory.FTreeCategory.Nodes.Clear()
+        LoadTreeCategory(FCategory.FTreeCategory, False)
     End Sub
 
 End Class

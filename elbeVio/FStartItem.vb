@@ -96,6 +96,7 @@ Public Class FStartItem
         End If
     End Sub
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        If ComboBox1.Text = "" Then Exit Sub
         FPicture.Image = Image.FromFile(Replace(Main.App.PathApplicationData & "\Templates\Files\Start\" & ComboBox1.Text, "\", IO.Path.DirectorySeparatorChar))
         FPicture = eResizeViewPicture(FPicture, ComboBox1.Text, 128)
     End Sub

@@ -508,6 +508,10 @@ Public Class MainWindowTests
         Dim mFile As String = Path.Combine(TestEnv.NewDataFolder(), "recept.txt")
         File.WriteAllText(mFile, "Bramboraky" & vbCrLf & "250 g mouka" & vbCrLf & "2 ks vejce" & vbCrLf & "Vse smichat a smazit.")
         Win.TabControl1.SelectedTab = Win.TabControl1.TabPages("FTabWww")
+        ' A .txt file that cannot be read gives a message.
+        Win.mNavigateDocument(mFile & ".chybi.txt")
+        Assert.StartsWith(elbeVio.Functions.Lng("ERR00041"), TestEnv.Messages.Single())
+        TestEnv.Messages.Clear()
         ' The address box with a .txt file loads it into the text box; each button takes the selection.
         Win.mNavigateDocument(mFile)
         Dim mCapture = Sub(mFrom As String, mTo As String, mButton As Button)

@@ -401,6 +401,27 @@ Public Class ToolsTests
             mForm.Close()
         End Try
         Assert.Equal("1:0,2:0,3:0,5:3,4:0,6:0,18:0", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT RID || ':' || RPARENT_ID FROM CATEGORY ORDER BY RPOSITIONS")))
+        ' The category picker of the recipe editor shows the stored tree, as it loads it itself.
+        Dim mPicker As TreeView = elbeVio.My.MyProject.Forms.FCategory.FTreeCategory
+        Assert.Equal(1, mPicker.Nodes.Count)
+        Assert.Equal(6, mPicker.Nodes(0).Nodes.Count)
+    End Sub
+
+    <Fact>
+    Public Sub StartItemMovedUpTwiceGoesTwoPlacesUp()
+        TestEnv.StartProgram()
+        Exec("INSERT INTO USERQUERY (RID, RORDER, RHIDDEN, RNAME, RPICTURE, RSELECT) VALUES (3, 3, 0, 'Polévky', 'default.png', 'WHERE A.RRATING > 3')")
+        Dim mForm As elbeVio.FSettings = elbeVio.My.MyProject.Forms.FSettings
+        mForm.Show()
+        Try
+            mForm.FGridStartItem.CurrentCell = mForm.FGridStartItem.Item(1, 2)
+            mForm.ToolStripButton14.PerformClick()
+            mForm.ToolStripButton14.PerformClick()
+            Assert.Equal(0, mForm.FGridStartItem.CurrentRow.Index)
+        Finally
+            mForm.Close()
+        End Try
+        Assert.Equal("3,1,2", String.Join(",", ixteNia.Firebird.SelectSQLArray("SELECT RID FROM USERQUERY ORDER BY RORDER")))
     End Sub
 
     <Fact>
@@ -451,9 +472,17 @@ Public Class ToolsTests
         Using mBitmap As New Bitmap(800, 600)
             mBitmap.Save(mPicture, Imaging.ImageFormat.Jpeg)
         End Using
+        ' The recipe's main picture, a procedure picture that its steps show, and one that no recipe names.
+        Exec("INSERT INTO Recipe (rID, rName, rPicture, rProcedure) VALUES ('P1', 'Palačinky', 'big.jpg', '<?xml version=""1.0"" encoding=""windows-1250""?><RP><P><T>Umíchat</T><I>k1.jpg</I></P></RP>')")
+        Dim mProcedure As String = TestEnv.Native(elbeVio.Main.App.PicturesPath & "\Procedure\")
+        Directory.CreateDirectory(mProcedure)
+        For Each mName As String In {"k1.jpg", "sirotek.jpg"}
+            File.Copy(mPicture, mProcedure & mName)
+        Next
 
         Using mForm As New elbeVio.FOptimalizeDB
             mForm.Show()
+            mForm.CheckBox2.Checked = True
             mForm.CheckBox1.Checked = True
             mForm.CheckBox6.Checked = True
             mForm.CheckBox7.Checked = True
@@ -463,6 +492,7 @@ Public Class ToolsTests
         Assert.Equal("M2", TestEnv.Sql("SELECT list(rID) FROM DiningMenu"))
         Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM ShoppingList"))
         Assert.Equal("2", TestEnv.Sql("SELECT list(rID) FROM Callendar"))
+        Assert.Equal("k1.jpg", String.Join(",", Directory.GetFiles(mProcedure).Select(Function(f) Path.GetFileName(f))))
         ' A picture over 350 pixels is written again 350 wide.
         Using mShrunk As Image = Image.FromFile(mPicture)
             Assert.Equal(New Size(350, 262), mShrunk.Size)
