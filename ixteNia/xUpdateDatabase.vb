@@ -399,9 +399,8 @@ Module xUpdateDatabase
             FMain.FProgress.Value = 0
             FMain.FProgress.Refresh()
 
-            ' Tables are copied in array order. When UpdateDB runs with 31 and reaches Diningmenu,
-            ' the whole loop ends, so tables placed after it in the array are not copied for that
-            ' version band.
+            ' Tables are copied in array order. When UpdateDB runs with 31, Diningmenu is skipped
+            ' and the tables after it are copied.
             If SelectSQL2("SELECT count(*) FROM " & mTabel(0, iTabel)) <> "ERROR" Then
                 'Pokud tabulka existuje, dáme pozor, zda existovalá stejnojmenná,
                 'mohlo to při aktualizaci zůstat, ale to vůbec nevadi
@@ -410,7 +409,7 @@ Module xUpdateDatabase
                     'Stará konvertovaná tabulka z verze 23, napadlo mne přejmenovat tabulku,
                     'ale to nepotřebuji protože uživatel jí nemohl použít, takže
                     'smažu tabulky celé.
-                    Exit For
+                    Continue For
                 Else
                     'Načteme všechny záznamy, aby to šlo rychleji
                     ProcesStatusUpdate.mText = Lng("DAT00013") & " '" & mTabel(0, iTabel) & "' ..."

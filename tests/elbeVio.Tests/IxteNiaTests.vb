@@ -108,6 +108,17 @@ Public Class IxteNiaTests
     End Sub
 
     <Fact>
+    Public Sub CheckDatabaseConvertsAVersion31DatabaseWithTheTablesAfterItsMenus()
+        ConvertDatabaseOfVersion("35")
+        Try
+            Assert.Equal("Bramboráky", TestEnv.Sql("SELECT RNAME FROM RECIPE WHERE RID = 'old1'"))
+            Assert.Equal("rychlé", TestEnv.Sql("SELECT RTEXT FROM TAGS WHERE RID = 7"))
+        Finally
+            ixteNia.Firebird.myConnection2.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CheckDatabaseRefusesANewerDatabaseAndKeepsIt()
         ConvertDatabaseOfVersion("500")
         Try
@@ -119,7 +130,7 @@ Public Class IxteNiaTests
     End Sub
 
     ''' <summary>
-    ''' A database of the given version with one recipe, through CheckDatabase; returns the data folder when
+    ''' A database of the given version with one recipe and one tag, through CheckDatabase; returns the data folder when
     ''' the form's timer has closed the form at the end of the conversion thread.
     ''' </summary>
     Private Function ConvertDatabaseOfVersion(mVersion As String) As String
@@ -128,6 +139,7 @@ Public Class IxteNiaTests
         ixteNia.Firebird.CloseSQLConnection()
         Assert.True(ixteNia.Firebird.OpenSQLConnection(mData & "\Data\data.dnk"))
         Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO RECIPE (RID, RNAME, RDATE) VALUES ('old1', 'Bramboráky', 0)"))
+        Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("INSERT INTO TAGS (RID, RTEXT) VALUES (7, 'rychlé')"))
         Assert.Equal("OK", ixteNia.Firebird.ExecuteSQLStmt("UPDATE SETTINGS SET VALUEN = '" & mVersion & "' WHERE NAMEN = 'eDataVersion'", True))
 
         Dim mForm As ixteNia.FMain = StartIxteNia(mData)
