@@ -62,9 +62,6 @@ Public Module Firebird
                 tempSQLconnection.ConnectionString = myConnStr.ToString
                 If Not (myConnStr Is Nothing) Then myConnStr = Nothing
                 tempSQLconnection.Open()
-                ' Any fresh open of either connection resets the whole data set, so every loaded
-                ' table and its pending row changes are lost.
-                myDataSet.Reset()
                 If tempSQLconnection.State = ConnectionState.Closed Then Return False Else Return True
             Else
                 Return True
@@ -135,7 +132,7 @@ Public Module Firebird
     ''' prefix. Disconnect closes only the first connection.
     ''' </summary>
     Public Function ExecuteSQLStmt2(ByVal sSQL As String, Optional ByVal Disconnect As Boolean = False) As String
-        If OpenSQLConnection("") = True Then
+        If OpenSQLConnection("", True) = True Then
             Dim myCommand As New FbCommand(sSQL, myConnection2)
             Try
                 myCommand.ExecuteNonQuery()
@@ -271,9 +268,10 @@ Public Module Firebird
                     myDataAdapter(TableIndex).UpdateCommand = mBuilder.GetUpdateCommand
             End Select
             myDataAdapter(TableIndex).Update(dt)
-            ' AcceptChanges covers the whole table, not only dt, so pending rows of the other
-            ' states are marked unchanged and a later call with another state sends nothing.
-            myDataSet.Tables(TableIndex).AcceptChanges()
+            ' Only the rows sent are marked unchanged; the rows of the other states stay pending.
+            For Each mRow As DataRow In myDataSet.Tables(TableIndex).Select("", "", CType(State, DataViewRowState))
+                mRow.AcceptChanges()
+            Next
             Return True
         Catch ex As Exception
             WriteErrorLog(ex.Message & vbCrLf & vbCrLf & ex.StackTrace)
@@ -365,10 +363,10 @@ Public Module Firebird
                 Try
                     DBCmd.Connection = myConnection
                     While mReader.Peek <> -1
-                        ' Tabs are turned into commas and the line is then split on commas, so a
-                        ' comma inside a value splits it into two fields.
-                        sDatei = ReplacedString(mReader.ReadLine, vbTab, ",")
-                        vDaten = Split(sDatei, ",")
+                        ' Tabs are turned into the delimiter and the line is then split on it, so a
+                        ' delimiter inside a value splits it into two fields.
+                        sDatei = ReplacedString(mReader.ReadLine, vbTab, Delimiter)
+                        vDaten = Split(sDatei, Delimiter)
                         sDatei = ""
                         DBCmd.Parameters.Clear()
                         For i = 0 To UBound(vDaten)
