@@ -123,7 +123,7 @@ Public Class FGenerateRecipePack
                 ' gives 2 kB. A failed registration only shows a message; publishing still
                 ' follows.
                 If Not SendHttp("http://www.recipe-portal.example/pack_register.php?" & "ekpsswd=YOUR_PASSWORD" & "&recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_public=" & mCInt(Text_IsPublic.Checked) & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_datepublic=" & Format(Text_Date.Value, "yyyyMMdd") & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition, "OK") Then
-                    MsgBox("Chyba odeslání na WWW" & vbNewLine & "http://www.recipe-portal.example/pack_register.php?" & "ekpsswd=YOUR_PASSWORD" & "&recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_public=" & mCInt(Text_IsPublic.Checked) & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_datepublic=" & Format(Text_Date.Value, "yyyyMMdd") & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition)
+                    MsgBox("Chyba odeslání na WWW" & vbNewLine & "http://www.recipe-portal.example/pack_register.php?" & "recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_public=" & mCInt(Text_IsPublic.Checked) & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_datepublic=" & Format(Text_Date.Value, "yyyyMMdd") & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition)
                 End If
 
                 If Check_Nahrat.Checked Then
@@ -148,7 +148,7 @@ Public Class FGenerateRecipePack
                 mInfo = New System.IO.FileInfo(App.PathApplicationData & "\SendRecipes\" & mNamePack & ".ecf")
 
                 If Not SendHttp("http://www.recipe-portal.example/pack_register.php?" & "ekpsswd=YOUR_PASSWORD" & "&recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition, "OK") Then
-                    MsgBox("Chyba odeslání na WWW" & vbNewLine & "http://www.recipe-portal.example/pack_register.php?" & "ekpsswd=YOUR_PASSWORD" & "&recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_public=" & mCInt(Text_IsPublic.Checked) & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_datepublic=" & mNamePack & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition)
+                    MsgBox("Chyba odeslání na WWW" & vbNewLine & "http://www.recipe-portal.example/pack_register.php?" & "recpack_name=" & mNamePack & "&recpack_note=" & mNote & "&recpack_public=" & mCInt(Text_IsPublic.Checked) & "&recpack_size=" & Math.Round(mInfo.Length / 1024, 0) & " kB" & "&recpack_datepublic=" & mNamePack & "&recpack_countrecipe=" & mCount & "&recpack_countnutrition=" & mMassCorrectCountNutrition)
 
                 End If
 
@@ -418,6 +418,7 @@ Public Class FGenerateRecipePack
             If mSeznamReceptu(i) = "A815427224200781054414033" Then mUseCash = True 'jen debug
 
         Next
+        If mUseCash And mSB.Length > 0 Then My.Computer.FileSystem.WriteAllText(App.PathApplicationData & "\SendRecipes\" & "XMLRecipe_" & mValue2 + 1 & ".xml", mValueXML & mSB.ToString & mValueXMLEnd, False, EncodeWin)
 
         mTextReceipt = ""
 

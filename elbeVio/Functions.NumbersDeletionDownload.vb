@@ -120,8 +120,8 @@ Partial Module Functions
     Function GetCfgTemplate(ByVal mCFGFile As String) As CFGExport
         Dim pTypeExport As CFGExport
         Dim mString As String
-        If Dir(mCFGFile & ".ini") <> "" Then
-            mString = GetINIFile(mCFGFile & ".ini", "MultipleRow", "")
+        If Dir(mCFGFile & ".cfg") <> "" Then
+            mString = GetINIFile(mCFGFile & ".cfg", "MultipleRow", "")
             If mString = "1" Then
                 pTypeExport.MultipleRow = True
             Else
